@@ -1,0 +1,57 @@
+Partial Class frmBuilder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Ex_Markboard_2 As PictureBox
+    Friend WithEvents Ex_Markboard_1 As PictureBox
+    Friend WithEvents Ex_Markboard_0 As PictureBox
+    Friend WithEvents Tab_Page6 As TabControl
+    Friend WithEvents TabPage13 As TabPage
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents lblStackNumber_2 As Label
+    Friend WithEvents lblStackNumber_1 As Label
+    Friend WithEvents lblStackNumber_0 As Label
+    Friend WithEvents Ex_AddFrame_2 As PictureBox
+    Friend WithEvents Ex_AddFrame_1 As PictureBox
+    Friend WithEvents Ex_AddFrame_0 As PictureBox
+    Protected WithEvents MnuToolBar As ToolStrip
+    Friend WithEvents btNew As ToolStripButton
+    Friend WithEvents ProjectBrowser As FolderBrowserDialog
+    Friend WithEvents Label74 As Label
+    Friend WithEvents Ex_Glass1 As PictureBox
+    Friend WithEvents TabPage8 As TabPage
+    Friend WithEvents Label97 As Label
+    Friend WithEvents EX_Open1 As PictureBox
+    Friend WithEvents bRacewayPower2 As Panel
+    Public WithEvents Label133 As Label
+    Public WithEvents Label134 As Label
+    Friend WithEvents bRacewayPower1 As Panel
+    Public WithEvents Label131 As Label
+    Public WithEvents Label132 As Label
+    Friend WithEvents bRacewayPower4 As Panel
+    Public WithEvents Label102 As Label
+    Public WithEvents Label103 As Label
+    Friend WithEvents bRacewayPower3 As Panel
+    Public WithEvents Label101 As Label
+    Public WithEvents Label100 As Label
+    Friend WithEvents lblBeltlinePower2 As Panel
+    Public WithEvents Label137 As Label
+    Public WithEvents Label138 As Label
+    Friend WithEvents lblBeltlinePower1 As Panel
+    Public WithEvents Label135 As Label
+    Public WithEvents Label136 As Label
+    Friend WithEvents lblBeltlinePower4 As Panel
+    Public WithEvents Label139 As Label
+    Public WithEvents Label140 As Label
+    Friend WithEvents lblBeltlinePower3 As Panel
+    Public WithEvents Label141 As Label
+    Public WithEvents Label142 As Label
+    Friend WithEvents Label143 As Label
+    Friend WithEvents Ex_Steel4 As PictureBox
+    Friend WithEvents lblStackNumber_8 As Label
+End Class

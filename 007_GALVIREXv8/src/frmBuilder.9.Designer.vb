@@ -1,0 +1,52 @@
+Partial Class frmBuilder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents picStatusBarColor As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel0 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TabG_13 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents TabG_11 As System.Windows.Forms.RadioButton
+    Public WithEvents lblRacewayPower_0 As System.Windows.Forms.Label
+    Public WithEvents lblCover_Inside As System.Windows.Forms.Label
+    Friend WithEvents TabG_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents TabG_9 As System.Windows.Forms.RadioButton
+    Friend WithEvents TabG_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents StatusBar As System.Windows.Forms.StatusStrip
+    Friend WithEvents btGraphic As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btPrintPreview As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblInside As System.Windows.Forms.Label
+    Friend WithEvents btOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btOnTop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btStatus As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btToolTip As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btCatalogView As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btPN As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabG_6 As System.Windows.Forms.RadioButton
+    Public WithEvents lblRacewayPower_1 As System.Windows.Forms.Label
+    Friend WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGraphic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOnTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStatusbar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowTip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabG_7 As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmBuilder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Expl_Stackon1 As System.Windows.Forms.PictureBox
+    Public WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents TabPage22 As System.Windows.Forms.TabPage
+    Friend WithEvents lblStackOn_Indicator4 As System.Windows.Forms.Label
+    Friend WithEvents lblStackOn_Indicator3 As System.Windows.Forms.Label
+    Public WithEvents Label63 As System.Windows.Forms.Label
+    Public WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Expl_Stackon3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Expl_Stackon4 As System.Windows.Forms.PictureBox
+    Friend WithEvents TabPage23 As System.Windows.Forms.TabPage
+    Friend WithEvents lblStackOn_Indicator6 As System.Windows.Forms.Label
+    Friend WithEvents lblStackOn_Indicator5 As System.Windows.Forms.Label
+    Public WithEvents Label68 As System.Windows.Forms.Label
+    Public WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Expl_Stackon5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Expl_Stackon6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Tab_Page6 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage24 As System.Windows.Forms.TabPage
+    Public WithEvents Label58 As System.Windows.Forms.Label
+    Public WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents picGlazedPanel80 As System.Windows.Forms.PictureBox
+    Friend WithEvents picGlazedPanel64 As System.Windows.Forms.PictureBox
+    Friend WithEvents Tab_Page15 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage15 As System.Windows.Forms.TabPage
+    Public WithEvents Label42 As System.Windows.Forms.Label
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Ex_Special2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Ex_Special0 As System.Windows.Forms.PictureBox
+    Friend WithEvents Ex_Special3 As System.Windows.Forms.PictureBox
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label175 As Label
+    Friend WithEvents PanelTypeTooBar As ToolStrip
+    Friend WithEvents btnOpenPanelType As ToolStripButton
+    Friend WithEvents btnSavePanelType As ToolStripButton
+    Friend WithEvents btnPreviewPanelType As ToolStripButton
+    Friend WithEvents ToolStripButton6 As ToolStripButton
+    Friend WithEvents mnuDeleteType As ToolStripButton
+    Friend WithEvents mnuRefreshType As ToolStripButton
+    Friend WithEvents lblProperties As Label
+    Friend WithEvents PanelPropertyGrid As PropertyGrid
+    Friend WithEvents ToptrimPropertyGrid As PropertyGrid
+    Friend WithEvents ElementPropertyGrid As PropertyGrid
+    Friend WithEvents C1DockingTab1 As C1.Win.Command.C1DockingTab
+    Friend WithEvents c1dtpPanelTypes1 As C1.Win.Command.C1DockingTabPage
+    Friend WithEvents c1dtpProperties1 As C1.Win.Command.C1DockingTabPage
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmBuilder
+    Inherits System.Windows.Forms.Form
+
+    Protected WithEvents mnuPopupPanel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCPanel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPanelColorOption As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPanelToDefault As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDefultToPanel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPanelColorEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCatalogView_Panel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCRemoveTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCRemoveAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCClearAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCMatch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCProperties As System.Windows.Forms.ToolStripMenuItem
+    Protected WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGraphic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOnTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStatusbar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowTip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPath As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSIFOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSIFTAG3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSIFTag4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuOptionsSIFOptionsBaseTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSIFTag5SideLevel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSIFTag5Color As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPanelOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuRemoveTop As System.Windows.Forms.ToolStripMenuItem
+End Class
