@@ -85,8 +85,14 @@ Public Class cColorACAD
     Dim ColorPicker As New frmColorPicker()
 
     ''' <summary>
-    ''' Fills the shared ACAD_Color table that FindACAD_Color searches. This must run before any
-    ''' lookup, or the search compares against unset entries.
+    ''' The table is filled here, so FindACAD_Color works before the picker has been opened.
+    ''' </summary>
+    Public Sub New()
+        SetACADColors()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the shared ACAD_Color table that FindACAD_Color searches.
     ''' </summary>
     Public Sub SetACADColors()
         ' Indices 1 to 7 go into separately named fields, not into mDeclare.ACAD_Color. The lookup

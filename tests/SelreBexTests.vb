@@ -1,0 +1,112 @@
+Imports System.IO
+Imports System.Reflection
+Imports SelreBex.v8
+Imports Xunit
+
+Public Class SelreBexTests
+
+    Private Shared Function TempPath(name As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & name)
+    End Function
+
+    <Fact>
+    Public Sub IniWriteReadRoundTripWithDefaults()
+        Dim c As New cComm, f As String = TempPath(".ini")
+        Assert.Equal("dflt", c.INI_Read("List", "Count", f, "dflt"))
+        c.INI_Write("List", "Count", 3, f)
+        c.INI_Write("Print", "Notes", True, f)
+        c.INI_Write("List", 1, "C:\a.prj", f)
+        c.INI_Write("list", "Count", 4, f)
+        Assert.Equal("4", c.INI_Read("List", "Count", f, ""))
+        Assert.Equal("C:\a.prj", c.INI_Read("LIST", "1", f, ""))
+        Assert.Equal("True", c.INI_Read("Print", "Notes", f, "False"))
+        Assert.Equal("x", c.INI_Read("Print", "Missing", f, "x"))
+        Assert.Equal("x", c.INI_Read("Nope", "Count", f, "x"))
+        Assert.Equal("[List]" & vbLf & "Count=4" & vbLf & "1=C:\a.prj" & vbLf & "[Print]" & vbLf & "Notes=True" & vbLf, Text.Encoding.ASCII.GetString(File.ReadAllBytes(f)).Replace(vbCr, ""))
+        File.Delete(f)
+    End Sub
+
+    <Fact>
+    Public Sub StringConversionsFollowTheBuilders()
+        Dim c As New cComm
+        Assert.Equal(0, c.ConvertStrToInt("abc"))
+        Assert.Equal(2.5, c.ConvertStrToDbl("2.5"))
+        Assert.True(c.ConvertStrToBool("true"))
+        Assert.False(c.ConvertStrToBool("yes"))
+        Assert.True(c.ConvertStrToBool("1"))
+        Assert.Equal("B", c.LastChar("HB"))
+        Assert.Equal("My_Type_1", cValidation.ValidPanelTypeName(" My/Type.1 "))
+    End Sub
+
+    <Fact>
+    Public Sub AcadColourIndexIsFoundWithoutOpeningThePicker()
+        Dim c As New cColorACAD
+        Assert.Equal("010", c.FindACAD_Color(ColorTranslator.FromOle(RGB(255, 0, 0))))
+        Assert.Equal("250", c.FindACAD_Color(c.tileColorNone))
+        Assert.Equal("999", c.FindACAD_Color(c.tileColorTackable))
+    End Sub
+
+    <Fact>
+    Public Sub ColourPickerReturnsThePickedSlotAndPalettesRoundTrip()
+        Dim c As New cColorACAD, f As String = TempPath(".pbp")
+        Dim picked As Boolean
+        Dim onIdle As EventHandler =
+            Sub()
+                Dim frm = Application.OpenForms.OfType(Of Form).FirstOrDefault(Function(x) x.Name = "frmColorPicker" AndAlso x.Visible)
+                If frm Is Nothing OrElse picked Then Return
+                picked = True
+                Dim slot As Control = frm.Controls.Find("txtColor_3", True)(0)
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(slot, {EventArgs.Empty})
+                Dim save = frm.GetType().GetMethod("SaveColorPalette", BindingFlags.NonPublic Or BindingFlags.Instance)
+                save.Invoke(frm, {f})
+                slot.Text = "CHANGED"
+                frm.GetType().GetMethod("LoadColorPalette", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {f})
+                CType(frm.Controls.Find("btnOk", True)(0), Button).PerformClick()
+            End Sub
+        AddHandler Application.Idle, onIdle
+        c.LoadColorPicker(Color.White, "255 65280 16711680", "RED GREEN BLUE")
+        RemoveHandler Application.Idle, onIdle
+        Assert.True(c.OkToChangeColor())
+        Assert.Equal(ColorTranslator.FromOle(16711680).ToArgb(), c.ColorToChangeTo.ToArgb())
+        Assert.Equal("BLUE", c.ColorPal_Label(3))
+        Assert.Equal("16711680", New cComm().INI_Read("Palette Colors", "Color_3", f, ""))
+        File.Delete(f)
+    End Sub
+
+    <Fact>
+    Public Sub CatalogLookupFillsOptionTables()
+        Dim x As String = cCatalogReader.TmpFile(), y As String = cCatalogReader.TmpFile()
+        cCatalogReader.WriteOptionToTempFile("BK" & Chr(160) & "E2", y)
+        cCatalogReader.GetCatalogReader("HAN", "HAN-3636", x, y)
+        Dim onCount As Integer = cCatalogReader.OptionCount(x), gCount As Integer = cCatalogReader.GTableCount(x)
+        Assert.Equal(3, onCount)
+        Assert.Equal(2, gCount)
+        cCatalogReader.ReadCatalogTempFile(0, x, y, onCount, gCount)
+        Assert.Equal("HAN-3636", cCatalogReader.PN)
+        Assert.Equal({0, 2, 1}, cCatalogReader.ON_G_Counter)
+        Assert.Equal("BK", cCatalogReader.ONs(1, 1))
+        Assert.Equal("E2", cCatalogReader.ONs(1, 2))
+        Assert.Equal("?", cCatalogReader.ONs(2, 1))
+        Assert.False(File.Exists(x))
+
+        x = cCatalogReader.TmpFile() : y = cCatalogReader.TmpFile()
+        cCatalogReader.GetCatalogReader("HAN", "NOPE", x, y, True)
+        Assert.Equal(0, cCatalogReader.OptionCount(x))
+        Assert.Equal(0, cCatalogReader.GTableCount(x))
+        File.Delete(x) : File.Delete(y)
+    End Sub
+
+    <Fact>
+    Public Sub ScreenCaptureReturnsTheControlsPicture()
+        Using frm As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(10, 10), .Size = New Size(200, 150)}
+            Dim pnl As New Panel With {.BackColor = Color.Red, .Dock = DockStyle.Fill}
+            frm.Controls.Add(pnl)
+            frm.Show()
+            For i As Integer = 1 To 20 : Application.DoEvents() : Threading.Thread.Sleep(20) : Next
+            Using bmp As Bitmap = New cCaptureScreen().GetFormImage(pnl)
+                Assert.Equal(pnl.ClientSize, bmp.Size)
+                Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(bmp.Width \ 2, bmp.Height \ 2).ToArgb())
+            End Using
+        End Using
+    End Sub
+End Class
