@@ -241,7 +241,7 @@ Public Class PBProject
         'Create SubFolders
         Try
             MkDir(ProjectPath)
-            MkDir(ProjectPath & "\3DSYM ")
+            MkDir(ProjectPath & "\3DSYM")
             MkDir(ProjectPath & "\DRAWINGS")
             MkDir(ProjectPath & "\SIFFILES")
         Catch When Err.Number = 75
@@ -497,10 +497,10 @@ Public Class PBProject
 
         'Only looks at the last project folder by design
         If CheckTheProjectFolders(sNewPath) Then
-            nPos = InStrRev(sNewPath, "\")
+            nPos = Math.Max(InStrRev(sNewPath, "\"), InStrRev(sNewPath, "/"))
             newProject = Mid(sNewPath, nPos + 1)
             ' InStrRev is 1-based and Substring 0-based, so length nPos - 1 stops just before the
-            ' last backslash. For "C:\Jobs\A.PRJ", nPos is 8, newProject is "A.PRJ" and newPath is
+            ' last folder separator. For "C:\Jobs\A.PRJ", nPos is 8, newProject is "A.PRJ" and newPath is
             ' "C:\Jobs".
             newPath = sNewPath.Substring(0, nPos - 1)
 
@@ -584,7 +584,7 @@ Public Class PBProject
             'Load original image off file - note that this will lock the file until it is disposed
             Dim img As Image
             If System.IO.File.Exists(TypeName) Then
-                img = Image.FromFile(TypeName)
+                img = Image.FromFile(TypeName.Replace("\", Path.DirectorySeparatorChar))
             Else
                 img = Nothing
             End If

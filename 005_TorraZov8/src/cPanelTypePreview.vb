@@ -198,7 +198,8 @@ Public Class cPanelTypePreview
 
             Dim frmPrintPreview As New frmPrintPreview
             ' In project mode the edit menu and the ACAD item are disabled. isProjectSpc is passed
-            ' ByRef but is only read here.
+            ' ByRef but is only read; the form's Load reads it from RunInsideProjectSpec.
+            RunInsideProjectSpec = isProjectSpc
             frmPrintPreview.mnuEdit.Enabled = If(isProjectSpc, False, True)
             frmPrintPreview.ACAD.Enabled = If(isProjectSpc, False, True)
             frmPrintPreview.Height = frmHeight
@@ -399,12 +400,12 @@ Public Class cPanelTypePreview
         strTheProjectPath = prjPath
         iconicon = ic
         Dim bvalue As Boolean = DoPrint()
-        ' A return of 0 covers both the case where nothing was printed and the case where index 0
-        ' was selected.
+        ' OK returns the number of checked types (at least 1); a cancel returns -1, which the
+        ' builders' "< 0" / ">= 0" tests take as nothing to print.
         If bvalue Then
             Return SelectedListIndexToPrint
         End If
-        Return 0
+        Return -1
     End Function
     Public ReadOnly Property SelectedListIndexToPrint() As Integer
         Get

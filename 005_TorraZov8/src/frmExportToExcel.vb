@@ -107,8 +107,9 @@ Public Class frmExportToExcel
         Me.Cursor = Cursors.WaitCursor
         Dim i As Integer
         'make shure a panel type was selected
+        selectedItem = 0
         For i = 0 To lstPanelTypes.Items.Count - 1
-            If lstPanelTypes.GetSelected(i) = True Then selectedItem += 1
+            If lstPanelTypes.GetItemChecked(i) = True Then selectedItem += 1
         Next
         If selectedItem = 0 Then 'there are no slected panel types
             MsgBox("No panel type was selected.", 64, "Export to Excel")
@@ -215,6 +216,37 @@ Public Class frmExportToExcel
         If cmbSize.Text.IndexOf("%") < 0 Then cmbSize.Text = cmbSize.Text & "%"
         cmbSize.Text = Trim(cmbSize.Text)
         cmm.UpdateCombobox(cmbSize)
+    End Sub
+
+    ''' <summary>
+    ''' One item per type, in the order of PanelTypeDocument: the export finds each picture by its
+    ''' position in the list.
+    ''' </summary>
+    Private Sub frmExportExcel_Load(sender As Object, e As System.EventArgs)
+        For i As Integer = 0 To TypeIndex - 1
+            lstPanelTypes.Items.Add(PanelTypeName(i))
+        Next
+    End Sub
+    ''' <summary>
+    ''' Starts Excel on first use and adds a new workbook, which Save puts in the project folder.
+    ''' </summary>
+    Private Sub CreateNewExcelWorkbook()
+        Try
+            If xlAPP Is Nothing Then xlAPP = CreateObject("Excel.Application")
+            xlAPP.Workbooks.Add()
+            FilePath = strTheProjectPath & "\"
+            txtBook.Text = xlAPP.ActiveWorkbook.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Excel - Error")
+        End Try
+    End Sub
+    Private Sub OpenExcelWorkbook()
+        Try
+            If xlAPP Is Nothing Then xlAPP = CreateObject("Excel.Application")
+            xlAPP.Workbooks.Open(FilePath & BookName)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Excel - Error")
+        End Try
     End Sub
 
     Private Sub bntOk_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles bntOk.MouseMove

@@ -84,8 +84,9 @@ Partial Public Class frmExportToWord
         Me.Cursor = Cursors.WaitCursor
         If DocName <> "" Then
             PreDocName = DocName
+            selectedItem = 0
             For i As Integer = 0 To lstPanelTypes.Items.Count - 1
-                If lstPanelTypes.GetSelected(i) Then
+                If lstPanelTypes.GetItemChecked(i) Then
                     selectedItem += 1
                 End If
             Next i
@@ -218,6 +219,39 @@ Partial Public Class frmExportToWord
     End Sub
     Private Sub bntSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntSave.Click
         SaveDoc()
+    End Sub
+
+    ''' <summary>
+    ''' One item per type, in the order of PanelTypeDocument: the export finds each picture by its
+    ''' position in the list.
+    ''' </summary>
+    Private Sub frmExportToWord_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        For i As Integer = 0 To TypeIndex - 1
+            lstPanelTypes.Items.Add(PanelTypeName(i))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Starts Word on first use and adds a new document, which SaveDoc puts in the project folder.
+    ''' </summary>
+    Private Sub CreateNewWordDocument()
+        Try
+            If wdApp Is Nothing Then wdApp = CreateObject("Word.Application")
+            wdApp.Documents.Add()
+            FilePath = strTheProjectPath & "\"
+            txtDoc.Text = wdApp.ActiveDocument.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "Export to Word - Error")
+        End Try
+    End Sub
+
+    Private Sub OpenExistingWordDoc()
+        Try
+            If wdApp Is Nothing Then wdApp = CreateObject("Word.Application")
+            wdApp.Documents.Open(FilePath & DocName)
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "Export to Word - Error")
+        End Try
     End Sub
 
     Private Sub bntOk_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles bntOk.MouseMove

@@ -776,7 +776,7 @@ Public Class frmPrintPreview
 
         Try
             For i As Integer = 0 To TypeIndex - 1
-                FileName = foldername & "\" & PanelTypeName(i) & ".bmp"
+                FileName = Path.Combine(foldername, PanelTypeName(i) & ".bmp")
                 If System.IO.File.Exists(FileName) Then
                     System.IO.File.Delete(FileName)
                 End If

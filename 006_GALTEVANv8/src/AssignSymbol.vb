@@ -253,12 +253,13 @@ Public Class AssignSymbol
         Dim ed As Editor = acDoc.Editor
         Dim acCurDb As Database = acDoc.Database
         ' values uses the layout filled by getAllAttributeValues and getAttributeValues. It needs
-        ' at least 18 entries, and index 0 is not read here. Each value is written only when
+        ' at least 18 entries; slot 0 holds the catalog code (Mfg) and slot 4 the enterprise code,
+        ' used when psEnterpriseCode is Nothing. Each value is written only when
         ' CommonValid.str accepts it; otherwise the text copied from the definition stays.
         Dim PartNum As String = values(1)
         Dim Symbol2d As String = values(2)
         Dim Symbol3d As String = values(3)
-        Dim CatalogCode As String = values(4)
+        Dim CatalogCode As String = values(0)
         Dim Options As String = values(5)
         Dim IText As String = values(6)
         Dim IText2 As String = values(7)
@@ -304,8 +305,8 @@ Public Class AssignSymbol
 
                     ElseIf attDefsEnterpriseCode.Contains(acAttRef.Tag) Then
 
-                        If CommonValid.str(psEnterpriseCode) Then
-                            acAttRef.TextString = psEnterpriseCode
+                        If CommonValid.str(If(psEnterpriseCode, values(4))) Then
+                            acAttRef.TextString = If(psEnterpriseCode, values(4))
                         End If
 
                     ElseIf attDefsCatalogCode.Contains(acAttRef.Tag) Then
@@ -1074,7 +1075,6 @@ FoundPrefix:
     ''' This replaces each placeholder with the 2D symbol block named prefix + panel type. The "-3"
     ''' name is only recorded in slot 3.
     ''' </summary>
-    <CommandMethod("Place2DSymbol")>
     Public Sub Place2DSymbol(ByVal strPanelType As String)
 
         Dim acDoc As Document = acApp.DocumentManager.MdiActiveDocument

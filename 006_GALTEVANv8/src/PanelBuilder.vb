@@ -18,8 +18,8 @@ Public Class PanelBuilder
 
     ''' <summary>
     ''' Returns False, before any window is shown, when the large-font check or the
-    ''' screen-resolution check is true. In every other case it returns True, even after an
-    ''' exception has been caught and shown.
+    ''' screen-resolution check is true, or after an exception has been caught and shown.
+    ''' Otherwise it returns True.
     ''' </summary>
     Friend Shared Function StartApp(ByVal PMCode As Integer, ByVal iniName As String, ByVal Title As String) As Boolean
 
@@ -65,8 +65,9 @@ Public Class PanelBuilder
             Call New frmProjectBuilt().Show()
 
         Catch ex As Exception
-            ' The full exception text is shown, and the function still returns True.
+            ' The full exception text is shown, and no window was opened.
             MsgBox(ex.ToString)
+            Return False
         End Try
         Return True
 

@@ -58,8 +58,8 @@ Public Class MyCommands
 	''' </summary>
 	<CommandMethod("PanelBuilder", "GALVIREX", CommandFlags.Modal)>
     Public Sub ZalvovexCompose()
-        ' Re-entry guard shared by both commands. The flag is set before StartApp, so once either
-        ' command has started, both exit here until something resets it.
+        ' Re-entry guard shared by both commands. The flag is set before StartApp and cleared when
+        ' the project window closes or StartApp fails, so while the window is open both exit here.
         If cDeclare.InstanceIsRuning = True Then Exit Sub
         cDeclare.InstanceIsRuning = True
         pmCode = 406
@@ -74,6 +74,7 @@ Public Class MyCommands
         ' All shared fields are assigned before this call, and the command name is passed along
         ' with the code and title.
         start = PanelBuilder.StartApp(pmCode, "GALVIREX", cDeclare.sTITLE)
+        If Not start Then cDeclare.InstanceIsRuning = False
     End Sub
 
     <CommandMethod("PanelBuilder", "LORRARIO", CommandFlags.Modal)>
@@ -88,6 +89,7 @@ Public Class MyCommands
                               "60"" Wide Plan,36"" Wide Door (Left Swing),42"" Wide Door (Left Swing),36"" Wide Door (Right Swing),42"" Wide Door (Right Swing)"
         cDeclare.sTITLE = "ProjectPanel for Premise"
         start = PanelBuilder.StartApp(pmCode, "LORRARIO", cDeclare.sTITLE)
+        If Not start Then cDeclare.InstanceIsRuning = False
     End Sub
 
 End Class

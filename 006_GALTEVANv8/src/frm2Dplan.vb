@@ -89,7 +89,7 @@ Public Class frm2Dplan
         Me.Visible = False
         ' The X button is disabled in Load, so Return is the way back.
         Me.Close()
-        Call New frmProjectBuilt().Show()
+        Application.OpenForms.OfType(Of frmProjectBuilt)().First().Show()
 
     End Sub
 End Class

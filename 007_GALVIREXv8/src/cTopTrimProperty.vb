@@ -1,10 +1,9 @@
 ''' <summary>
 ''' Copies the options, part number and name from cPanel(0) at construction. Create a new
-''' instance after TopCap changes. It inherits SelreBex.v8.cPanelType, not the cPanelType in this
-''' namespace.
+''' instance after TopCap changes.
 ''' </summary>
 Public Class cTopTrimProperty
-    Inherits SelreBex.v8.cPanelType
+    Inherits cPanelType
 
     Dim _options As String
     Dim _Partnumber As String

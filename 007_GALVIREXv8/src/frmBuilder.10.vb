@@ -364,7 +364,7 @@ Partial Public Class frmBuilder
                             If bool_TAG5_IsColor Then
                                 PrintLine(1, "T5=" & FindTileColorLabel(cTile(intPanel).ButtonColor, intPanel))
                             Else
-                                If cTile(intPanel).PanelLocation = PanelLocations.plInside Then
+                                If cTile(intPanel).PanelLocation = PanelLocations.Inside Then
                                     PrintLine(1, "T5=" & strSaveType & "I" & cTile(intPanel).Level)
                                 Else
                                     PrintLine(1, "T5=" & strSaveType & "O" & cTile(intPanel).Level)

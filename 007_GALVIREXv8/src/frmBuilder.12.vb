@@ -293,7 +293,7 @@ Partial Public Class frmBuilder
         For t = 0 To 19
             If mDeclare.cTile(t).Placed Then
                 If mDeclare.cTile(t).Preconfigured Then
-                    If mDeclare.cTile(t).PanelLocation = PBDragButton.PanelLocations.PL_Outside Then
+                    If mDeclare.cTile(t).PanelLocation = PBDragButton.PanelLocations.Outside Then
                         ' Comparing a Color with Nothing tests against the default Color.Empty.
                         If mDeclare.cTile(t).Set1Color <> Nothing Then
                             ' The first label sits 60 above the tile. For example, a tile with Top
@@ -409,7 +409,7 @@ Partial Public Class frmBuilder
                 Else
                     ' Tiles that are not preconfigured get exactly one label, whatever their set
                     ' colours.
-                    If mDeclare.cTile(t).PanelLocation = PBDragButton.PanelLocations.PL_Outside Then
+                    If mDeclare.cTile(t).PanelLocation = PBDragButton.PanelLocations.Outside Then
                         outsideTops(outsideCount) = mDeclare.cTile(t).Top - 60
                         If outsideList = "" Then
                             outsideList = CStr(outsideTops(outsideCount))

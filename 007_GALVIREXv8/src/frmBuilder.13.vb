@@ -10,12 +10,12 @@ Partial Public Class frmBuilder
 
 #Region "Printing"
     ''' <summary>
-    ''' Builds the colour legend text for the placed tiles among slots 0 to 19, as "beltline
-    ''' labels|single beltline labels". For example, beltline tiles A and B and one single beltline
-    ''' tile C give "A,B|C". With no tiles in either location the result is "|".
+    ''' Builds the colour legend text for the placed tiles among slots 0 to 19, as "inside
+    ''' labels|outside labels", in the order of ColorTextLabelTop. For example, inside tiles A and B
+    ''' and one outside tile C give "A,B|C". With no tiles placed the result is "|".
     ''' </summary>
     Private Function ColorTextLabel() As String
-        ' j counts single beltline labels and H counts beltline labels. They advance
+        ' j counts outside labels and H counts inside labels. They advance
         ' independently, so each location's list is numbered from its own zero.
         Dim strColorTxtLabelBelt(16) As String
         Dim strNoFrBelt As String = ""
@@ -27,7 +27,7 @@ Partial Public Class frmBuilder
                 ' Preconfigured tiles add one label for each of their four set colours that is not
                 ' Nothing. Other tiles add exactly one label, taken from ButtonColor.
                 If cTile(i).Preconfigured Then
-                    If cTile(i).PanelLocation = PanelLocations.SingleBeltline Then
+                    If cTile(i).PanelLocation = PanelLocations.Outside Then
                         If cTile(i).Set1Color <> Nothing Then
                             strColorTxtLabelSingleBelt(j) = FindTileColorLabel(cTile(i).Set1Color, i)
                             If strNoFrSingleBelt = "" Then
@@ -66,7 +66,7 @@ Partial Public Class frmBuilder
                         End If
 
                     End If
-                    If cTile(i).PanelLocation = PanelLocations.Beltline Then
+                    If cTile(i).PanelLocation = PanelLocations.Inside Then
                         If cTile(i).Set1Color <> Nothing Then
                             strColorTxtLabelBelt(H) = FindTileColorLabel(cTile(i).Set1Color, i)
                             If strNoFrBelt = "" Then
@@ -106,7 +106,7 @@ Partial Public Class frmBuilder
 
                     End If
                 Else
-                    If cTile(i).PanelLocation = PanelLocations.SingleBeltline Then
+                    If cTile(i).PanelLocation = PanelLocations.Outside Then
                         strColorTxtLabelSingleBelt(j) = FindTileColorLabel(cTile(i).ButtonColor, i)
                         If strNoFrSingleBelt = "" Then
                             strNoFrSingleBelt = strColorTxtLabelSingleBelt(j)
@@ -115,7 +115,7 @@ Partial Public Class frmBuilder
                         End If
                         j += 1
                     End If
-                    If cTile(i).PanelLocation = PanelLocations.Beltline Then
+                    If cTile(i).PanelLocation = PanelLocations.Inside Then
                         strColorTxtLabelBelt(H) = FindTileColorLabel(cTile(i).ButtonColor, i)
                         If strNoFrBelt = "" Then
                             strNoFrBelt = strColorTxtLabelBelt(H)

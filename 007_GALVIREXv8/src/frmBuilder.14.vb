@@ -323,7 +323,7 @@ Partial Public Class frmBuilder
             lblProperties.Text = "Tile Properties"
         End If
 
-        C1DockingTab.SelectedTab = c1dtpProperties
+        C1DockingTab1.SelectedTab = C1DockingTabPage2
     End Sub
     Private Sub PropertyWindowUpdtated(Optional ByVal isToptrim As Boolean = False, Optional ByVal isFascia As Boolean = False)
 
@@ -381,7 +381,7 @@ Partial Public Class frmBuilder
             mnuCatalogView_Panel.Enabled = False
         End If
     End Sub
-    Private Sub mnuOptions_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuOptions_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOptions.DropDownOpening
         UpdatePanelOptionMenu()
 
     End Sub

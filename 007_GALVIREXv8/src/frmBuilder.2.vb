@@ -27,9 +27,9 @@ Partial Public Class frmBuilder
     Public InsideStackOn(3) As Label
     Public OutsideStackOn(3) As Label
     Private PanelOptions(6) As PictureBox
-    Private lblFramePN(2) As Label
-    Private lblFrameOPT(2) As PictureBox
-    Private pnlPartnumber(2) As Panel
+    Private lblFramePN(3) As Label
+    Private lblFrameOPT(3) As PictureBox
+    Private pnlPartnumber(3) As Panel
 #End Region
 
 #Region "Basic Variables"

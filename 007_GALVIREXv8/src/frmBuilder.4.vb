@@ -326,7 +326,8 @@ Partial Public Class frmBuilder
         End If
     End Sub
 
-    Private Sub Ex_AddFrame_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ex_AddFrame_2.MouseLeave, Ex_AddFrame_1.MouseLeave, Ex_AddFrame_0.MouseLeave, Ex_AddFrame_8.MouseLeave, Ex_AddFrame_3.MouseLeave, Ex_AddFrame_6.MouseLeave, Ex_AddFrame_7.MouseLeave, Ex_AddFrame_5.MouseLeave, Ex_AddFrame_4.MouseLeave
+    Private Sub Ex_AddFrame_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Ex_AddFrame_2.MouseLeave, Ex_AddFrame_1.MouseLeave, Ex_AddFrame_0.MouseLeave, Ex_AddFrame_8.MouseLeave, Ex_AddFrame_3.MouseLeave, Ex_AddFrame_6.MouseLeave, Ex_AddFrame_7.MouseLeave, Ex_AddFrame_5.MouseLeave, Ex_AddFrame_4.MouseLeave,
+        Ex_BaseFrame_0.MouseLeave, Ex_BaseFrame_1.MouseLeave, Ex_BaseFrame_2.MouseLeave, Ex_BaseFrame_3.MouseLeave, Ex_BaseFrame_4.MouseLeave, Ex_BaseFrame_5.MouseLeave, Ex_OpenBaseFrame_0.MouseLeave, Ex_OpenBaseFrame_1.MouseLeave, Ex_OpenBaseFrame_2.MouseLeave, Ex_OpenBaseFrame_3.MouseLeave, Ex_OpenBaseFrame_4.MouseLeave, Ex_OpenBaseFrame_5.MouseLeave, Ex_GlassFrame_RC0.MouseLeave, Ex_GlassFrame_RC1.MouseLeave, Ex_GlassFrame_RC2.MouseLeave, Ex_GlassFrame_RC3.MouseLeave, Ex_GlassFrame_RC4.MouseLeave, Ex_GlassFrame_NRC0.MouseLeave, Ex_GlassFrame_NRC1.MouseLeave, Ex_GlassFrame_NRC2.MouseLeave, Ex_GlassFrame_NRC3.MouseLeave, Ex_GlassFrame_NRC4.MouseLeave, Ex_SlidingDoor0.MouseLeave, Ex_SlidingDoor1.MouseLeave, Ex_SlidingDoor2.MouseLeave, PanelOptions1.MouseLeave, PanelOptions2.MouseLeave, PanelOptions5.MouseLeave, PanelOptions6.MouseLeave
 
         Status_Text_Icon("", Nothing)
 

@@ -65,7 +65,8 @@ Partial Public Class frmBuilder
     Wood_Tech1.MouseLeave, Wood_Tech2.MouseLeave, Wood_Tech3.MouseLeave, Wood_Tech4.MouseLeave, Wood_Tech5.MouseLeave, Wood_Tech6.MouseLeave,
     Ex_Markboard_0.MouseLeave, Ex_Markboard_1.MouseLeave, Ex_Markboard_2.MouseLeave, Ex_Markboard_3.MouseLeave,
     Ex_Fab_Green0.MouseLeave, Ex_Fab_Green1.MouseLeave, Ex_Fab_Green2.MouseLeave, Ex_Fab_Green3.MouseLeave, Ex_Fab_Green4.MouseLeave, Ex_Fab_Green5.MouseLeave, Ex_Fab_Green6.MouseLeave, Ex_Fab_Green7.MouseLeave, Ex_Fab_Green8.MouseLeave,
-    Ex_Fab_Green_Tech1.MouseLeave, Ex_Fab_Green_Tech2.MouseLeave, Ex_Fab_Green_Tech3.MouseLeave, Ex_Fab_Green_Tech4.MouseLeave, Ex_Fab_Green_Tech5.MouseLeave, Ex_Fab_Green_Tech6.MouseLeave
+    Ex_Fab_Green_Tech1.MouseLeave, Ex_Fab_Green_Tech2.MouseLeave, Ex_Fab_Green_Tech3.MouseLeave, Ex_Fab_Green_Tech4.MouseLeave, Ex_Fab_Green_Tech5.MouseLeave, Ex_Fab_Green_Tech6.MouseLeave,
+    Ex_Laminate8.MouseLeave, Tab_Page13.MouseLeave, Ex_Wood_0.MouseLeave, Ex_Wood_1.MouseLeave, Ex_Wood_2.MouseLeave, Ex_Wood_3.MouseLeave, Ex_Wood_4.MouseLeave, Ex_Wood_5.MouseLeave, Ex_Wood_6.MouseLeave, Ex_Wood_7.MouseLeave, Ex_Wood_8.MouseLeave
 
         Me.Cursor() = Cursors.Default
     End Sub
@@ -83,7 +84,8 @@ Partial Public Class frmBuilder
     Wood_Tech1.MouseMove, Wood_Tech2.MouseMove, Wood_Tech3.MouseMove, Wood_Tech4.MouseMove, Wood_Tech5.MouseMove, Wood_Tech6.MouseMove,
     Ex_Markboard_0.MouseMove, Ex_Markboard_1.MouseMove, Ex_Markboard_2.MouseMove, Ex_Markboard_3.MouseMove,
     Ex_Fab_Green0.MouseMove, Ex_Fab_Green1.MouseMove, Ex_Fab_Green2.MouseMove, Ex_Fab_Green3.MouseMove, Ex_Fab_Green4.MouseMove, Ex_Fab_Green5.MouseMove, Ex_Fab_Green6.MouseMove, Ex_Fab_Green7.MouseMove, Ex_Fab_Green8.MouseMove,
-    Ex_Fab_Green_Tech1.MouseMove, Ex_Fab_Green_Tech2.MouseMove, Ex_Fab_Green_Tech3.MouseMove, Ex_Fab_Green_Tech4.MouseMove, Ex_Fab_Green_Tech5.MouseMove, Ex_Fab_Green_Tech6.MouseMove
+    Ex_Fab_Green_Tech1.MouseMove, Ex_Fab_Green_Tech2.MouseMove, Ex_Fab_Green_Tech3.MouseMove, Ex_Fab_Green_Tech4.MouseMove, Ex_Fab_Green_Tech5.MouseMove, Ex_Fab_Green_Tech6.MouseMove,
+    Ex_Wood_0.MouseMove, Ex_Wood_1.MouseMove, Ex_Wood_2.MouseMove, Ex_Wood_3.MouseMove, Ex_Wood_4.MouseMove, Ex_Wood_5.MouseMove, Ex_Wood_6.MouseMove, Ex_Wood_7.MouseMove, Ex_Wood_8.MouseMove
 
 
         ' During a drag, moves over palette tiles are passed on for the current tile. Otherwise
@@ -113,7 +115,8 @@ Partial Public Class frmBuilder
     Wood_Tech1.MouseUp, Wood_Tech2.MouseUp, Wood_Tech3.MouseUp, Wood_Tech4.MouseUp, Wood_Tech5.MouseUp, Wood_Tech6.MouseUp,
     Ex_Markboard_0.MouseUp, Ex_Markboard_1.MouseUp, Ex_Markboard_2.MouseUp, Ex_Markboard_3.MouseUp,
     Ex_Fab_Green0.MouseUp, Ex_Fab_Green1.MouseUp, Ex_Fab_Green2.MouseUp, Ex_Fab_Green3.MouseUp, Ex_Fab_Green4.MouseUp, Ex_Fab_Green5.MouseUp, Ex_Fab_Green6.MouseUp, Ex_Fab_Green7.MouseUp, Ex_Fab_Green8.MouseUp,
-    Ex_Fab_Green_Tech1.MouseUp, Ex_Fab_Green_Tech2.MouseUp, Ex_Fab_Green_Tech3.MouseUp, Ex_Fab_Green_Tech4.MouseUp, Ex_Fab_Green_Tech5.MouseUp, Ex_Fab_Green_Tech6.MouseUp
+    Ex_Fab_Green_Tech1.MouseUp, Ex_Fab_Green_Tech2.MouseUp, Ex_Fab_Green_Tech3.MouseUp, Ex_Fab_Green_Tech4.MouseUp, Ex_Fab_Green_Tech5.MouseUp, Ex_Fab_Green_Tech6.MouseUp,
+    Ex_Wood_0.MouseUp, Ex_Wood_1.MouseUp, Ex_Wood_2.MouseUp, Ex_Wood_3.MouseUp, Ex_Wood_4.MouseUp, Ex_Wood_5.MouseUp, Ex_Wood_6.MouseUp, Ex_Wood_7.MouseUp, Ex_Wood_8.MouseUp
 
         ' A release completes a drop only while Dragging is still set.
         If Dragging Then
@@ -133,8 +136,8 @@ Partial Public Class frmBuilder
             Status_Text_Icon("Right click for options.", Nothing)
         Else
             ' The user moved the mouse over top of a panel while holding the left mouse button down. 
-            CType(Insidepanel.Item(selectedPanelIndex), Control).Focus()
-            CType(Insidepanel.Item(selectedPanelIndex), Control).Cursor() = Cursors.Default
+            CType(Insidepanel(selectedPanelIndex), Control).Focus()
+            CType(Insidepanel(selectedPanelIndex), Control).Cursor() = Cursors.Default
 
             Dim frameLeft, frameRight, frameTop, frameBottom As Int32
             Dim padLeft, padRight, padTop, padBottom As Int32
@@ -142,16 +145,16 @@ Partial Public Class frmBuilder
             ' Converts the panel-local mouse point to frame coordinates, with the top raised 5
             ' pixels. For example, e.X=20, panel Left=100, panelLeft=12 gives 132. e.Y=30, panel
             ' Top=200, panelTop=40 gives 265.
-            padLeft = e.X + CType(Insidepanel.Item(selectedPanelIndex), Control).Left + panelLeft
+            padLeft = e.X + CType(Insidepanel(selectedPanelIndex), Control).Left + panelLeft
             padRight = padLeft + CType(cTile(Captured_Index), Control).Width
-            padTop = e.Y + CType(Insidepanel.Item(selectedPanelIndex), Control).Top + mDeclare.panelTop - 5
+            padTop = e.Y + CType(Insidepanel(selectedPanelIndex), Control).Top + mDeclare.panelTop - 5
             padBottom = padTop + CType(cTile(Captured_Index), Control).Height
             ' The frame spans the whole stack: its top comes from the panel at index StackOnCount
             ' and its bottom from panel 0. StackOnCount must be a valid index into Insidepanel.
-            frameTop = CType(Insidepanel.Item(cPanel(0).StackOnCount), Control).Top + mDeclare.panelTop
-            frameBottom = CType(Insidepanel.Item(0), Control).Bottom + mDeclare.panelTop
-            frameLeft = CType(Insidepanel.Item(selectedPanelIndex), Control).Left + panelLeft
-            frameRight = frameLeft + CType(Insidepanel.Item(selectedPanelIndex), Control).Width
+            frameTop = CType(Insidepanel(cPanel(0).StackOnCount), Control).Top + mDeclare.panelTop
+            frameBottom = CType(Insidepanel(0), Control).Bottom + mDeclare.panelTop
+            frameLeft = CType(Insidepanel(selectedPanelIndex), Control).Left + panelLeft
+            frameRight = frameLeft + CType(Insidepanel(selectedPanelIndex), Control).Width
 
             If CtrL_Down = True Then
                 'Level is used to insert the tile into the correct position based upon its level (2nd character)
@@ -161,9 +164,9 @@ Partial Public Class frmBuilder
                     StatusBar.Items(2).Text = CStr(Insert_Level)
                     StatusBar.Items(1).Text = "Inside"
                     If BadInsertionPoint(padLeft, padTop, padBottom) Then
-                        CType(Insidepanel.Item(selectedPanelIndex), Control).Cursor() = InsertStatus(False)
+                        CType(Insidepanel(selectedPanelIndex), Control).Cursor() = InsertStatus(False)
                     Else
-                        CType(Insidepanel.Item(selectedPanelIndex), Control).Cursor() = InsertStatus(True)
+                        CType(Insidepanel(selectedPanelIndex), Control).Cursor() = InsertStatus(True)
                     End If
                 Else
                     ' Leaving the frame while Ctrl is held also clears Ctrl_Insert. A click there
@@ -197,23 +200,23 @@ Partial Public Class frmBuilder
         Else
             ' The user moved the mouse over top of a panel while holding the left mouse button down. 
 
-            CType(Outsidepanel.Item(selectedPanelIndex), Control).Cursor() = Cursors.Default
-            CType(Outsidepanel.Item(selectedPanelIndex), Control).Focus()
+            CType(Outsidepanel(selectedPanelIndex), Control).Cursor() = Cursors.Default
+            CType(Outsidepanel(selectedPanelIndex), Control).Focus()
 
             Dim frameLeft, frameRight, frameTop, frameBottom As Int32
             Dim padLeft, padRight, padTop, padBottom As Int32
 
             ' always know where the outline of the panel is
-            padLeft = e.X + CType(Outsidepanel.Item(selectedPanelIndex), Control).Left + panelLeft
+            padLeft = e.X + CType(Outsidepanel(selectedPanelIndex), Control).Left + panelLeft
             padRight = padLeft + CType(cTile(Captured_Index), Control).Width
-            padTop = e.Y + CType(Outsidepanel.Item(selectedPanelIndex), Control).Top + mDeclare.panelTop - 5
+            padTop = e.Y + CType(Outsidepanel(selectedPanelIndex), Control).Top + mDeclare.panelTop - 5
             padBottom = padTop + CType(cTile(Captured_Index), Control).Height
             ' Same stacking rule as the inside panels: top from panel StackOnCount, bottom from
             ' panel 0.
-            frameTop = CType(Outsidepanel.Item(cPanel(0).StackOnCount), Control).Top + mDeclare.panelTop
-            frameBottom = CType(Outsidepanel.Item(0), Control).Bottom + mDeclare.panelTop
-            frameLeft = CType(Outsidepanel.Item(selectedPanelIndex), Control).Left + panelLeft
-            frameRight = frameLeft + CType(Outsidepanel.Item(selectedPanelIndex), Control).Width
+            frameTop = CType(Outsidepanel(cPanel(0).StackOnCount), Control).Top + mDeclare.panelTop
+            frameBottom = CType(Outsidepanel(0), Control).Bottom + mDeclare.panelTop
+            frameLeft = CType(Outsidepanel(selectedPanelIndex), Control).Left + panelLeft
+            frameRight = frameLeft + CType(Outsidepanel(selectedPanelIndex), Control).Width
 
             If CtrL_Down = True Then
                 'Level is used to insert the tile into the correct position based upon its level (2nd character)
@@ -223,9 +226,9 @@ Partial Public Class frmBuilder
                     StatusBar.Items(2).Text = CStr(Insert_Level)
                     StatusBar.Items(1).Text = "Outside"
                     If BadInsertionPoint(padLeft, padTop, padBottom) Then
-                        CType(Outsidepanel.Item(selectedPanelIndex), Control).Cursor = InsertStatus(False)
+                        CType(Outsidepanel(selectedPanelIndex), Control).Cursor = InsertStatus(False)
                     Else
-                        CType(Outsidepanel.Item(selectedPanelIndex), Control).Cursor() = InsertStatus(True)
+                        CType(Outsidepanel(selectedPanelIndex), Control).Cursor() = InsertStatus(True)
                     End If
                 Else
                     Me.Cursor() = InsertStatus(False)

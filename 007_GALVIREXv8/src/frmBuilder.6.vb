@@ -47,7 +47,7 @@ Partial Public Class frmBuilder
 
     End Sub
 
-    Private Sub mnuPanelOptions_Click(sender As Object, e As EventArgs) Handles mnuPanelOptions.Click
+    Private Sub mnuPanelOptions_Click(sender As Object, e As EventArgs) Handles mnuPanelOptions.Click, PanelOptions1.Click, PanelOptions2.Click, PanelOptions5.Click, PanelOptions6.Click
         ShowPanelOption(False, False)
 
         ' Cancel is cleared so a cancelled dialog does not affect the next action.
@@ -243,7 +243,10 @@ Partial Public Class frmBuilder
         ' The extension comes from ImageFormat.ToString, so a path ending in T1 is saved as
         ' T1.Jpeg.
         strFileName = filePath & "." & imgFormat.ToString
-        bmpPanelType.Save(strFileName, imgFormat)
+        ' Saved through a FileStream, which takes the backslash path as the other files here do.
+        Using fs As New FileStream(strFileName, FileMode.Create)
+            bmpPanelType.Save(fs, imgFormat)
+        End Using
     End Sub
 
     ''' <summary>
@@ -327,7 +330,7 @@ Partial Public Class frmBuilder
                         ' This is reset only after a successful save, and a failed save leaves it
                         ' as it was.
                         cmm.ReplaceExistingFile = False
-                        C1DockingTab.SelectedTab = c1dtpPanelTypes
+                        C1DockingTab1.SelectedTab = C1DockingTabPage1
                         Status_Text_Icon("File saved.", Nothing)
                     Else
                         Status_Text_Icon("File not saved.", Nothing)

@@ -82,7 +82,7 @@ Partial Public Class frmBuilder
 
             ' Only the side that holds the wood set is scanned. Each wood level adds at most one
             ' to iFound.
-            If piType = PanelLocations.PL_Outside Then
+            If piType = PanelLocations.Outside Then
                 'Check only the outside tiles
                 For i = 0 To 3
                     For j = 0 To 9

@@ -9,7 +9,7 @@ Partial Public Class frmOptions_Panel
     ''' but no height is.
     ''' </summary>
     Private Function BeltlinePowerOK() As Boolean
-        Dim builder As New frmBuilder
+        Dim builder As frmBuilder = Owner
         Dim bHeightMissing As Boolean
         ' bHeightMissing starts False, so a panel with no height checked passes only when no
         ' beltline power is chosen.
@@ -96,7 +96,7 @@ Partial Public Class frmOptions_Panel
     ''' panel and its tiles unchanged.
     ''' </summary>
     Private Sub RacewayCoverOK()
-        Dim b As New frmBuilder
+        Dim b As frmBuilder = Owner
         Dim I_BT_Index As Short
         Dim O_BT_Index As Short
         Dim iMsg As MsgBoxResult
@@ -113,12 +113,12 @@ Partial Public Class frmOptions_Panel
         ' likewise); the other stays 0. So the I_Bottom and I_RemB flags, not the index values,
         ' decide what is touched later.
         If optNoCover_Inside.Checked = False Then
-            I_BT_Index = TileToFloor(PBDragButton.PanelLocations.InsideFront)
+            I_BT_Index = TileToFloor(PBDragButton.PanelLocations.Inside)
             If I_BT_Index > -1 Then
                 I_Bottom = True
             End If
         Else
-            I_BT = TileAtBottom(PBDragButton.PanelLocations.InsideFront)
+            I_BT = TileAtBottom(PBDragButton.PanelLocations.Inside)
             If I_BT > -1 Then
                 I_RemB = True
             Else
@@ -128,12 +128,12 @@ Partial Public Class frmOptions_Panel
         End If
 
         If optNoCover_Outside.Checked = False Then
-            O_BT_Index = TileToFloor(PBDragButton.PanelLocations.OutsideFront)
+            O_BT_Index = TileToFloor(PBDragButton.PanelLocations.Outside)
             If O_BT_Index > -1 Then
                 O_Bottom = True
             End If
         Else
-            O_BT = TileAtBottom(PBDragButton.PanelLocations.OutsideFront)
+            O_BT = TileAtBottom(PBDragButton.PanelLocations.Outside)
             If O_BT > -1 Then
                 O_RemB = True
             Else
@@ -216,11 +216,11 @@ Partial Public Class frmOptions_Panel
             ' face.
             If O_RemB = True And OTileSet = False Then
                 cTile(O_BT).Level = cTile(O_BT).Level - 1
-                b.SnapTileIntoPlace(O_BT, PBDragButton.PanelLocations.OutsideFront)
+                b.SnapTileIntoPlace(O_BT, PBDragButton.PanelLocations.Outside)
             End If
             If I_RemB = True And ITileSet = False Then
                 cTile(I_BT).Level = cTile(I_BT).Level - 1
-                b.SnapTileIntoPlace(I_BT, PBDragButton.PanelLocations.InsideFront)
+                b.SnapTileIntoPlace(I_BT, PBDragButton.PanelLocations.Inside)
             End If
 
         End If

@@ -406,7 +406,7 @@ Module mPanelInfo
                 Return DragButtonLib.v8.PBDragButton.PanelLocations.Inside
             Case "OUTSIDE", "1"
                 Return DragButtonLib.v8.PBDragButton.PanelLocations.Outside
-            Case Else : Return DragButtonLib.v8.PBDragButton.PanelLocations.NotSet
+            Case Else : Return DragButtonLib.v8.PBDragButton.PanelLocations.None_TL
 
         End Select
 

@@ -311,7 +311,7 @@ Module mTileInfo 'Includes ALL functions dealing with the properties of the tray
             .Left = 32000                  'Left position of tile. Dim left is constant value
             .Top = 32000                   'top position of tile.
             .Level = -1                   'The level it is on
-            .PanelLocation = PBDragButton.PanelLocations.Default   'in out left right??
+            .PanelLocation = PBDragButton.PanelLocations.None_TL   'in out left right??
             .PartNumber = ""             'holds the part numbers
             .Picture = Nothing         'picture of tile
             .PlacedLeft = 32000          'after drag, where does it go to.
@@ -319,7 +319,7 @@ Module mTileInfo 'Includes ALL functions dealing with the properties of the tray
             .PlacedLevel = -1
             .PlacedLocation = 0
             .Place_Type = HCPAD.TileTypes.None_PT     'Var PlacedType Tile()
-            .Placeable = PBDragButton.PlacementConstants.NotPlaced
+            .Placeable = PBDragButton.PlacementConstants.Place_Default
             .Placed = False          ' If True  = this tile is currently on the panel
             .Preconfigured = False   ' True or False depending if read from catalog
             .EditPreconfiguredColor = False

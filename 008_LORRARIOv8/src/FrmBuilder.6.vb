@@ -34,7 +34,7 @@ Partial Public Class frmBuilder
         If OppositeIndex <> 100 Then
             ' bool_OppositeAdjacent is set only when an opposite tile exists and stays False
             ' otherwise. Only Perforated, Translucent and Scrim read it.
-            If cTile(OppositeIndex).PanelLocation = PBDragButton.PanelLocations.SideBySideLeft Then
+            If cTile(OppositeIndex).PanelLocation = PBDragButton.PanelLocations.Outside Then
                 bool_OppositeAdjacent = True
             Else
                 bool_OppositeAdjacent = False
@@ -944,7 +944,7 @@ Partial Public Class frmBuilder
 
                     Else
                         ' Here the letter order follows bool_OppositeAdjacent, not the alphabet.
-                        ' When the opposite tile is SideBySideLeft its letter goes first. Example
+                        ' When the opposite tile is on the outside its letter goes first. Example
                         ' at a height other than 32 with letter "A": "NTAH-<height>xx-NNN" when
                         ' adjacent, "NTHA-<height>xx-NNN" when not.
                         If bool_OppositeAdjacent Then

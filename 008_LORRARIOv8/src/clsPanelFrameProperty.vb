@@ -15,11 +15,11 @@ Public Class cPanelFrameProperty
     End Sub
 
     ''' <summary>
-    ''' PL_None gives a colour the grid cannot edit. Any other location gives an editable one
+    ''' None_TL gives a colour the grid cannot edit. Any other location gives an editable one
     ''' whose Color reads PopUpLocation when it is called.
     ''' </summary>
     Public Shared Function Create(ByVal s As String, i As Integer, ByVal popupLoc As PanelLocations) As Object
-        If popupLoc = PanelLocations.PL_None Then
+        If popupLoc = PanelLocations.None_TL Then
             Return (New NonFrameFabricColor(s, i))
         Else
             Return (New FrameFabricColor(s, i, popupLoc))
@@ -76,7 +76,7 @@ System.ComponentModel.Browsable(True),
 End Class
 
 Public Class cTopTrimProperty
-    Inherits SelreBex.v8.cPanelType
+    Inherits cPanelType
     Private _options As String
 
     ''' <summary>
@@ -136,17 +136,17 @@ Public Class FrameFabricColor
    System.ComponentModel.DefaultValue("")>
     Public Property Color() As Color
         Get
-            If PopUpLocation = PanelLocations.PL_Inside Then
+            If PopUpLocation = PanelLocations.Inside Then
                 Color = cPanel(index).InsidePanel_Color
-            ElseIf PopUpLocation = PanelLocations.PL_Outside Then
+            ElseIf PopUpLocation = PanelLocations.Outside Then
                 Color = cPanel(index).OutsidePanel_Color
             End If
 
         End Get
         Set(ByVal Value As Color)
-            If PopUpLocation = PanelLocations.PL_Inside Then
+            If PopUpLocation = PanelLocations.Inside Then
                 cPanel(index).InsidePanel_Color = Value
-            ElseIf PopUpLocation = PanelLocations.PL_Outside Then
+            ElseIf PopUpLocation = PanelLocations.Outside Then
                 cPanel(index).OutsidePanel_Color = Value
             End If
         End Set
@@ -168,9 +168,9 @@ Public Class NonFrameFabricColor
     Public ReadOnly Property Color() As Color
         Get
             If cPanel(selectedPanelIndex).Type = cHWPanel.PanelTypes.PT_Monolithic Then
-                If PopUpLocation = PanelLocations.PL_Inside Then
+                If PopUpLocation = PanelLocations.Inside Then
                     Color = cPanel(selectedPanelIndex).InsidePanel_Color
-                ElseIf PopUpLocation = PanelLocations.PL_Outside Then
+                ElseIf PopUpLocation = PanelLocations.Outside Then
                     Color = cPanel(selectedPanelIndex).OutsidePanel_Color
                 End If
 

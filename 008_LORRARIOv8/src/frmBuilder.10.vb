@@ -375,9 +375,9 @@ Partial Public Class frmBuilder
         For i = 0 To 14
             With cTile(i)
                 If .Placed Then
-                    ' Any location other than rearOUTside goes to the left group here.
+                    ' Any location other than Inside goes to the left group here.
                     ' ColorTextLabel takes only front pads for its left group.
-                    If .PanelLocation = rearOUTside Then 'rear 
+                    If .PanelLocation = Inside Then 'rear 
                         yLocatation(y) = .Top - 60
                         If colorLabelTop = "" Then
                             colorLabelTop = yLocatation(y)
@@ -412,7 +412,7 @@ Partial Public Class frmBuilder
         For i = 0 To 14
             With cTile(i)
                 If .Placed Then
-                    If .PanelLocation = rearOUTside Then 'rear 
+                    If .PanelLocation = Inside Then 'rear 
                         YLabel(x) = FindColorLabel(.ButtonColor, -1)
                         If colorLabelTop = "" Then
                             colorLabelTop = YLabel(x)
@@ -421,7 +421,7 @@ Partial Public Class frmBuilder
                         End If
                         x = x + 1
                     End If
-                    If .PanelLocation = front Then 'front 
+                    If .PanelLocation = Outside Then 'front 
                         xLabel(y) = FindColorLabel(.ButtonColor, -1)
                         If colorLabel = "" Then
                             colorLabel = xLabel(y)

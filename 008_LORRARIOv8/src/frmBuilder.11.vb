@@ -121,11 +121,11 @@ Partial Public Class frmBuilder
                 If EditFrame Then
                     ' Side 1 is the outside face and side 2 the inside face. Either way the panel
                     ' colour itself is also changed.
-                    If PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.pnl_Side1 Then 'Side-1
+                    If PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.Outside Then 'Side-1
                         cPanel(0).PanelColor = cColor.ColorToChangeTo
                         cPanel(0).OutsidePanel_Color = cColor.ColorToChangeTo
                         Outsidepanel(selectedPanelIndex).BackColor = cColor.ColorToChangeTo
-                    ElseIf PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.pnl_Side2 Then 'Side-2
+                    ElseIf PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.Inside Then 'Side-2
                         cPanel(0).PanelColor = cColor.ColorToChangeTo
                         cPanel(0).InsidePanel_Color = cColor.ColorToChangeTo
                         Insidepanel(selectedPanelIndex).BackColor = cColor.ColorToChangeTo
@@ -159,7 +159,7 @@ Partial Public Class frmBuilder
         My.Settings.FabricColor = picStatusBarColor.BackColor
         My.Settings.Save()
     End Sub
-    Private Sub mnuSave_Click(sender As Object, e As EventArgs) Handles mnuSave.Click
+    Private Sub mnuSave_Click(sender As Object, e As EventArgs) Handles mnuSave.Click, btnSavePanelType.Click
         SaveFiles()
     End Sub
 
@@ -236,7 +236,7 @@ Partial Public Class frmBuilder
         Return Xf
     End Function
 
-    Private Sub mnuCOpen_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCOpen_Click(sender As Object, e As EventArgs) Handles btnOpenPanelType.Click
 
         If SelectedListIndex < 0 Then
             MsgBox("Please select one type to open.", vbApplicationModal)
@@ -245,11 +245,11 @@ Partial Public Class frmBuilder
         OpenPanelTypeSelected()
     End Sub
 
-    Private Sub mnuRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRefresh_Click(sender As Object, e As EventArgs) Handles mnuRefreshType.Click
         lstTypesList.Refresh()
     End Sub
 
-    Private Sub mnuSelectAll_Click(sender As Object, e As EventArgs)
+    Private Sub mnuSelectAll_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
         Dim j As Integer
 
         For j = 0 To lstTypesList.Items.Count - 1
@@ -257,7 +257,7 @@ Partial Public Class frmBuilder
         Next
     End Sub
 
-    Private Sub mnuDelete_Click(sender As Object, e As EventArgs)
+    Private Sub mnuDelete_Click(sender As Object, e As EventArgs) Handles mnuDeleteType.Click
         Dim j As Integer
         Dim Ty As String = Nothing
 
@@ -279,7 +279,7 @@ Partial Public Class frmBuilder
             End If
         End If
     End Sub
-    Private Sub mnuCPreview_Click(sender As Object, e As EventArgs)
+    Private Sub mnuCPreview_Click(sender As Object, e As EventArgs) Handles btnPreviewPanelType.Click
         SelectedListIndex = MultiselectedIndex()
 
         If SelectedListIndex > 0 Then

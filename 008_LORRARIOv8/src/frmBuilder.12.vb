@@ -13,16 +13,13 @@ Partial Public Class frmBuilder
 
 
             ' An NRC part number is kept only for the three NRC power types combined with one of
-            ' the listed raceway covers. Every other combination clears the number and forces the
+            ' the NRC raceway covers. Every other combination clears the number and forces the
             ' cover back to None.
             If (cPanel(0).Base_PowerType = cHWPanel.PowerTypes.PW_3CirCuitNRC) _
                     Or (cPanel(0).Base_PowerType = cHWPanel.PowerTypes.PW_4Circuit22NRC) _
                     Or (cPanel(0).Base_PowerType = cHWPanel.PowerTypes.PW_4Circuit31NRC) Then
                 Select Case cPanel(0).Base_RacewayCover
-                    Case cHWPanel.NoRaceWayCover.FiveInch, cHWPanel.NoRaceWayCover.EightInch, cHWPanel.NoRaceWayCover.TwelveInch _
-                         , cHWPanel.NoRaceWayCover.EighteenInch, cHWPanel.NoRaceWayCover.TwentyfourInch, cHWPanel.NoRaceWayCover.SixInchE _
-                         , cHWPanel.NoRaceWayCover.TwelverinchE, cHWPanel.NoRaceWayCover.EighteenInchE, cHWPanel.NoRaceWayCover.TwentyfourInchE _
-                         , cHWPanel.NoRaceWayCover.BaseFiller
+                    Case cHWPanel.NoRaceWayCover.NRC_OrdSep To cHWPanel.NoRaceWayCover.NRC_PowerInfoTwo
                         pnlNRCPartnumber.Visible = True
                         cPanel(0).NRCPartnumber = mPanelInfo.FindPartNumber_NRC("xx", cPanel(0).Base_RacewayCover)
                         lblNRCPartnumber.Text = cPanel(0).NRCPartnumber
@@ -544,7 +541,20 @@ Partial Public Class frmBuilder
         End If
     End Sub
 
-    Private Sub picMonolithicBase32_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSuperBase32.MouseLeave, picMonolithicBase80.MouseLeave, picMonolithicBase53.MouseLeave, picMonolithicBase64.MouseLeave, picMonolithicBase48.MouseLeave, picMonolithicBase42.MouseLeave, picMonolithicBase32.MouseLeave, picGlazedPanel80.MouseLeave, picGlazedPanel64.MouseLeave
+    Private Sub picMonolithicBase32_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSuperBase32.MouseLeave, picMonolithicBase80.MouseLeave, picMonolithicBase53.MouseLeave, picMonolithicBase64.MouseLeave, picMonolithicBase48.MouseLeave, picMonolithicBase42.MouseLeave, picMonolithicBase32.MouseLeave, picGlazedPanel80.MouseLeave, picGlazedPanel64.MouseLeave,
+        Ex_Acoustic0.MouseLeave, Ex_Acoustic2.MouseLeave, Ex_Acoustic3.MouseLeave, Ex_DblGlazed2.MouseLeave, Ex_FabHard2.MouseLeave,
+        Ex_Fabric0.MouseLeave, Ex_Fabric1.MouseLeave, Ex_Fabric2.MouseLeave, Ex_Fabric3.MouseLeave, Ex_Markerboard0.MouseLeave,
+        Ex_Markerboard2.MouseLeave, Ex_Markerboard3.MouseLeave, Ex_Monolithic4.MouseLeave, Ex_Monolithic5.MouseLeave, Ex_Monolithic6.MouseLeave,
+        Ex_Monolithic7.MouseLeave, Ex_OffModularAco0.MouseLeave, Ex_OffModularFab0.MouseLeave, Ex_OffModularPerfo0.MouseLeave,
+        Ex_OffModularPnt0.MouseLeave, Ex_OffModularTrans0.MouseLeave, Ex_OffModularWood0.MouseLeave, Ex_Open1.MouseLeave, Ex_Open2.MouseLeave,
+        Ex_Painted0.MouseLeave, Ex_Painted2.MouseLeave, Ex_Painted3.MouseLeave, Ex_Perforated0.MouseLeave, Ex_Perforated2.MouseLeave,
+        Ex_PortedFab2.MouseLeave, Ex_PortedFab3.MouseLeave, Ex_PortedSlat2.MouseLeave, Ex_Slat2.MouseLeave, Ex_Slat3.MouseLeave,
+        Ex_SngGlazed2.MouseLeave, Ex_Special0.MouseLeave, Ex_Special2.MouseLeave, Ex_Special3.MouseLeave, Ex_Translucent0.MouseLeave,
+        Ex_Translucent2.MouseLeave, Ex_Translucent3.MouseLeave, Ex_Wood0.MouseLeave, Ex_Wood1.MouseLeave, Ex_Wood2.MouseLeave, Ex_Wood3.MouseLeave,
+        Ex_WoodSet4.MouseLeave, Ex_WoodSet5.MouseLeave, Ex_WoodSet6.MouseLeave, Ex_WoodSet7.MouseLeave, Ex_WoodSet8.MouseLeave, Ex_WoodSet9.MouseLeave,
+        Expl_Stackon0.MouseLeave, Expl_Stackon1.MouseLeave, Expl_Stackon2.MouseLeave, Expl_Stackon3.MouseLeave, Expl_Stackon4.MouseLeave, Expl_Stackon5.MouseLeave, Expl_Stackon6.MouseLeave,
+        InsidePanel_0.MouseLeave, InsidePanel_1.MouseLeave, InsidePanel_2.MouseLeave, InsidePanel_3.MouseLeave, InsidePanel_4.MouseLeave, InsidePanel_5.MouseLeave, InsidePanel_6.MouseLeave, InsidePanel_7.MouseLeave,
+        OutsidePanel_0.MouseLeave, OutsidePanel_1.MouseLeave, OutsidePanel_2.MouseLeave, OutsidePanel_3.MouseLeave, OutsidePanel_4.MouseLeave, OutsidePanel_5.MouseLeave, OutsidePanel_6.MouseLeave, OutsidePanel_7.MouseLeave
         CType(sender, Control).Cursor = Cursors.Default : Status_Text_Icon("", Nothing)
     End Sub
 

@@ -192,7 +192,6 @@ Partial Class frmBuilder
         c1dtpProperties1.Text = "Properties"
         ElementPropertyGrid.BackColor = System.Drawing.Color.LightSteelBlue
         ElementPropertyGrid.CommandsDisabledLinkColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
-        ElementPropertyGrid.DisabledItemForeColor = System.Drawing.Color.FromArgb(CType(CType(127, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
         ElementPropertyGrid.Dock = System.Windows.Forms.DockStyle.Fill
         ElementPropertyGrid.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         ElementPropertyGrid.LineColor = System.Drawing.SystemColors.ButtonFace
@@ -204,7 +203,6 @@ Partial Class frmBuilder
         ElementPropertyGrid.ViewForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
         ToptrimPropertyGrid.BackColor = System.Drawing.Color.LightSteelBlue
         ToptrimPropertyGrid.CommandsDisabledLinkColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
-        ToptrimPropertyGrid.DisabledItemForeColor = System.Drawing.Color.FromArgb(CType(CType(127, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
         ToptrimPropertyGrid.Dock = System.Windows.Forms.DockStyle.Fill
         ToptrimPropertyGrid.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         ToptrimPropertyGrid.LineColor = System.Drawing.SystemColors.ButtonFace
@@ -216,7 +214,6 @@ Partial Class frmBuilder
         ToptrimPropertyGrid.ViewForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
         PanelPropertyGrid.BackColor = System.Drawing.Color.LightSteelBlue
         PanelPropertyGrid.CommandsDisabledLinkColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
-        PanelPropertyGrid.DisabledItemForeColor = System.Drawing.Color.FromArgb(CType(CType(127, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
         PanelPropertyGrid.Dock = System.Windows.Forms.DockStyle.Fill
         PanelPropertyGrid.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         PanelPropertyGrid.LineColor = System.Drawing.SystemColors.ButtonFace

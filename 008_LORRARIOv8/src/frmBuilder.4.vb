@@ -134,11 +134,11 @@ Partial Public Class frmBuilder
                     And mDeclare.cTile(Idx).Type <> HWPAD.TileTypes.Markerboard Then
 
                     If mDeclare.cTile(Idx).PanelLocation = PanelLocations.OutSide Then
-                        IdxInside = Idx
-                        FoundInside = True
-                    ElseIf mDeclare.cTile(Idx).PanelLocation = PanelLocations.Inside Then
                         IdxOutside = Idx
                         FoundOutside = True
+                    ElseIf mDeclare.cTile(Idx).PanelLocation = PanelLocations.Inside Then
+                        IdxInside = Idx
+                        FoundInside = True
                     End If
                 End If
             End If

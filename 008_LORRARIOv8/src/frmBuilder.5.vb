@@ -57,7 +57,7 @@ Partial Public Class frmBuilder
             For index = 0 To 14
                 If cTile(index).Placed Then
                     If cTile(index).PanelInKit Then
-                        If cTile(index).PanelLocation = PBDragButton.PanelLocations.MainPanelBack Then
+                        If cTile(index).PanelLocation = PBDragButton.PanelLocations.Inside Then
                             cTile(index).Caption = ""
                             cTile(index).picOption.Visible = False
                         Else
@@ -65,7 +65,7 @@ Partial Public Class frmBuilder
                         End If
                         cTile(index).Refresh()
                     Else
-                        If cTile(index).PanelLocation = PBDragButton.PanelLocations.MainPanelBack Then
+                        If cTile(index).PanelLocation = PBDragButton.PanelLocations.Inside Then
                             ' Open and glazed back tiles never show an option picture while part
                             ' numbers are visible.
                             If cTile(index).Type = HWPAD.TileTypes.Open_PT_Back Or cTile(index).Type = HWPAD.TileTypes.Glazed_Back_DblClr Or cTile(index).Type = HWPAD.TileTypes.Glazed_Back_SnglClr Then
@@ -217,7 +217,10 @@ Partial Public Class frmBuilder
         PicturePanelType()
         ' ImageFormat.Jpeg.ToString gives "Jpeg", so "C:\p\A1" is saved as "C:\p\A1.Jpeg".
         savePath = filePath & "." & i.ToString
-        bmpPanelType.Save(savePath, i)
+        ' Saved through a FileStream, which takes the backslash path as every other file here does.
+        Using fs As New IO.FileStream(savePath, IO.FileMode.Create)
+            bmpPanelType.Save(fs, i)
+        End Using
 
     End Sub
 
@@ -229,7 +232,7 @@ Partial Public Class frmBuilder
 
         For index As Integer = 0 To 14
             If cTile(index).Placed Then
-                If cTile(index).PanelInKit And cTile(index).PanelLocation = PBDragButton.PanelLocations.MainPanelBack Then
+                If cTile(index).PanelInKit And cTile(index).PanelLocation = PBDragButton.PanelLocations.Inside Then
                     cTile(index).picOption.Visible = False
                 Else
                     cTile(index).picOption.Visible = taking
@@ -534,7 +537,7 @@ Partial Public Class frmBuilder
         'clear all Main panel back tiles
         For index As Integer = 0 To 14
             With cTile(index)
-                If .PanelLocation = PBDragButton.PanelLocations.MainPanelBack Then
+                If .PanelLocation = PBDragButton.PanelLocations.Inside Then
                     If .Placed Then
                         If .Type <> HWPAD.TileTypes.Open_PT_Back And .Type <> HWPAD.TileTypes.Glazed_Back_SnglClr And .Type <> HWPAD.TileTypes.Glazed_Back_DblClr Then
                             ClearPad(index)
@@ -546,7 +549,7 @@ Partial Public Class frmBuilder
 
         'Move all Main panel front pads to Main panel back
         For index As Integer = 0 To 14
-            If cTile(index).Placed And cTile(index).PanelLocation = PBDragButton.PanelLocations.MainPanelFront Then
+            If cTile(index).Placed And cTile(index).PanelLocation = PBDragButton.PanelLocations.Outside Then
                 If cTile(index).Type <> HWPAD.TileTypes.Open_PT And cTile(index).Type <> HWPAD.TileTypes.Glazed_SnglClear And cTile(index).Type <> HWPAD.TileTypes.Glazed_DblClear Then
                     ' FindAvailableTileIndex returns 100 when no slot is free. The copy then stops
                     ' with a message, and tiles already copied stay placed.
@@ -556,7 +559,7 @@ Partial Public Class frmBuilder
                             .Index = next_open_index
                             .Enabled = True
                             .Placed = True
-                            .Placeable = PBDragButton.PlacementConstants.Placeable
+                            .Placeable = PBDragButton.PlacementConstants.Place_OK
                             .Type = cTile(index).Type
                             .Height = cTile(index).Height
                             .TileHeight = cTile(index).TileHeight
@@ -565,7 +568,7 @@ Partial Public Class frmBuilder
                             .ACADColor = cTile(index).ACADColor
                             .StackOnLevel = cTile(index).StackOnLevel
                             .Level = cTile(index).Level
-                            .PanelLocation = PBDragButton.PanelLocations.MainPanelBack
+                            .PanelLocation = PBDragButton.PanelLocations.Inside
                             .Top = cTile(index).Top
                             ' Copied tiles keep the front tile's Top and level but are placed at
                             ' the inside panel's left edge.

@@ -127,11 +127,6 @@ Partial Public Class frmBuilder
 	Private boolTopperAdded As Boolean
 	Private strsifTag3 As String
     Private PanelChanged As Boolean
-    ''' <summary>
-    ''' A Dim at class level declares a Private field, the same as the Private lines around it. The
-    ''' same applies to mouseX and mouseY.
-    ''' </summary>
-    Dim selectedPanelIndex As Integer
     Private OptionEditing As Boolean
     Dim mouseX As Integer
     Dim mouseY As Integer

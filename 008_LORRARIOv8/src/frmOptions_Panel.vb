@@ -1,5 +1,5 @@
 ''' <summary>
-''' Edits only cPanel.Item(0), and nothing is written to it until OK is pressed.
+''' Edits only cPanel(0), and nothing is written to it until OK is pressed.
 ''' </summary>
 Public Class frmOptions_Panel
 
@@ -108,7 +108,7 @@ Public Class frmOptions_Panel
     Private Sub CheckGroovedValue()
         Dim ProBlem As Boolean
 
-        With cPanel.Item(0)
+        With cPanel(0)
             If .AttachTopper = True Or .AttachCanopy = True Then
                 If .TopCap = mPanelInfo.GroovedTopCap Or optTopCap_PaintedGrooved.Checked Then
                     ProBlem = True
@@ -136,9 +136,9 @@ Public Class frmOptions_Panel
     ''' </summary>
     Private Sub optTopCap_Standard_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optTopCap_Standard.CheckedChanged
         If optTopCap_Standard.Checked Then
-            LoadBaseRacewayPower(cPanel.Item(0).Type, mPanelInfo.StandardTopCap)
+            LoadBaseRacewayPower(cPanel(0).Type, mPanelInfo.StandardTopCap)
         Else
-            LoadBaseRacewayPower(cPanel.Item(0).Type, mPanelInfo.WoodTopCap)
+            LoadBaseRacewayPower(cPanel(0).Type, mPanelInfo.WoodTopCap)
         End If
     End Sub
 
@@ -346,22 +346,22 @@ Public Class frmOptions_Panel
 
 
         ' The texts are set even when the lists are empty, since the combos accept free text.
-        Select Case cPanel.Item(0).Base_PowerType
+        Select Case cPanel(0).Base_PowerType
             Case cHWPanel.PowerTypes.PW_3CirCuitNRC, cHWPanel.PowerTypes.PW_4Circuit22NRC, cHWPanel.PowerTypes.PW_4Circuit31NRC
-                Select Case cPanel.Item(0).Type
+                Select Case cPanel(0).Type
                     Case cHWPanel.PanelTypes.PT_Super, cHWPanel.PanelTypes.PT_Monolithic
                         ' Enabled must be set before the texts. Turning the cover combo on resets
                         ' its text to the plain cover entry, so setting it later would wipe the
                         ' stored cover. Setting the power text to a listed NRC entry re-runs the
                         ' selection handler, which keeps the combo enabled.
                         cboNoBaseRacewayCove.Enabled = True
-                        cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel.Item(0).Base_PowerType)
-                        cboNoBaseRacewayCove.Text = mPanelInfo.ConvertNoRacewayCover_NRC_Str(cPanel.Item(0).Base_RacewayCover)
+                        cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
+                        cboNoBaseRacewayCove.Text = mPanelInfo.ConvertNoRacewayCover_NRC_Str(cPanel(0).Base_RacewayCover)
 
                     Case cHWPanel.PanelTypes.PT_GlassPanel
                         cboNoBaseRacewayCove.Enabled = True
                         If optTopCap_Wood.Checked Then
-                            cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel.Item(0).Base_PowerType)
+                            cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
                             cboNoBaseRacewayCove.Text = mPanelInfo.ConvertNoRacewayCover_NRC_Str(cHWPanel.NoRaceWayCover.None)
                         Else
                             ' The non-Wood glass list has no NRC entries and no cover entries, so
@@ -379,7 +379,7 @@ Public Class frmOptions_Panel
 
             Case cHWPanel.PowerTypes.PW_4Circuit22NYC, cHWPanel.PowerTypes.PW_4Circuit22NYPA, cHWPanel.PowerTypes.PW_4Circuit31NYC, cHWPanel.PowerTypes.PW_4Circuit31NYPA
 
-                Select Case cPanel.Item(0).Type
+                Select Case cPanel(0).Type
                     Case cHWPanel.PanelTypes.PT_Monolithic
                         If optTopCap_PaintedGrooved.Checked Then
                             ' The grooved monolithic list has no 4-circuit NYC or NYPA entries, so
@@ -387,15 +387,15 @@ Public Class frmOptions_Panel
                             ' in that list.
                             cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cHWPanel.PowerTypes.PW_3CircuitNYC)
                         Else
-                            cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel.Item(0).Base_PowerType)
+                            cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
                         End If
 
                     Case Else
-                        cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel.Item(0).Base_PowerType)
+                        cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
                 End Select
 
             Case Else
-                cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel.Item(0).Base_PowerType)
+                cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
         End Select
 
     End Sub
@@ -404,7 +404,7 @@ Public Class frmOptions_Panel
 
         ' A stored top cap matching none of the four leaves the designer default, Standard,
         ' checked.
-        Select Case cPanel.Item(0).TopCap
+        Select Case cPanel(0).TopCap
             Case mPanelInfo.StandardTopCap
                 optTopCap_Standard.Checked = True
             Case mPanelInfo.WoodTopCap
@@ -417,11 +417,11 @@ Public Class frmOptions_Panel
 
         ' Glass and door panels can't take Grooved or None. Disabling them here moves a stored
         ' Grooved or None to Standard through the EnabledChanged handler.
-        If cPanel.Item(0).Type = cHWPanel.PanelTypes.PT_GlassPanel Then
+        If cPanel(0).Type = cHWPanel.PanelTypes.PT_GlassPanel Then
             optTopCap_PaintedGrooved.Enabled = False
             optTopCap_None.Enabled = False
             pnlPower.Visible = True
-        ElseIf cPanel.Item(0).Type = cHWPanel.PanelTypes.PT_Door Then
+        ElseIf cPanel(0).Type = cHWPanel.PanelTypes.PT_Door Then
             fraDoorSwing.Visible = True
             fraDoorHardware.Visible = True
             fraSurface.Visible = True
@@ -433,19 +433,19 @@ Public Class frmOptions_Panel
 
             ' Anything other than L shows Wood, other than R shows Left, and other than A shows
             ' Knob. OK writes Lever back as A.
-            If cPanel.Item(0).DoorSurface = cHWPanel.DoorPanelSurface.L Then
+            If cPanel(0).DoorSurface = cHWPanel.DoorPanelSurface.L Then
                 optLaminate.Checked = True
             Else
                 optWood.Checked = True
             End If
 
-            If cPanel.Item(0).DoorSwing = cHWPanel.DoorPanelSwing.R Then
+            If cPanel(0).DoorSwing = cHWPanel.DoorPanelSwing.R Then
                 optRightSwing.Checked = True
             Else
                 optLeftSwing.Checked = True
             End If
 
-            If cPanel.Item(0).DoorHandle = cHWPanel.DoorPanelHandle.A Then
+            If cPanel(0).DoorHandle = cHWPanel.DoorPanelHandle.A Then
                 optLever.Checked = True
             Else
                 optKnob.Checked = True
@@ -459,7 +459,7 @@ Public Class frmOptions_Panel
 
         ' Runs last and passes the stored top cap, so it replaces whatever lists the
         ' CheckedChanged handler built while the options were set above.
-        LoadBaseRacewayPower(cPanel.Item(0).Type, cPanel.Item(0).TopCap)
+        LoadBaseRacewayPower(cPanel(0).Type, cPanel(0).TopCap)
     End Sub
 
     Private Sub optTopCap_Standard_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optTopCap_Standard.Click
@@ -467,9 +467,9 @@ Public Class frmOptions_Panel
         ' option stays checked despite the message.
         If mPanelBuilder.DetectOffModalarPads() Then
             MsgBox("Off Modular Pad is detected." & vbCr & "If you wish to change the Top Cap Option, remove Off Modular Pad from the panel first.", MsgBoxStyle.Information)
-            If cPanel.Item(0).TopCap = "G" Then
+            If cPanel(0).TopCap = "G" Then
                 optTopCap_PaintedGrooved.Checked = True
-            ElseIf cPanel.Item(0).TopCap = "N" Then
+            ElseIf cPanel(0).TopCap = "N" Then
                 optTopCap_None.Checked = True
             End If
         Else
@@ -480,9 +480,9 @@ Public Class frmOptions_Panel
     Private Sub optTopCap_Wood_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optTopCap_Wood.Click
         If mPanelBuilder.DetectOffModalarPads() Then
             MsgBox("Off Modular Pad is detected." & vbCr & "If you wish to change the Top Cap Option, remove Off Modular Pad from the panel first.", MsgBoxStyle.Exclamation)
-            If cPanel.Item(0).TopCap = "G" Then
+            If cPanel(0).TopCap = "G" Then
                 optTopCap_PaintedGrooved.Checked = True
-            ElseIf cPanel.Item(0).TopCap = "N" Then
+            ElseIf cPanel(0).TopCap = "N" Then
                 optTopCap_None.Checked = True
             End If
         Else
@@ -493,46 +493,46 @@ Public Class frmOptions_Panel
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 
         If optTopCap_Standard.Checked Then
-            cPanel.Item(0).TopCap = mPanelInfo.StandardTopCap
+            cPanel(0).TopCap = mPanelInfo.StandardTopCap
         ElseIf optTopCap_Wood.Checked Then
-            cPanel.Item(0).TopCap = mPanelInfo.WoodTopCap
+            cPanel(0).TopCap = mPanelInfo.WoodTopCap
         ElseIf optTopCap_PaintedGrooved.Checked Then
-            cPanel.Item(0).TopCap = mPanelInfo.GroovedTopCap
+            cPanel(0).TopCap = mPanelInfo.GroovedTopCap
         Else
             ' With no option checked the top cap is saved as None.
-            cPanel.Item(0).TopCap = mPanelInfo.NoneTopCap
+            cPanel(0).TopCap = mPanelInfo.NoneTopCap
         End If
 
-        If cPanel.Item(0).Type = cHWPanel.PanelTypes.PT_Door Then
+        If cPanel(0).Type = cHWPanel.PanelTypes.PT_Door Then
             If optRightSwing.Checked And optKnob.Checked Then
-                cPanel.Item(0).DoorSwing = cHWPanel.DoorPanelSwing.R
-                cPanel.Item(0).DoorHandle = cHWPanel.DoorPanelHandle.K
+                cPanel(0).DoorSwing = cHWPanel.DoorPanelSwing.R
+                cPanel(0).DoorHandle = cHWPanel.DoorPanelHandle.K
             ElseIf optRightSwing.Checked And optKnob.Checked = False Then
-                cPanel.Item(0).DoorSwing = cHWPanel.DoorPanelSwing.R
-                cPanel.Item(0).DoorHandle = cHWPanel.DoorPanelHandle.A
+                cPanel(0).DoorSwing = cHWPanel.DoorPanelSwing.R
+                cPanel(0).DoorHandle = cHWPanel.DoorPanelHandle.A
 
             ElseIf optLeftSwing.Checked And optKnob.Checked Then
-                cPanel.Item(0).DoorSwing = cHWPanel.DoorPanelSwing.L
-                cPanel.Item(0).DoorHandle = cHWPanel.DoorPanelHandle.K
+                cPanel(0).DoorSwing = cHWPanel.DoorPanelSwing.L
+                cPanel(0).DoorHandle = cHWPanel.DoorPanelHandle.K
             ElseIf optLeftSwing.Checked And optKnob.Checked = False Then
-                cPanel.Item(0).DoorSwing = cHWPanel.DoorPanelSwing.L
-                cPanel.Item(0).DoorHandle = cHWPanel.DoorPanelHandle.A
+                cPanel(0).DoorSwing = cHWPanel.DoorPanelSwing.L
+                cPanel(0).DoorHandle = cHWPanel.DoorPanelHandle.A
             End If
 
             If optLaminate.Checked Then
-                cPanel.Item(0).DoorSurface = cHWPanel.DoorPanelSurface.L
+                cPanel(0).DoorSurface = cHWPanel.DoorPanelSurface.L
             ElseIf optWood.Checked Then
-                cPanel.Item(0).DoorSurface = cHWPanel.DoorPanelSurface.W
+                cPanel(0).DoorSurface = cHWPanel.DoorPanelSurface.W
 
             End If
-        ElseIf cPanel.Item(0).Type = cHWPanel.PanelTypes.PT_GlassPanel Then
+        ElseIf cPanel(0).Type = cHWPanel.PanelTypes.PT_GlassPanel Then
             ' Glass and other non-door panels save the same two fields.
-            cPanel.Item(0).Base_PowerType = PowerOptions()
-            cPanel.Item(0).Base_RacewayCover = NoBaseRacewayCover()
+            cPanel(0).Base_PowerType = PowerOptions()
+            cPanel(0).Base_RacewayCover = NoBaseRacewayCover()
 
         Else
-            cPanel.Item(0).Base_PowerType = PowerOptions()
-            cPanel.Item(0).Base_RacewayCover = NoBaseRacewayCover()
+            cPanel(0).Base_PowerType = PowerOptions()
+            cPanel(0).Base_RacewayCover = NoBaseRacewayCover()
         End If
 
         ' Load never sets this box from ShowOptionWindow, so it starts checked each time and OK

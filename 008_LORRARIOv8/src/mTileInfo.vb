@@ -217,10 +217,10 @@ Module mTileInfo
     End Function
 
     ''' <summary>
-    ''' Any value other than In_, including the default, maps to "Out".
+    ''' Any value other than Inside, including the default, maps to "Out".
     ''' </summary>
     Public Function ConvertTileLocation_Str(tl As PanelLocations) As String
-        If tl = PanelLocations.In_ Then
+        If tl = PanelLocations.Inside Then
             ConvertTileLocation_Str = "In"
         Else
             ConvertTileLocation_Str = "Out"
@@ -281,7 +281,7 @@ Module mTileInfo
         ax1.Picture = Nothing
         ax1.PlacedLevel = -1
         ax1.PlacedLocation = Nothing
-        ax1.Placeable = PlacementConstants.None
+        ax1.Placeable = PlacementConstants.Place_Default
         ax1.Placed = False
         ax1.PanelInKit = False
         ax1.picOption.Image = Nothing

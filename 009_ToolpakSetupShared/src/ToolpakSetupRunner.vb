@@ -17,9 +17,9 @@ Public Module ToolpakSetupRunner
             ' Velopack must be built and run before anything else, so hook launches for
             ' install, restart and uninstall are handled before the repair or any UI runs.
             VelopackApp.Build().
-                WithFirstRun(Sub(v) OnVelopackInstall(context, v)).
-                WithRestarted(Sub(v) OnVelopackInstall(context, v)).
-                WithBeforeUninstallFastCallback(Sub(v) OnUninstall(context, v)).
+                OnFirstRun(Sub(v) OnVelopackInstall(context, v)).
+                OnRestarted(Sub(v) OnVelopackInstall(context, v)).
+                OnBeforeUninstallFastCallback(Sub(v) OnUninstall(context, v)).
                 Run()
 
             ' Fix AutoCAD search paths so the shared startup script and DLLs load correctly.

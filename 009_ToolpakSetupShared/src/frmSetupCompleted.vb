@@ -1,0 +1,2 @@
+Public Class frmSetupCompleted
+End Class
