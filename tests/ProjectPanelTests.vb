@@ -30,7 +30,7 @@ Public Class ProjectPanelTests
         Assert.False(pb.PanelBuilderClosed("OTHER"))
         Dim c As New cComm
         For Each product In {"GALVIREX", "LORRARIO"}
-            For Each key In {"Project Path", "Project Name", "3DSym Path", "SIF Path"}
+            For Each key In {"Project Path", "Project Name", "3DSym Path", "SIF Path", "Current Selected Type"}
                 c.INI_Write(product, key, "", c.iniPath(product))
             Next
             Dim opened As String = Nothing
