@@ -59,6 +59,14 @@ Public Class GalvirexTests
         Raise(box, "OnMouseUp", LeftClick)
     End Sub
 
+    Private Shared Sub WaitFor(done As Func(Of Boolean))
+        Dim sw = Stopwatch.StartNew()
+        While Not done() AndAlso sw.ElapsedMilliseconds < 20000
+            Application.DoEvents()
+        End While
+        Assert.True(done())
+    End Sub
+
     Private Shared Function Placed() As String()
         Return mDeclare.cTile.Where(Function(t) t.Placed).Select(Function(t) t.Type.ToString & "/" & t.PanelLocation.ToString & "/" & t.Level).ToArray()
     End Function
@@ -85,6 +93,61 @@ Public Class GalvirexTests
     End Sub
 
     <Fact>
+    Public Sub EachKindOfBaseFrameIsDrawnAtItsHeightAndNumberedFromItsOptions()
+        Dim seen As New List(Of String)
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Assert.True(b.TabG_12.Visible)
+                   ' 58" full, 34" open, 58" glass, 74" glass without raceway, 74" sliding door (right, clear, locking)
+                   For Each pic In {b.Ex_BaseFrame_3, b.Ex_OpenBaseFrame_0, b.Ex_GlassFrame_RC2, b.Ex_GlassFrame_NRC4, b.Ex_SlidingDoor1}
+                       Raise(pic, If(pic Is b.Ex_GlassFrame_NRC4, "OnClick", "OnMouseDown"), LeftClick)
+                       seen.Add(b.lblFrame0PN.Text & " " & b.OutsidePanel_0.Height)
+                   Next
+                   mDeclare.typeChanged = False
+                   b.mnuClose.PerformClick()
+               End Sub, AddressOf Options, UiDriver.Click("OK"), UiDriver.Click("OK"), UiDriver.Click("OK"),
+               Sub(o)
+                   Dim dlg = CType(o, frmOptions_Panel)
+                   dlg.optRight.Checked = True : dlg.optClearGlass.Checked = True : dlg.optLocking.Checked = True
+                   dlg.cmdOK.PerformClick()
+               End Sub)
+        Assert.Equal({"VZFF-58xx-NYNHNA 144", "VZFF-34xx-NNOONA 73", "VZGF-58xx-NNHH1 144", "VZGF-74xx-NNNN1 192", "VUZF-74xx-GRLZ 192"}, seen)
+    End Sub
+
+    <Fact>
+    Public Sub StacksGoOnUpTo90InchesWithTheirMountingOptionsAndComeOff()
+        Dim seen As New List(Of String)
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.Ex_BaseFrame_3, "OnMouseDown", LeftClick)
+                   ' Tag of the palette button (0 stack 16", 1 glass stack 16", 6 topper 8", 4 frameless glass 12");
+                   ' -1 removes the top frame, -2 all of them. The topper at 90" is refused.
+                   For Each k In {0, 1, 6, -1, 6, -1, 4, -2}
+                       If k = -1 Then b.mnuRemoveTop.PerformClick()
+                       If k = -2 Then b.mnuRemoveAll.PerformClick()
+                       If k >= 0 Then
+                           Dim pic = b.Controls.Find("Ex_AddFrame_" & k, True)(0)
+                           Raise(pic, "OnMouseMove", LeftClick)
+                           Raise(pic, "OnMouseDown", LeftClick)
+                       End If
+                       seen.Add(b.lblTotalHeight.Text & " " & mDeclare.cPanel(mDeclare.cPanel(0).StackOnCount).PartNumber)
+                   Next
+                   mDeclare.typeChanged = False
+                   b.mnuClose.PerformClick()
+               End Sub, AddressOf Options,
+               Sub(o)
+                   Dim m = CType(o, frmMountingOptions)
+                   m.optD.Checked = True
+                   m.cmdOK.PerformClick()
+               End Sub,
+               Sub(o)
+                   CType(o, frmMountingOptions).optD.Checked = True
+                   UiDriver.Click("Close")(o)
+               End Sub)
+        Assert.Equal({"74 VZFS-16xx-A", "90 VZGS-16xx-1", "90 VZGS-16xx-1", "74 VZFS-16xx-A", "82 VZSG-08xx-1D4", "74 VZFS-16xx-A", "86 VZGK-12xx-AS4", "58 VZFF-58xx-NYNHNA"}, seen)
+    End Sub
+
+    <Fact>
     Public Sub NewEmptiesTheTypeAndCloseLeavesWithoutAsking()
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
@@ -98,7 +161,7 @@ Public Class GalvirexTests
     End Sub
 
     <Fact>
-    Public Sub SavedTypeOpensAgainWithItsFrameTilesAndOptions()
+    Public Sub TypeSavedByEnterOpensAgainWithItsFrameTilesAndOptionsAndIsDeletedFromTheList()
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
@@ -106,34 +169,118 @@ Public Class GalvirexTests
                    Raise(b.Ex_AddFrame_0, "OnMouseDown", LeftClick)
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level2)
                    b.cboTypes.Text = "T1"
-                   b.mnuSave.PerformClick()
+                   b.txtPanelTypeDescription.Text = "Desk"
+                   Raise(b.cboTypes, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                   For Each saved In {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif"}
+                       Assert.True(File.Exists(Path.Combine(prj, saved)), saved)
+                   Next
+                   Assert.Contains("PN=VZFF-4224-NYNHNA", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
                    b.mnuNew.PerformClick()
                    b.lstTypesList.SelectedIndex = 0
                    Raise(b.lstTypesList, "OnDoubleClick", EventArgs.Empty)
-                   Assert.Equal({"T1", "VZFF-42xx-NYNHNA", "VZFS-16xx-A", "58"}, {b.cboTypes.Text, b.lblFrame0PN.Text, b.lblFrame1PN.Text, b.lblTotalHeight.Text})
+                   Assert.Equal({"T1", "Desk", "VZFF-42xx-NYNHNA", "VZFS-16xx-A", "58"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text, b.lblFrame1PN.Text, b.lblTotalHeight.Text})
                    Assert.Equal({"Fabric/Outside/2"}, Placed())
                    Assert.Equal(mDeclare.Tile_Level2, mDeclare.cTile(0).Top)
+                   b.lstTypesList.SelectedIndex = 0
+                   Raise(b.lstTypesList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                   Assert.Empty(b.lstTypesList.Items)
                    b.mnuClose.PerformClick()
-               End Sub, AddressOf Options)
-        For Each saved In {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif"}
-            Assert.True(File.Exists(Path.Combine(prj, saved)), saved)
-        Next
-        Assert.Contains("PN=VZFF-4224-NYNHNA", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
+               End Sub, AddressOf Options, UiDriver.Click("Yes"))
+        Assert.False(File.Exists(Path.Combine(prj, "T1.pty")))
     End Sub
 
     <Fact>
-    Public Sub TileDroppedOnAnotherTileOrOffTheFrameGoesBack()
+    Public Sub TilesOfEachKindGoOnAFaceWhereTheyFitAndAreCopiedMatchedColouredAndCleared()
+        Dim kinds As New List(Of String), steps As New List(Of String)
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   For Each box In {b.Ex_Fabric_1, b.Ex_Fab_Green1, b.Ex_Laminate1, b.Ex_Special_1, b.Ex_Steel1, b.Ex_WoodSet_2, b.Ex_Wood_1, b.Ex_Glass1, b.EX_Open1, b.Ex_Technology_2, b.Ex_Fab_Green_Tech3}
+                       Drop(box, mDeclare.insidepanelleft, mDeclare.Tile_Level3)
+                       kinds.AddRange(Placed())
+                       b.mnuClearAll.PerformClick()
+                   Next
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level2)
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level3)
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level4 - 30)
                    Drop(b.Ex_Fabric_1, mDeclare.insidepanelleft, mDeclare.Tile_Level4)
-                   Assert.Equal({"Fabric/Outside/2", "Fabric/Inside/4"}, Placed())
+                   steps.Add(String.Join(" ", Placed()))
+                   b.mnuMatch.PerformClick()
+                   steps.Add(String.Join(" ", Placed()))
+                   ' Ctrl and a click on the outside face at level 2 insert a copy of tile 1.
+                   mTileInfo.IntcurrentTile = 1
+                   b.mnuInsertTile.PerformClick()
+                   Raise(b, "OnKeyDown", New KeyEventArgs(Keys.ControlKey))
+                   Dim at As New MouseEventArgs(MouseButtons.Left, 1, 10, mDeclare.Tile_Level2 - b.OutsidePanel_0.Top - mDeclare.panelTop, 0)
+                   Raise(b.OutsidePanel_0, "OnMouseMove", at)
+                   Raise(b.OutsidePanel_0, "OnMouseDown", at)
+                   Raise(b, "OnKeyUp", New KeyEventArgs(Keys.ControlKey))
+                   mTileInfo.IntcurrentTile = 0
+                   b.mnuDeleteTile.PerformClick()
+                   steps.Add(String.Join(" ", Placed()))
+                   mTileInfo.IntcurrentTile = 1
+                   b.mnuEditColor.PerformClick()
+                   Assert.Equal(mDeclare.ColorColor(3), mDeclare.cTile(1).ButtonColor)
+                   b.mnuClearAll.PerformClick()
+                   steps.Add(String.Join(" ", Placed()))
                    mDeclare.typeChanged = False
                    b.mnuClose.PerformClick()
+               End Sub, AddressOf Options,
+               Sub(picker)
+                   Raise(picker.Controls.Find("txtColor_3", True)(0), "OnClick", EventArgs.Empty)
+                   UiDriver.Click("OK")(picker)
+               End Sub)
+        Assert.Equal({"Fabric/Inside/3", "Fabric_Green/Inside/3", "Laminate/Inside/3", "Special/Inside/3", "Steel/Inside/3", "MatchedWoodSet/Inside/3", "Wood/Inside/3",
+                     "Glass/Inside/3", "Open/Inside/3", "Technology_Fab_L/Inside/3", "Technology_FabGreen_R/Inside/3"}, kinds)
+        Assert.Equal({"Fabric/Outside/2 Fabric/Inside/4", "Fabric/Outside/4 Fabric/Inside/4", "Fabric/Inside/4 Fabric/Outside/2", ""}, steps)
+    End Sub
+
+    ''' <summary>The builder hides behind TorraZo's preview (its ShowDialog ends) and shows again when the preview closes.</summary>
+    <Fact>
+    Public Sub PreviewAndPrintOfSavedTypesHideTheBuilderUntilThePreviewCloses()
+        Dim b As frmBuilder = Nothing
+        Launch(Sub(f)
+                   b = CType(f, frmBuilder)
+                   Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   For Each name In {"T1", "T2"}
+                       b.cboTypes.Text = name
+                       b.mnuSave.PerformClick()
+                   Next
+                   b.mnuPrintPreview.PerformClick()
                End Sub, AddressOf Options)
+        Dim shown As New List(Of String)
+        For Each job In New Action() {Nothing, Sub() b.mnuPrint.PerformClick()}
+            Using New UiDriver(Sub(d)
+                                   Dim s = CType(d, TorraZo.v8.frmPrintSelection)
+                                   For i = 0 To s.chklstPanelType.Items.Count - 1
+                                       s.chklstPanelType.SetItemChecked(i, CStr(s.chklstPanelType.Items(i)) = "T1.pty")
+                                   Next
+                                   s.bntOK.PerformClick()
+                               End Sub)
+                job?.Invoke()
+            End Using
+            Assert.False(b.Visible)
+            Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single().Close()
+            WaitFor(Function() b.Visible)
+            shown.Add(b.cboTypes.Text)
+        Next
+        Assert.Equal({"T2", "T1"}, shown)
+        b.mnuClose.PerformClick()
+        Assert.True(New cPBHC().PanelClosed)
+    End Sub
+
+    <Fact>
+    Public Sub CloseAsksToSaveAChangedType()
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   b.cboTypes.Text = "C1"
+                   b.mnuClose.PerformClick()
+                   Assert.True(b.Visible)
+                   b.mnuClose.PerformClick()
+               End Sub, AddressOf Options, UiDriver.Click("Cancel"), UiDriver.Click("Yes"))
+        Assert.True(File.Exists(Path.Combine(prj, "C1.pty")))
+        Assert.True(New cPBHC().PanelClosed)
     End Sub
 End Class
 

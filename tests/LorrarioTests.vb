@@ -12,6 +12,7 @@ Imports Xunit
 Public Class LorrarioTests
     Private ReadOnly prj As String = Path.Combine(Path.GetTempPath(), "lo" & Guid.NewGuid().ToString("N"), "Demo.PRJ")
     Private Shared ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+    Private Shared ReadOnly RightClick As New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)
 
     Public Sub New()
         For Each d In {"3DSYM", "DRAWINGS", "SIFFILES"}
@@ -48,8 +49,8 @@ Public Class LorrarioTests
         Assert.Empty(todo)
     End Sub
 
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    Private Shared Sub Raise(c As Object, name As String, e As EventArgs)
+        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
     ''' <summary>Drags a tile out of a palette box and lets go of it with its corner at x, y.</summary>
@@ -75,35 +76,76 @@ Public Class LorrarioTests
     End Sub
 
     <Fact>
-    Public Sub ChoosingABaseFrameAsksForOptionsAndGivesThePartNumber()
+    Public Sub ChoosingADoorAsksForItsOptionsAndShowsPartNumberAndSwing()
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
-                   Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
-                   Assert.Equal("NJNN-32xx-SN", b.lblFrame0PN.Text)
-                   Assert.Equal(cHWPanel.PanelTypes.PT_Super, mDeclare.cPanel(0).Type)
-                   b.Close()
-               End Sub,
-               Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick())
-    End Sub
-
-    <Fact>
-    Public Sub NrcCoverKeepsItsPartNumber()
-        Launch(Sub(f)
-                   Dim b = CType(f, frmBuilder)
-                   Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
-                   Assert.Equal({"NJNN-32xx-SE", "NRC-xx-PNPN"}, {b.lblFrame0PN.Text, b.lblNRCPartnumber.Text})
+                   Raise(b.picDoorPanel, "OnMouseDown", LeftClick)
+                   Assert.Equal({"NDLS-80xx-KL", "L"}, {b.lblFrame0PN.Text, b.lblDoorSwingIndicator.Text})
+                   Assert.True(b.lblDoorSwingIndicator.Visible)
                    b.Close()
                End Sub,
                Sub(o)
                    Dim dlg = CType(o, frmOptions_Panel)
-                   dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
-                   dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
+                   dlg.optLeftSwing.Checked = True
+                   dlg.optKnob.Checked = True
                    dlg.cmdOK.PerformClick()
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub TileThatDoesNotFillAFreeFrameIsNotPlaced()
+    Public Sub NrcCoverOptionsAreReadFromTheCatalog()
+        Dim cat As String = Path.Combine(prj, "nrc.cat")
+        File.WriteAllLines(cat, {"P HAN NRC-36-PNPN 35 3 - NRC - Cover", "O HAN NRC-36-PNPN FINISH COLOR BK 2 Black"})
+        Environment.SetEnvironmentVariable("CATALOG_READER_DATA", cat)
+        Try
+            Launch(Sub(f)
+                       Dim b = CType(f, frmBuilder)
+                       Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
+                       Assert.Equal({"NJNN-32xx-SE", "NRC-xx-PNPN"}, {b.lblFrame0PN.Text, b.lblNRCPartnumber.Text})
+                       Raise(b.picNRCOption, "OnMouseDown", RightClick)
+                       Raise(b.mnuCatalogView_Panel, "OnMouseDown", LeftClick)
+                       Assert.Equal({"Cover", "?"}, {mDeclare.cPanel(0).NRCOption.PD, mDeclare.cPanel(0).NRCOption.ONs(1, 1)})
+                       b.Close()
+                   End Sub,
+                   Sub(o)
+                       Dim dlg = CType(o, frmOptions_Panel)
+                       dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
+                       dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
+                       dlg.cmdOK.PerformClick()
+                   End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("CATALOG_READER_DATA", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StackOnsGoOnTopWithinTheLimitsAndComeOffAgain()
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
+                   For Each s In {b.Expl_Stackon2, b.Expl_Stackon2, b.Expl_Stackon3, b.Expl_Stackon4, b.Expl_Stackon5, b.Expl_Stackon0}
+                       Raise(s, "OnMouseDown", LeftClick)
+                   Next
+                   ' One FTC, one topper, nothing above a canopy; the FTC brings its picked tiles.
+                   Assert.Equal({"PT_StackOn", "PT_Topper", "PT_Canopy", "PT_None"}, mDeclare.cPanel.Skip(1).Take(4).Select(Function(p) p.Type.ToString))
+                   Assert.Equal({"Wood/Outside/2", "Fabric/Inside/2"}, Placed())
+                   b.mnuCRemoveTop.PerformClick()
+                   Assert.Equal(2, mDeclare.cPanel(0).StackOnCount)
+                   b.mnuCRemoveAll.PerformClick()
+                   Assert.Equal(0, mDeclare.cPanel(0).StackOnCount)
+                   Assert.Empty(Placed())
+                   b.Close()
+               End Sub,
+               Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick(),
+               Sub(o)
+                   Raise(CType(o, frmFTCPick).Wood_Fabric0, "OnMouseDown", LeftClick)
+                   CType(o, frmFTCPick).cmdOk.PerformClick()
+               End Sub,
+               UiDriver.Click("No"))
+    End Sub
+
+    <Fact>
+    Public Sub TilesGoOnlyWhereTheyFitAndTheMenusWorkOnThem()
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
@@ -112,9 +154,27 @@ Public Class LorrarioTests
                    Drop(b.Ex_Painted0, mDeclare.outsidepanelleft + 4, top + 6)
                    Drop(b.Ex_Fabric0, mDeclare.outsidepanelleft, top)
                    Assert.Equal({"Painted/Outside/1"}, Placed())
+                   b.mnuCMatch.PerformClick()
+                   Raise(mDeclare.cTile(1), "OnMouseDown", RightClick)
+                   b.picStatusBarColor.BackColor = Color.Orange
+                   b.mnuTileToDefault.PerformClick()
+                   b.mnuTileProperties.PerformClick()
+                   Assert.Equal(Color.Orange, CType(b.ElementPropertyGrid.SelectedObject, cPadProperty).Color)
+                   Raise(b.InsidePanel_0, "OnMouseDown", RightClick)
+                   b.mnuPanelColorEdit.PerformClick()
+                   b.mnuCProperties.PerformClick()
+                   Assert.Equal(mDeclare.ColorColor(3), CType(b.PanelPropertyGrid.SelectedObject, FrameFabricColor).Color)
+                   b.mnuDeleteTile.PerformClick()
+                   Assert.Equal({"Painted/Outside/1"}, Placed())
+                   b.mnuCClearAll.PerformClick()
+                   Assert.Empty(Placed())
                    b.Close()
                End Sub,
                Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick(),
+               Sub(p)
+                   Raise(p.Controls.Find("txtColor_3", True)(0), "OnClick", EventArgs.Empty)
+                   UiDriver.Click("OK")(p)
+               End Sub,
                UiDriver.Click("No"))
     End Sub
 
@@ -126,6 +186,7 @@ Public Class LorrarioTests
                    Dim top As Integer = mDeclare.panelTop + b.OutsidePanel_0.Top
                    Drop(b.Ex_Painted0, mDeclare.outsidepanelleft, top)
                    Drop(b.Ex_Fabric0, mDeclare.insidepanelleft, top)
+                   b.mnuSIFTAG3.PerformClick()
                    b.txtPanelTypeDescription.Text = "Desk"
                    Raise(b.txtPanelTypeDescription, "OnLeave", EventArgs.Empty)
                    b.cboTypes.Text = "T1"
@@ -137,11 +198,16 @@ Public Class LorrarioTests
                    dlg.optTopCap_Wood.Checked = True
                    dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3
                    dlg.cmdOK.PerformClick()
+               End Sub,
+               Sub(i)
+                   UiDriver.FindAll(i).OfType(Of TextBox).First().Text = "ROOM-12"
+                   UiDriver.Click("OK")(i)
                End Sub)
         For Each saved In {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif"}
             Assert.True(File.Exists(Path.Combine(prj, saved)), saved)
         Next
         Assert.Contains("PN=NJNN-3224-WP", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
+        Assert.Contains("T3=ROOM-12", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
         Assert.Contains("PW=24", File.ReadAllLines(Path.Combine(prj, "3DSYM/T1.msb")))
 
         ' The builder reopens the type it was closed on.
@@ -150,8 +216,35 @@ Public Class LorrarioTests
                    Assert.Equal({"T1", "Desk", "NJNN-32xx-WP"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text})
                    Assert.Equal({"W", "PW_3Circuit"}, {mDeclare.cPanel(0).TopCap, mDeclare.cPanel(0).Base_PowerType.ToString})
                    Assert.Equal({"Painted/Outside/1", "Fabric/Inside/1"}, Placed())
+                   ' Deleted from the type toolbar.
+                   b.mnuDeleteType.PerformClick()
+                   Assert.Empty(b.lstTypesList.Items)
                    b.Close()
-               End Sub)
+               End Sub,
+               UiDriver.Click("Yes"))
+        Assert.False(File.Exists(Path.Combine(prj, "T1.pty")))
+    End Sub
+
+    <Fact>
+    Public Sub BuilderComesBackWhenThePreviewCloses()
+        Dim b As frmBuilder = Nothing
+        Launch(Sub(f)
+                   b = CType(f, frmBuilder)
+                   Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
+                   b.cboTypes.Text = "P1"
+                   Raise(b.cboTypes, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                   b.mnuPrintPreview.PerformClick()
+               End Sub,
+               Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick(),
+               UiDriver.Click("OK"))
+        ' The hidden builder ends its dialog; the host's message loop runs on under the preview.
+        Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single().Close()
+        Dim t = Stopwatch.StartNew()
+        While Not b.Visible AndAlso t.ElapsedMilliseconds < 5000
+            Application.DoEvents()
+        End While
+        Assert.True(b.Visible)
+        b.Close()
     End Sub
 End Class
 

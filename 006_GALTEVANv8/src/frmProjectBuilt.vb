@@ -54,6 +54,7 @@ Public Class frmProjectBuilt
             Me.Visible = False
             Me.Close()
             Timer.Enabled = False
+            Exit Sub
         ElseIf PanelBuilder.PrintPreview Then
             ' While a print preview is open, the buttons are not refreshed. The form stays hidden
             ' until the builder reports that it has closed.

@@ -275,7 +275,7 @@ Partial Public Class frmBuilder
 
         newProperty = False
     End Sub
-    Private Sub lstTypesList_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstTypesList_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTypesList.MouseEnter
         ' The list grows to 142 by 340 only while it is at its collapsed height and its items need
         ' more room. lstTypeHeight must hold that collapsed height.
         If lstTypesList.Height = lstTypeHeight And lstTypesList.PreferredHeight > lstTypeHeight Then
@@ -283,7 +283,7 @@ Partial Public Class frmBuilder
         End If
 
     End Sub
-    Private Sub pnlGroup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pnlGroup_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlGroup.MouseEnter
         If lstTypesList.Height > lstTypeHeight Then
             ' Shrinks the list back to the collapsed height whenever it was expanded.
             lstTypesList.Size = New Size(142, lstTypeHeight)

@@ -10,11 +10,15 @@ Partial Public Class frmBuilder
 
 #Region "Form"
     Private Sub frmBuilder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when the form is shown after its ShowDialog has ended (the print
+        ' preview hides it); the form is set up once.
+        If Pages(0) IsNot Nothing Then Exit Sub
         Try
             PanelBuilderClosed = False
             CurrentSelectedType = cmm.INI_Read(iniFileName, "Current Selected Type", strPathINI, "")
             HeightStatusbar = Me.Height
             HeightNoStatusbar = Me.Height - StatusBar.Height
+            lstTypeHeight = lstTypesList.Height
             ' The panel area's position on the form is the sum of its containers' offsets.
             panelLeft = pnlDesign.Left + pnlGroup.Left + pnlType.Left
             insidepanelleft = InsidePanel_0.Left + panelLeft + 1

@@ -134,6 +134,10 @@ Partial Public Class frmBuilder
         strPanelTypeName = cboTypes.Text
         If cboTypes.Focused Then typeChanged = True
     End Sub
+    Private Sub cboTypes_Click(sender As Object, e As EventArgs) Handles cboTypes.Click
+        ' A click selects the whole name, ready to be typed over.
+        cboTypes.SelectAll()
+    End Sub
     Private Sub cboTypes_KeyDown(sender As Object, e As KeyEventArgs) Handles cboTypes.KeyDown
         ' Enter saves in KeyUp; here it only stops the beep.
         If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True

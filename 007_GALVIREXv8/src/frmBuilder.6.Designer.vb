@@ -43,9 +43,8 @@ Partial Class frmBuilder
         Me.TabG_12.Size = New System.Drawing.Size(41, 83)
         Me.TabG_12.TabIndex = 49
         Me.TabG_12.Tag = "12"
-        ToolTip.SetToolTip(Me.TabG_12, "Glass Panels")
+        ToolTip.SetToolTip(Me.TabG_12, "Sliding Door")
         Me.TabG_12.UseVisualStyleBackColor = False
-        Me.TabG_12.Visible = False
         Me.TabG_8.Appearance = System.Windows.Forms.Appearance.Button
         Me.TabG_8.BackgroundImage = CType(resources.GetObject("TabG_8.BackgroundImage"), System.Drawing.Image)
         Me.TabG_8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch

@@ -3,16 +3,10 @@ Partial Public Class frmMountingOptions
 	Dim panelIndex As Integer
 
     ''' <summary>
-    ''' Runs on every close, so the choices are written back whether OK or Close ends the dialog.
+    ''' Writes the choices back when OK ends the dialog; Close leaves the panel as it was.
     ''' </summary>
     Private Sub frmMountingOptions_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-
-
-        If cPanel(panelIndex).Type = cHCPanel.PanelTypes.PT_GlassTopper Then
-            optInsert2.Enabled = False
-        Else
-            optInsert2.Enabled = True
-        End If
+        If DialogResult <> DialogResult.OK Then Exit Sub
 
         If optD.Checked Then
             cPanel(panelIndex).pGlassMountingOption = cHCPanel.GlassTopperMountingOptions.D
@@ -39,6 +33,11 @@ Partial Public Class frmMountingOptions
     End Sub
 
     Private Sub frmMountingOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If cPanel(panelIndex).Type = cHCPanel.PanelTypes.PT_GlassTopper Then
+            optInsert2.Enabled = False
+        Else
+            optInsert2.Enabled = True
+        End If
         ' Other panel types keep the designer defaults: V, steel trim and optInsert4.
         If (cPanel(panelIndex).Type = cHCPanel.PanelTypes.PT_GlassTopper) Or (cPanel(panelIndex).Type = cHCPanel.PanelTypes.PT_FramelessGlass) Then
             Select Case cPanel(panelIndex).pGlassMountingOption
@@ -81,7 +80,7 @@ Partial Public Class frmMountingOptions
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class

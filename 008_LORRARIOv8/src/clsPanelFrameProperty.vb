@@ -178,3 +178,58 @@ Public Class NonFrameFabricColor
         End Get
     End Property
 End Class
+
+''' <summary>
+''' Grid entry for tile cTile(i) (mnuTileProperties): every property reads or writes the tile
+''' when the grid asks.
+''' </summary>
+Public Class cPadProperty
+    Inherits cPanelType
+    Private ReadOnly Index As Integer
+
+    Public Sub New(ByVal s As String, ByVal i As Integer)
+        MyBase.New(s)
+        Index = i
+    End Sub
+
+    <System.ComponentModel.Category("Pad"), System.ComponentModel.ReadOnly(True)>
+    Public ReadOnly Property Name() As String
+        Get
+            Return cTile(Index).TypeSTR
+        End Get
+    End Property
+
+    <System.ComponentModel.Category("Pad"), System.ComponentModel.ReadOnly(True), System.ComponentModel.DisplayName("Part Number")>
+    Public ReadOnly Property PartNumber() As String
+        Get
+            Return cTile(Index).PartNumber
+        End Get
+    End Property
+
+    <System.ComponentModel.Category("Pad"), System.ComponentModel.ReadOnly(True)>
+    Public ReadOnly Property Hight() As HWPAD.TileHeights
+        Get
+            Return cTile(Index).TileHeight
+        End Get
+    End Property
+
+    <System.ComponentModel.Category("Pad"), System.ComponentModel.Description("Click to change color")>
+    Public Property Color() As Color
+        Get
+            Return cTile(Index).ButtonColor
+        End Get
+        Set(ByVal Value As Color)
+            cTile(Index).ButtonColor = Value
+        End Set
+    End Property
+
+    <System.ComponentModel.Category("Pad"), System.ComponentModel.Description("Click to change option")>
+    Public Property Options() As String
+        Get
+            Return cTile(Index).TileOptions
+        End Get
+        Set(ByVal Value As String)
+            cTile(Index).TileOptions = Value
+        End Set
+    End Property
+End Class

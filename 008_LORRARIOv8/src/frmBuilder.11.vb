@@ -122,12 +122,12 @@ Partial Public Class frmBuilder
                     ' Side 1 is the outside face and side 2 the inside face. Either way the panel
                     ' colour itself is also changed.
                     If PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.Outside Then 'Side-1
-                        cPanel(0).PanelColor = cColor.ColorToChangeTo
-                        cPanel(0).OutsidePanel_Color = cColor.ColorToChangeTo
+                        cPanel(selectedPanelIndex).PanelColor = cColor.ColorToChangeTo
+                        cPanel(selectedPanelIndex).OutsidePanel_Color = cColor.ColorToChangeTo
                         Outsidepanel(selectedPanelIndex).BackColor = cColor.ColorToChangeTo
                     ElseIf PopUpLocation = DragButtonLib.v8.PBDragButton.PanelLocations.Inside Then 'Side-2
-                        cPanel(0).PanelColor = cColor.ColorToChangeTo
-                        cPanel(0).InsidePanel_Color = cColor.ColorToChangeTo
+                        cPanel(selectedPanelIndex).PanelColor = cColor.ColorToChangeTo
+                        cPanel(selectedPanelIndex).InsidePanel_Color = cColor.ColorToChangeTo
                         Insidepanel(selectedPanelIndex).BackColor = cColor.ColorToChangeTo
                     End If
 
@@ -501,6 +501,8 @@ Partial Public Class frmBuilder
     End Function
 
     Private Sub frmPanelBuilder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when the form shows after the print preview; the design stays.
+        If _HWPAd IsNot Nothing Then Exit Sub
         Try
             PanelBuilderClosed = False
             CurrentSelectedType = cmm.INI_Read(iniFileName, "Current Selected Type", strPathINI, "")

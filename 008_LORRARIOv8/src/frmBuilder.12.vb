@@ -605,7 +605,10 @@ Partial Public Class frmBuilder
     End Sub
 
     Private Sub lblPowerIndicator_Inside_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblPowerIndicator_Inside.MouseLeave,
-                    lblPowerIndicator_Outside.MouseLeave
+                    lblPowerIndicator_Outside.MouseLeave, lblDoorSwingIndicator.MouseLeave, picNRCOption.MouseLeave, lblFrame0PN.MouseLeave, lblFrame1PN.MouseLeave,
+                    lblFrame2PN.MouseLeave, lblFrame3PN.MouseLeave, lblFrame4PN.MouseLeave, lblFrame5PN.MouseLeave, lblFrame6PN.MouseLeave, lblFrame7PN.MouseLeave,
+                    pnlPartnumber0.MouseLeave, pnlPartnumber1.MouseLeave, pnlPartnumber2.MouseLeave, pnlPartnumber3.MouseLeave, pnlPartnumber4.MouseLeave,
+                    pnlPartnumber5.MouseLeave, pnlPartnumber6.MouseLeave, pnlPartnumber7.MouseLeave
         Status_Text_Icon("", Nothing)
     End Sub
 

@@ -170,4 +170,142 @@ Partial Public Class frmBuilder
     End Sub
 #End Region
 
+#Region "Frame labels, NRC option and colour menus"
+    Private NRCEditing As Boolean
+
+    ''' <summary>
+    ''' A click on a frame's part number or option mark, or on the NRC option mark, picks the panel
+    ''' the panel menu works on; an option mark also offers the catalog view in that menu.
+    ''' </summary>
+    Private Sub lblFrame_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblFrame0PN.MouseDown, lblFrame1PN.MouseDown,
+            lblFrame2PN.MouseDown, lblFrame3PN.MouseDown, lblFrame4PN.MouseDown, lblFrame5PN.MouseDown, lblFrame6PN.MouseDown, lblFrame7PN.MouseDown,
+            pnlPartnumber0.MouseDown, pnlPartnumber1.MouseDown, pnlPartnumber2.MouseDown, pnlPartnumber3.MouseDown, pnlPartnumber4.MouseDown,
+            pnlPartnumber5.MouseDown, pnlPartnumber6.MouseDown, pnlPartnumber7.MouseDown, lblFrame0OPT.MouseDown, lblFrame1OPT.MouseDown,
+            lblFrame2OPT.MouseDown, lblFrame3OPT.MouseDown, lblFrame4OPT.MouseDown, lblFrame5OPT.MouseDown, lblFrame6OPT.MouseDown,
+            lblFrame7OPT.MouseDown, picNRCOption.MouseDown
+        Dim name As String = CType(sender, Control).Name
+        selectedPanelIndex = mComm.ConvertStrToInt(CStr(CType(sender, Control).Tag))
+        NRCEditing = (name = "picNRCOption")
+        OptionEditing = NRCEditing OrElse name.EndsWith("OPT")
+    End Sub
+
+    Private Sub lblFrameOPT_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblFrame0OPT.MouseMove, lblFrame1OPT.MouseMove,
+            lblFrame2OPT.MouseMove, lblFrame3OPT.MouseMove, lblFrame4OPT.MouseMove, lblFrame5OPT.MouseMove, lblFrame6OPT.MouseMove, lblFrame7OPT.MouseMove
+        OptionEditing = True
+        If cPanel(mComm.ConvertStrToInt(CStr(CType(sender, Control).Tag))).Complete Then
+            Status_Text_Icon("Right click for changing options.", Nothing)
+        Else
+            Status_Text_Icon("Option incomplete. Right click for Options.", Nothing)
+        End If
+    End Sub
+
+    Private Sub lblFrameOPT_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles lblFrame0OPT.MouseHover, lblFrame1OPT.MouseHover,
+            lblFrame2OPT.MouseHover, lblFrame3OPT.MouseHover, lblFrame4OPT.MouseHover, lblFrame5OPT.MouseHover, lblFrame6OPT.MouseHover, lblFrame7OPT.MouseHover
+        Dim i As Integer = mComm.ConvertStrToInt(CStr(CType(sender, Control).Tag))
+        If cPanel(i).FrameON_Counter > 0 Then ShowPanelColorOption(i, sender, cPanel(i).PartNumber)
+    End Sub
+
+    Private Sub lblFrameOPT_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles lblFrame0OPT.MouseLeave, lblFrame1OPT.MouseLeave,
+            lblFrame2OPT.MouseLeave, lblFrame3OPT.MouseLeave, lblFrame4OPT.MouseLeave, lblFrame5OPT.MouseLeave, lblFrame6OPT.MouseLeave, lblFrame7OPT.MouseLeave
+        OptionEditing = False
+        ToolTip.ToolTipTitle = Nothing
+    End Sub
+
+    Private Sub lblFramePN_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles lblFrame0PN.MouseHover, lblFrame1PN.MouseHover,
+            lblFrame2PN.MouseHover, lblFrame3PN.MouseHover, lblFrame4PN.MouseHover, lblFrame5PN.MouseHover, lblFrame6PN.MouseHover, lblFrame7PN.MouseHover,
+            pnlPartnumber0.MouseHover, pnlPartnumber1.MouseHover, pnlPartnumber2.MouseHover, pnlPartnumber3.MouseHover, pnlPartnumber4.MouseHover,
+            pnlPartnumber5.MouseHover, pnlPartnumber6.MouseHover, pnlPartnumber7.MouseHover
+        Dim i As Integer = mComm.ConvertStrToInt(CStr(CType(sender, Control).Tag))
+        SetToolTips(sender, lblFramePN(i).Text, mPanelInfo.ConvertPanelType_PT_STR(cPanel(i).Type), ToolTipIcon.Info)
+    End Sub
+
+    Private Sub picNRCOption_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles picNRCOption.MouseHover
+        ShowPanelColorOption(0, sender, cPanel(0).NRCPartnumber, True)
+    End Sub
+
+    Private Sub lblDoorSwingIndicator_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblDoorSwingIndicator.MouseMove
+        Status_Text_Icon("Door swing " & cPanel(0).DoorSwing.ToString & ", handle " & cPanel(0).DoorHandle.ToString, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The dashed guide of the highest a type may stand: 120" (2 pixels an inch) above the base rail.
+    ''' </summary>
+    Private Sub pnlDesign_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles pnlDesign.Paint
+        If printPreview OrElse cPanel(0) Is Nothing OrElse cPanel(0).Type = cHWPanel.PanelTypes.PT_None Then Exit Sub
+        Dim y As Integer = pnlType.Top + OutsideBaseRail.Top - 240
+        Using p As New Pen(Color.CornflowerBlue) With {.DashStyle = Drawing2D.DashStyle.Dash}
+            e.Graphics.DrawLine(p, 0, y, pnlDesign.Width, y)
+        End Using
+        e.Graphics.DrawString("Max Height 120""", New Font("Arial", 7), Brushes.Fuchsia, 1, y - 13)
+    End Sub
+
+    Private Sub mnuPopupPanel_Opened(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPopupPanel.Opened
+        mnuCClearAll.Enabled = CheckIfTilesPlaced()
+        mnuCMatch.Enabled = mnuCClearAll.Enabled
+        mnuCRemoveTop.Enabled = cPanel(0).StackOnCount > 0
+        mnuCRemoveAll.Enabled = mnuCRemoveTop.Enabled
+        mnuCatalogView_Panel.Visible = OptionEditing
+        OptionEditing = False
+    End Sub
+
+    ''' <summary>
+    ''' Reads the options of the frame, or of the NRC cover, from the catalog and shows the frame.
+    ''' </summary>
+    Private Sub mnuCatalogView_Panel_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mnuCatalogView_Panel.MouseDown
+        Dim i As Integer = selectedPanelIndex
+        mReadCatalog.GetCatalogReader(i, If(NRCEditing, cPanel(0).NRCPartnumber, cPanel(i).PartNumber), "36", True, NRCEditing, True)
+        CatalogView_Panel(i, True, True, "36", NRCEditing)
+        UpdateFrameProperty(i)
+    End Sub
+
+    Private Sub mnuPopupTile_Opened(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPopupTile.Opened
+        ' Special and markerboard tiles have no catalog options.
+        mnuCatalogView_Tile.Enabled = cTile(IntcurrentTile).Type <> HWPAD.TileTypes.Special AndAlso cTile(IntcurrentTile).Type <> HWPAD.TileTypes.Markerboard
+    End Sub
+
+    Private Sub mnuTileProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuTileProperties.Click, mnuCatalogView_Tile.Click
+        ElementPropertyGrid.SelectedObject = Nothing
+        If cTile(IntcurrentTile).Placed Then ElementPropertyGrid.SelectedObject = New cPadProperty(strsifTag3, IntcurrentTile)
+        ElementPropertyGrid.BringToFront()
+        C1DockingTab1.SelectedTab = c1dtpProperties1
+    End Sub
+
+    Private Sub mnuTileToDefault_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuTileToDefault.Click
+        cTile(IntcurrentTile).ButtonColor = picStatusBarColor.BackColor
+        cTile(IntcurrentTile).ACADColor = cColor.FindACAD_Color(picStatusBarColor.BackColor)
+        typeChanged = True
+    End Sub
+
+    Private Sub mnuDefaultToTile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDefaultToTile.Click
+        picStatusBarColor.BackColor = cTile(IntcurrentTile).ButtonColor
+        My.Settings.FabricColor = picStatusBarColor.BackColor
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>
+    ''' The colour of the face (PopUpLocation) of the panel last clicked.
+    ''' </summary>
+    Private Function PanelFaceColor() As Color
+        Return If(PopUpLocation = PanelLocations.Inside, cPanel(selectedPanelIndex).InsidePanel_Color, cPanel(selectedPanelIndex).OutsidePanel_Color)
+    End Function
+
+    Private Sub mnuPanelToDefault_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPanelToDefault.Click
+        Dim i As Integer = selectedPanelIndex
+        If PopUpLocation = PanelLocations.Inside Then cPanel(i).InsidePanel_Color = picStatusBarColor.BackColor : Insidepanel(i).BackColor = picStatusBarColor.BackColor
+        If PopUpLocation = PanelLocations.Outside Then cPanel(i).OutsidePanel_Color = picStatusBarColor.BackColor : Outsidepanel(i).BackColor = picStatusBarColor.BackColor
+        typeChanged = True
+    End Sub
+
+    Private Sub mnuDefultToPanel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDefultToPanel.Click
+        picStatusBarColor.BackColor = PanelFaceColor()
+        My.Settings.FabricColor = picStatusBarColor.BackColor
+        My.Settings.Save()
+    End Sub
+
+    Private Sub mnuPanelColorEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPanelColorEdit.Click
+        EditTileColor(PanelFaceColor(), False, True)
+        typeChanged = True
+    End Sub
+#End Region
+
 End Class

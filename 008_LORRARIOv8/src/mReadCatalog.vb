@@ -36,7 +36,7 @@ Module mReadCatalog
         Dim Options As String = Nothing
 
         If EditOption Then
-            If isFrame Then
+            If isFrame And Not isNRC Then
                 If cPanel(Index).FrameON_Counter > 0 And cPanel(Index).FrameOptions <> "" Then Options = cPanel(Index).FrameOptions
             ElseIf isNRC Then
                 If cPanel(Index).NRCON_Counter > 0 And cPanel(Index).NRCOptions <> "" Then Options = cPanel(Index).NRCOptions

@@ -7,7 +7,7 @@
 '   DUMP                    prints the drawing: layers, blocks, block references with attributes and handles
 '   OPEN <file>             reads a drawing text (format in DrawingText.vb) into the drawing
 '   SETVAR <name> <value>   sets a system variable: PROGRAM (prjwrksp: the workspace program), VIEWDIR (x,y,z)
-'   CLICK <control>         clicks a button of an open window, by its name or caption (what the mouse would do)
+'   CLICK <control>         clicks a button or menu item of an open window, by its name or caption (what the mouse would do)
 '   PICK <list> <item>      selects the item with that text in a list box of an open window
 '   WAIT <milliseconds>     lets the windows run that long before the next line
 '   QUIT                    calls Terminate and ends; so does the end of the input
@@ -115,6 +115,8 @@ Public Module Host
                 Case "WAIT"
                     resumeAt = Date.Now.AddMilliseconds(CInt(arg))
                 Case "CLICK"
+                    Dim item = MenuItems().FirstOrDefault(Function(x) Same(x.Name, arg) OrElse Same(x.Text, arg))
+                    If item IsNot Nothing Then item.PerformClick() : Return
                     Dim button = DirectCast(Find(arg), Button)
                     If Not button.Enabled Then Console.WriteLine(arg & " is disabled.")
                     button.PerformClick()
@@ -142,12 +144,23 @@ Public Module Host
 
     ''' <summary>The control with this name or caption in the open windows, newest window first.</summary>
     Private Function Find(name As String) As Control
-        Dim same = Function(a As String) String.Equals(a.Replace("&", ""), name, StringComparison.OrdinalIgnoreCase)
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Reverse()
-            Dim c = Controls(f).FirstOrDefault(Function(x) same(x.Name) OrElse same(x.Text))
+            Dim c = Controls(f).FirstOrDefault(Function(x) Same(x.Name, name) OrElse Same(x.Text, name))
             If c IsNot Nothing Then Return c
         Next
         Throw New ArgumentException("no control " & name & " in an open window")
+    End Function
+
+    ''' <summary>The menu items of the open windows, newest window first.</summary>
+    Private Function MenuItems() As IEnumerable(Of ToolStripMenuItem)
+        Dim all As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripMenuItem)) = Nothing
+        all = Function(items) items.OfType(Of ToolStripMenuItem)().SelectMany(Function(x) {x}.Concat(all(x.DropDownItems)))
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Reverse().
+            SelectMany(Function(f) Controls(f).OfType(Of MenuStrip)().SelectMany(Function(m) all(m.Items)))
+    End Function
+
+    Private Function Same(a As String, b As String) As Boolean
+        Return String.Equals(a.Replace("&", ""), b, StringComparison.OrdinalIgnoreCase)
     End Function
 
     Private Function Controls(c As Control) As IEnumerable(Of Control)
