@@ -94,28 +94,21 @@ Public Class LorrarioTests
 
     <Fact>
     Public Sub NrcCoverOptionsAreReadFromTheCatalog()
-        Dim cat As String = Path.Combine(prj, "nrc.cat")
-        File.WriteAllLines(cat, {"P HAN NRC-36-PNPN 35 3 - NRC - Cover", "O HAN NRC-36-PNPN FINISH COLOR BK 2 Black"})
-        Environment.SetEnvironmentVariable("CATALOG_READER_DATA", cat)
-        Try
-            Launch(Sub(f)
-                       Dim b = CType(f, frmBuilder)
-                       Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
-                       Assert.Equal({"NJNN-32xx-SE", "NRC-xx-PNPN"}, {b.lblFrame0PN.Text, b.lblNRCPartnumber.Text})
-                       Raise(b.picNRCOption, "OnMouseDown", RightClick)
-                       Raise(b.mnuCatalogView_Panel, "OnMouseDown", LeftClick)
-                       Assert.Equal({"Cover", "?"}, {mDeclare.cPanel(0).NRCOption.PD, mDeclare.cPanel(0).NRCOption.ONs(1, 1)})
-                       b.Close()
-                   End Sub,
-                   Sub(o)
-                       Dim dlg = CType(o, frmOptions_Panel)
-                       dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
-                       dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
-                       dlg.cmdOK.PerformClick()
-                   End Sub)
-        Finally
-            Environment.SetEnvironmentVariable("CATALOG_READER_DATA", Nothing)
-        End Try
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.picSuperBase32, "OnMouseDown", LeftClick)
+                   Assert.Equal({"NJNN-32xx-SE", "NRC-xx-PNPN"}, {b.lblFrame0PN.Text, b.lblNRCPartnumber.Text})
+                   Raise(b.picNRCOption, "OnMouseDown", RightClick)
+                   Raise(b.mnuCatalogView_Panel, "OnMouseDown", LeftClick)
+                   Assert.Equal({"Cover", "?"}, {mDeclare.cPanel(0).NRCOption.PD, mDeclare.cPanel(0).NRCOption.ONs(1, 1)})
+                   b.Close()
+               End Sub,
+               Sub(o)
+                   Dim dlg = CType(o, frmOptions_Panel)
+                   dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
+                   dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
+                   dlg.cmdOK.PerformClick()
+               End Sub)
     End Sub
 
     <Fact>

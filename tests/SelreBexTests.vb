@@ -109,4 +109,22 @@ Public Class SelreBexTests
             End Using
         End Using
     End Sub
+    <Fact>
+    Public Sub DeletingSelectedTypesRemovesTheirFilesAndListEntries()
+        Dim d As String = TempPath("")
+        For Each f In {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif", "SIFFILES/36T1.sif", "SIFFILES/24AT1.sif", "T2.pty"}
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(d, f)))
+            File.WriteAllText(Path.Combine(d, f), "")
+        Next
+        Using lst As New ListBox With {.SelectionMode = SelectionMode.MultiExtended}, frm As New Form
+            frm.Controls.Add(lst)
+            lst.Items.AddRange({"T1.pty", "T2.pty"})
+            lst.SetSelected(0, True)
+            Using New UiDriver(UiDriver.Click("Yes"))
+                Assert.True(New cComm().DeletPanelTypeSelected(lst, d, d & "\3DSYM", d & "\SIFFILES", ".pty"))
+            End Using
+            Assert.Equal({"T2.pty"}, lst.Items.Cast(Of String))
+        End Using
+        Assert.Equal({"24AT1.sif", "T2.pty"}, Directory.GetFiles(d, "*", SearchOption.AllDirectories).Select(AddressOf Path.GetFileName).OrderBy(Function(x) x))
+    End Sub
 End Class

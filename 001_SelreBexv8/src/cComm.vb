@@ -129,11 +129,18 @@ Public Class cComm
     End Function
 
     ''' <summary>
-    ''' Deletes the type's .pty in the project folder, its .msb in the 3DSYM folder and its .sif in the
-    ''' SIFFILES folder.
+    ''' Deletes the type's .pty in the project folder, its .msb in the 3DSYM folder, and its .Jpeg and
+    ''' .sif files (&lt;type&gt;.sif and one &lt;width&gt;&lt;type&gt;.sif per width) in the SIFFILES folder.
     ''' </summary>
     Public Sub DeleteFiles(ByVal typeName As String, ByVal projectPath As String, ByVal sym3DDir As String, ByVal sifDir As String)
-        For Each f As String In {projectPath & "\" & typeName & ".pty", sym3DDir & "\" & typeName & ".msb", sifDir & "\" & typeName & ".sif"}
+        Dim files As New List(Of String) From {projectPath & "\" & typeName & ".pty", sym3DDir & "\" & typeName & ".msb", sifDir & "\" & typeName & ".Jpeg"}
+        If Directory.Exists(sifDir) Then
+            For Each f As String In Directory.GetFiles(sifDir, "*.sif")
+                Dim n As String = Path.GetFileNameWithoutExtension(f)
+                If n.EndsWith(typeName, StringComparison.OrdinalIgnoreCase) AndAlso IsNumeric("0" & n.Substring(0, n.Length - typeName.Length)) Then files.Add(f)
+            Next
+        End If
+        For Each f As String In files
             If File.Exists(f) Then File.Delete(f)
         Next
     End Sub

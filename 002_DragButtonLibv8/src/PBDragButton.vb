@@ -44,7 +44,7 @@ Public Class PBDragButton
     Private Tile_Image As Image                                 'Tile Image
     Private Tile_StackOnLevelSTR As String                      'Text of StackOnLevel 
     Private Tile_Bottom As Integer                              'TileBottom
-    Private Tile_ForeColor As Color                             'Tile Foreground Color
+    Private Tile_ForeColor As Color = Color.Black               'Tile Foreground Color
     Private Tile_Complete As Boolean                            'Tile Complete
 
     Private Tile_ToolTipText As String                          'Tile MouseOver ToolTip Text
