@@ -162,6 +162,7 @@ Public Class GalvirexTests
 
     <Fact>
     Public Sub TypeSavedByEnterOpensAgainWithItsFrameTilesAndOptionsAndIsDeletedFromTheList()
+        Dim saved = {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif"}.Select(Function(n) Path.Combine(prj, n))
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
@@ -171,9 +172,7 @@ Public Class GalvirexTests
                    b.cboTypes.Text = "T1"
                    b.txtPanelTypeDescription.Text = "Desk"
                    Raise(b.cboTypes, "OnKeyUp", New KeyEventArgs(Keys.Enter))
-                   For Each saved In {"T1.pty", "3DSYM/T1.msb", "SIFFILES/T1.Jpeg", "SIFFILES/24T1.sif"}
-                       Assert.True(File.Exists(Path.Combine(prj, saved)), saved)
-                   Next
+                   Assert.All(saved, Sub(n) Assert.True(File.Exists(n), n))
                    Assert.Contains("PN=VZFF-4224-NYNHNA", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
                    b.mnuNew.PerformClick()
                    b.lstTypesList.SelectedIndex = 0
@@ -186,7 +185,7 @@ Public Class GalvirexTests
                    Assert.Empty(b.lstTypesList.Items)
                    b.mnuClose.PerformClick()
                End Sub, AddressOf Options, UiDriver.Click("Yes"))
-        Assert.False(File.Exists(Path.Combine(prj, "T1.pty")))
+        Assert.All(saved, Sub(n) Assert.False(File.Exists(n), n))
     End Sub
 
     <Fact>
