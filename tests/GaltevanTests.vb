@@ -71,12 +71,6 @@ Public Class GaltevanTests
         Return Windows().Single()
     End Function
 
-    Private Shared ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
-
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Function Bytes(i As Icon) As Byte()
         Dim m As New MemoryStream
         i.Save(m)

@@ -10,46 +10,11 @@ Imports Xunit
 ''' </summary>
 <Collection("Galvirex")>
 Public Class GalvirexTests
-    Private ReadOnly prj As String = Path.Combine(Path.GetTempPath(), "ga" & Guid.NewGuid().ToString("N"), "Demo.PRJ")
-    Private Shared ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
-
-    Public Sub New()
-        For Each d In {"3DSYM", "DRAWINGS", "SIFFILES"}
-            Directory.CreateDirectory(Path.Combine(prj, d))
-        Next
-        File.WriteAllLines(New cComm().iniPath("GALVIREX"), {"[GALVIREX]", "Project Path=" & prj, "Project Name=Demo",
-            "3DSym Path=" & prj & "\3DSYM", "SIF Path=" & prj & "\SIFFILES", "Catalog Code=HHN"})
-    End Sub
+    Private ReadOnly prj As String = NewProject("GALVIREX", "HHN")
 
     ''' <summary>Launches the builder; each step gets the next new modal window, the builder first.</summary>
     Private Shared Sub Launch(ParamArray steps As Action(Of Form)())
-        Dim todo As New Queue(Of Action(Of Form))(steps), seen As New HashSet(Of Form), err As Exception = Nothing
-        Dim idle As EventHandler =
-            Sub(s, e)
-                Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso Not seen.Contains(x))
-                If f Is Nothing OrElse todo.Count = 0 Then Return
-                seen.Add(f)
-                Try
-                    todo.Dequeue()(f)
-                Catch ex As Exception
-                    err = If(err, ex)
-                    todo.Clear()
-                    mDeclare.typeChanged = False
-                    f.Close()
-                End Try
-            End Sub
-        AddHandler Application.Idle, idle
-        Try
-            Call New cPBHC().LaunchPanelBuilder(True, False, "R1")
-        Finally
-            RemoveHandler Application.Idle, idle
-        End Try
-        If err IsNot Nothing Then Throw New Exception("step failed", err)
-        Assert.Empty(todo)
-    End Sub
-
-    Private Shared Sub Raise(c As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+        Answering(Sub() Call New cPBHC().LaunchPanelBuilder(True, False, "R1"), Sub() mDeclare.typeChanged = False, steps)
     End Sub
 
     ''' <summary>Drags a tile out of a palette box and lets go of it with its corner at x, y.</summary>

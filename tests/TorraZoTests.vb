@@ -37,20 +37,7 @@ Public Class TorraZoTests
 
     ''' <summary>Runs act; each step answers the next modal window, also one that an earlier step opens.</summary>
     Private Shared Sub Answering(act As Action, ParamArray steps As Action(Of Form)())
-        Dim todo As New Queue(Of Action(Of Form))(steps), seen As New HashSet(Of Form)
-        Dim idle As EventHandler = Sub(s, e)
-                                       Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso Not seen.Contains(x))
-                                       If f Is Nothing OrElse todo.Count = 0 Then Return
-                                       seen.Add(f)
-                                       todo.Dequeue()(f)
-                                   End Sub
-        AddHandler Application.Idle, idle
-        Try
-            act()
-        Finally
-            RemoveHandler Application.Idle, idle
-        End Try
-        Assert.Empty(todo)
+        Ui.Answering(act, Nothing, steps)
     End Sub
 
     Private Function PrintSetting(key As String) As String

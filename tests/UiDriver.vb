@@ -46,3 +46,57 @@ Friend Class UiDriver
         RemoveHandler Application.Idle, AddressOf OnIdle
     End Sub
 End Class
+
+''' <summary>
+''' What the builder and preview tests share: clicks raised on controls, and answering nested modal windows.
+''' </summary>
+Friend Module Ui
+    Friend ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+    Friend ReadOnly RightClick As New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)
+
+    ''' <summary>Calls the control's (or menu item's) protected On... method, as the mouse or keyboard would.</summary>
+    Friend Sub Raise(c As Object, name As String, e As EventArgs)
+        c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Runs act; each step gets the next new modal window, also one that an earlier step opens. A failing step
+    ''' ends the run (onFail, then the window is closed) and its error is thrown afterwards.
+    ''' </summary>
+    Friend Sub Answering(act As Action, onFail As Action, ParamArray steps As Action(Of Form)())
+        Dim todo As New Queue(Of Action(Of Form))(steps), seen As New HashSet(Of Form), err As Exception = Nothing
+        Dim idle As EventHandler =
+            Sub(s, e)
+                Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso Not seen.Contains(x))
+                If f Is Nothing OrElse todo.Count = 0 Then Return
+                seen.Add(f)
+                Try
+                    todo.Dequeue()(f)
+                Catch ex As Exception
+                    err = If(err, ex)
+                    todo.Clear()
+                    onFail?.Invoke()
+                    f.Close()
+                End Try
+            End Sub
+        AddHandler Application.Idle, idle
+        Try
+            act()
+        Finally
+            RemoveHandler Application.Idle, idle
+        End Try
+        If err IsNot Nothing Then Throw New Exception("step failed", err)
+        Xunit.Assert.Empty(todo)
+    End Sub
+
+    ''' <summary>A project folder with its three subfolders, named in the product's INI as the current project.</summary>
+    Friend Function NewProject(product As String, catalogCode As String) As String
+        Dim prj As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), "Demo.PRJ")
+        For Each d In {"3DSYM", "DRAWINGS", "SIFFILES"}
+            IO.Directory.CreateDirectory(IO.Path.Combine(prj, d))
+        Next
+        IO.File.WriteAllLines(New SelreBex.v8.cComm().iniPath(product), {"[" & product & "]", "Project Path=" & prj, "Project Name=Demo",
+            "3DSym Path=" & prj & "\3DSYM", "SIF Path=" & prj & "\SIFFILES", "Catalog Code=" & catalogCode})
+        Return prj
+    End Function
+End Module
