@@ -199,6 +199,24 @@ Public Class GalvirexTests
         Assert.Equal({"Fabric/Outside/2 Fabric/Inside/4", "Fabric/Outside/4 Fabric/Inside/4", "Fabric/Inside/4 Fabric/Outside/2", ""}, steps)
     End Sub
 
+    <Fact>
+    Public Sub A72InchTileReachesFromThe74InchFrameIntoItsStackAndGoesBackWithoutOne()
+        Dim seen As New List(Of String)
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.Ex_BaseFrame_5, "OnMouseDown", LeftClick)
+                   Drop(b.Ex_Laminate8, mDeclare.outsidepanelleft, mDeclare.Tile_Level8)
+                   seen.Add(String.Join(" ", Placed()))
+                   Raise(b.Ex_AddFrame_0, "OnMouseMove", LeftClick)
+                   Raise(b.Ex_AddFrame_0, "OnMouseDown", LeftClick)
+                   Drop(b.Ex_Laminate8, mDeclare.outsidepanelleft, mDeclare.Tile_Level9)
+                   seen.Add(String.Join(" ", Placed()) & " " & mDeclare.cTile(0).PartNumber)
+                   mDeclare.typeChanged = False
+                   b.mnuClose.PerformClick()
+               End Sub, AddressOf Options)
+        Assert.Equal({"", "Laminate/Outside/9 VZTI-72xx-DNN"}, seen)
+    End Sub
+
     ''' <summary>The builder hides behind TorraZo's preview (its ShowDialog ends) and shows again when the preview closes.</summary>
     <Fact>
     Public Sub PreviewAndPrintOfSavedTypesHideTheBuilderUntilThePreviewCloses()

@@ -621,8 +621,9 @@ Partial Public Class frmBuilder
     End Sub
 
     ''' <summary>
-    ''' Finds the face and level under tile i. It fits when its middle is over a face, it lies in
-    ''' one frame of the stack, and it covers no other tile on that face.
+    ''' Finds the face and level under tile i. It fits when its middle is over a face, it lies
+    ''' between the bottom of the base frame and the top of the stack (as for Ctrl-insert, a tile
+    ''' may reach from one frame into the next), and it covers no other tile on that face.
     ''' </summary>
     Private Function TileFits(ByVal i As Integer, ByRef loc As PBDragButton.PanelLocations, ByRef lvl As Short) As Boolean
         Dim mid As Integer = cTile(i).Left + cTile(i).Width \ 2
@@ -635,7 +636,7 @@ Partial Public Class frmBuilder
         End If
         lvl = CheckTileLevel(cTile(i).Top)
         Dim steps As Integer = cTile(i).TileHeight \ 24
-        If lvl - steps < 0 OrElse FrameOfStep(lvl) < 0 OrElse FrameOfStep(lvl) <> FrameOfStep(lvl - steps + 1) Then Return False
+        If lvl - steps < 0 OrElse FrameOfStep(lvl) < 0 Then Return False
         For j As Integer = 0 To 19
             If j <> i AndAlso cTile(j).Placed AndAlso cTile(j).PanelLocation = loc Then
                 If lvl - steps < cTile(j).Level And cTile(j).Level - cTile(j).TileHeight \ 24 < lvl Then Return False
