@@ -5,10 +5,6 @@
 Public Class cCursor
     Public customCursors(6) As Cursor
 
-    Public Sub New()
-        LoadCustomCursors()
-    End Sub
-
     Public Sub LoadCustomCursors()
         customCursors(0) = Cursors.Default
         customCursors(1) = Cursors.SizeAll

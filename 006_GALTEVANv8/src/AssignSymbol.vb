@@ -260,6 +260,7 @@ Public Class AssignSymbol
         Dim Symbol2d As String = values(2)
         Dim Symbol3d As String = values(3)
         Dim CatalogCode As String = values(0)
+        Dim EnterpriseCode As String = If(psEnterpriseCode, values(4))
         Dim Options As String = values(5)
         Dim IText As String = values(6)
         Dim IText2 As String = values(7)
@@ -305,8 +306,8 @@ Public Class AssignSymbol
 
                     ElseIf attDefsEnterpriseCode.Contains(acAttRef.Tag) Then
 
-                        If CommonValid.str(If(psEnterpriseCode, values(4))) Then
-                            acAttRef.TextString = If(psEnterpriseCode, values(4))
+                        If CommonValid.str(EnterpriseCode) Then
+                            acAttRef.TextString = EnterpriseCode
                         End If
 
                     ElseIf attDefsCatalogCode.Contains(acAttRef.Tag) Then

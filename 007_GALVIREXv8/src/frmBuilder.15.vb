@@ -100,6 +100,10 @@ Partial Public Class frmBuilder
         PanelOptions(6) = PanelOptions6
         Outsidepanel = {OutsidePanel_0, OutsidePanel_1, OutsidePanel_2, OutsidePanel_3}
         Insidepanel = {InsidePanel_0, InsidePanel_1, InsidePanel_2, InsidePanel_3}
+        For X As Integer = 0 To 3
+            Outsidepanel(X).Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
+            Insidepanel(X).Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
+        Next
         lblFramePN = {lblFrame0PN, lblFrame1PN, lblFrame2PN, lblFrame3PN}
         lblFrameOPT = {lblFrame0OPT, lblFrame1OPT, lblFrame2OPT, lblFrame3OPT}
         pnlPartnumber = {pnlPartnumber0, pnlPartnumber1, pnlPartnumber2, pnlPartnumber3}
@@ -282,10 +286,6 @@ Partial Public Class frmBuilder
         Dim YBT As Integer = OutsidePanel_raceway.Top - PnlHeight
         If index >= 1 Then YBT = Outsidepanel(index - 1).Top - PnlHeight
         pnlType.Visible = True
-        For X As Integer = 0 To 3
-            Outsidepanel(X).Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
-            Insidepanel(X).Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
-        Next
         Insidepanel(index).Height = PnlHeight
         Insidepanel(index).Top = YBT
         Insidepanel(index).Left = Insidepanel(0).Left
@@ -728,14 +728,6 @@ Partial Public Class frmBuilder
             .Set4ACADColor = If(c4.IsEmpty, "", cColor.FindACAD_Color(c4))
         End With
     End Sub
-
-    ''' <summary>
-    ''' Extra light block sets: one for each level where inside and outside tiles meet, less the
-    ''' set that comes with the panel.
-    ''' </summary>
-    Private Function Need_LightBlock() As Double
-        Return Share_Needed_LightBlock()
-    End Function
 
     ''' <summary>
     ''' Levels of the base frame where a tile meets on one face only; each takes half a light

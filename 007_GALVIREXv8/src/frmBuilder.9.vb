@@ -130,7 +130,7 @@ Partial Public Class frmBuilder
         ' Only full and open panels get extra light blocks. Every other panel type returns 0.
         If cPanel(0).Type = cHCPanel.PanelTypes.PT_Full Or cPanel(0).Type = cHCPanel.PanelTypes.PT_Open Then
 
-            Dim iAdd As Double = Need_LightBlock()
+            Dim iAdd As Double = Share_Needed_LightBlock()
             If iAdd >= 0 Then
                 Return iAdd
             Else

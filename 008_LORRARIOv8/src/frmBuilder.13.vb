@@ -89,7 +89,6 @@ Partial Public Class frmBuilder
             StackOn_Remove(n)
             Exit Sub
         End If
-        boolFTCAdded = True
         Dim finish() As HWPAD.TileTypes = {HWPAD.TileTypes.Fabric, HWPAD.TileTypes.Wood, HWPAD.TileTypes.Open_PT}
         Dim pair() As String = cPanel(0).FTCType.ToString.Split("_"c)
         For s As Integer = 1 To 2
@@ -155,7 +154,7 @@ Partial Public Class frmBuilder
         mouseX = e.X : mouseY = e.Y
         Dim p As Point = PointToClient(Cursor.Position)
         cTile(i).TileMove(p.X - mouseX, p.Y - mouseY)
-        Dragging = True : Captured = True : Captured_Index = i
+        Dragging = True
     End Sub
 
     Private Sub TileMouseMove(ByVal idx As Integer)
@@ -173,7 +172,7 @@ Partial Public Class frmBuilder
     ''' back to where it was.
     ''' </summary>
     Private Sub TileMouseUp(ByVal idx As Integer, ByVal existing As Boolean)
-        Dragging = False : Captured = False
+        Dragging = False
         Dim side As PanelLocations
         Dim p As Integer = TileDropPanel(idx, side)
         If p < 0 Then
@@ -302,7 +301,7 @@ Partial Public Class frmBuilder
         IntcurrentTile = CType(sender, HWPAD).Index
         If e.Button = MouseButtons.Left AndAlso Not mReadCatalog.RunCatalog Then
             mouseX = e.X : mouseY = e.Y
-            Dragging = True : Captured = True : Captured_Index = IntcurrentTile
+            Dragging = True
             cTile(IntcurrentTile).BringToFront()
         End If
     End Sub

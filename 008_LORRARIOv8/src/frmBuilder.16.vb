@@ -227,6 +227,8 @@ Partial Public Class frmBuilder
         Status_Text_Icon("Door swing " & cPanel(0).DoorSwing.ToString & ", handle " & cPanel(0).DoorHandle.ToString, Nothing)
     End Sub
 
+    Private ReadOnly maxHeightFont As New Font("Arial", 7)
+
     ''' <summary>
     ''' The dashed guide of the highest a type may stand: 120" (2 pixels an inch) above the base rail.
     ''' </summary>
@@ -236,7 +238,7 @@ Partial Public Class frmBuilder
         Using p As New Pen(Color.CornflowerBlue) With {.DashStyle = Drawing2D.DashStyle.Dash}
             e.Graphics.DrawLine(p, 0, y, pnlDesign.Width, y)
         End Using
-        e.Graphics.DrawString("Max Height 120""", New Font("Arial", 7), Brushes.Fuchsia, 1, y - 13)
+        e.Graphics.DrawString("Max Height 120""", maxHeightFont, Brushes.Fuchsia, 1, y - 13)
     End Sub
 
     Private Sub mnuPopupPanel_Opened(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPopupPanel.Opened

@@ -396,11 +396,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         ''' this reference's attributes.</summary>
         Public Overrides ReadOnly Property GeometricExtents As Extents3d
             Get
-                Dim points As New List(Of Point3d)
+                Dim points As New List(Of Point3d), m = BlockTransform
                 For Each e In Definition.Live.OfType(Of Entity).Where(Function(x) TypeOf x IsNot AttributeDefinition)
                     Dim box = e.GeometricExtents, a = box.MinPoint, b = box.MaxPoint
                     For Each p In {a, b, New Point3d(a.X, b.Y, a.Z), New Point3d(b.X, a.Y, b.Z)}
-                        points.Add(BlockTransform.Apply(p))
+                        points.Add(m.Apply(p))
                     Next
                 Next
                 points.AddRange(Live.OfType(Of Entity).Select(Function(x) x.Pos))

@@ -44,7 +44,7 @@ Namespace Autodesk.AutoCAD.Runtime
             Return New RXClass(DxfName)
         End Function
 
-        ''' <summary>The DXF name of the object's class; the drawing text uses it as the line's keyword.</summary>
+        ''' <summary>The DXF name of the object's class, as GetRXClass reports it.</summary>
         Friend Overridable ReadOnly Property DxfName As String
             Get
                 Return Me.GetType().Name.ToUpperInvariant()
