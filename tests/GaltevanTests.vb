@@ -54,16 +54,6 @@ Public Class GaltevanTests
         Return Application.OpenForms.OfType(Of frmProjectBuilt).ToArray()
     End Function
 
-    ''' <summary>Lets the windows run until the condition holds (at most 10 s).</summary>
-    Private Shared Sub WaitFor(condition As Func(Of Boolean))
-        Dim till = Date.Now.AddSeconds(10)
-        Do Until condition() OrElse Date.Now > till
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Assert.True(condition())
-    End Sub
-
     ''' <summary>Starts the command and waits for its project window.</summary>
     Private Shared Function Start(command As String) As frmProjectBuilt
         Run(command)
@@ -122,9 +112,7 @@ Public Class GaltevanTests
                                End Using
                                Dim top = HW.mDeclare.panelTop + b.OutsidePanel_0.Top
                                For Each x In {HW.mDeclare.outsidepanelleft, HW.mDeclare.insidepanelleft}
-                                   Raise(b.Ex_Painted0, "OnMouseDown", LeftClick)
-                                   HW.mDeclare.cTile(HW.mTileInfo.IntcurrentTile).Location = New Point(x, top)
-                                   Raise(b.Ex_Painted0, "OnMouseUp", LeftClick)
+                                   LorrarioTests.Drop(b.Ex_Painted0, x, top)
                                Next
                                b.cboTypes.Text = "T2"
                                Raise(b.cboTypes, "OnKeyDown", New KeyEventArgs(Keys.Enter))

@@ -24,14 +24,6 @@ Public Class GalvirexTests
         Raise(box, "OnMouseUp", LeftClick)
     End Sub
 
-    Private Shared Sub WaitFor(done As Func(Of Boolean))
-        Dim sw = Stopwatch.StartNew()
-        While Not done() AndAlso sw.ElapsedMilliseconds < 20000
-            Application.DoEvents()
-        End While
-        Assert.True(done())
-    End Sub
-
     Private Shared Function Placed() As String()
         Return mDeclare.cTile.Where(Function(t) t.Placed).Select(Function(t) t.Type.ToString & "/" & t.PanelLocation.ToString & "/" & t.Level).ToArray()
     End Function

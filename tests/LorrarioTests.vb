@@ -18,7 +18,7 @@ Public Class LorrarioTests
     End Sub
 
     ''' <summary>Drags a tile out of a palette box and lets go of it with its corner at x, y.</summary>
-    Private Shared Sub Drop(box As PictureBox, x As Integer, y As Integer)
+    Friend Shared Sub Drop(box As PictureBox, x As Integer, y As Integer)
         Raise(box, "OnMouseDown", LeftClick)
         mDeclare.cTile(mTileInfo.IntcurrentTile).Location = New Point(x, y)
         Raise(box, "OnMouseUp", LeftClick)
@@ -196,11 +196,7 @@ Public Class LorrarioTests
                UiDriver.Click("OK"))
         ' The hidden builder ends its dialog; the host's message loop runs on under the preview.
         Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single().Close()
-        Dim t = Stopwatch.StartNew()
-        While Not b.Visible AndAlso t.ElapsedMilliseconds < 5000
-            Application.DoEvents()
-        End While
-        Assert.True(b.Visible)
+        WaitFor(Function() b.Visible)
         b.Close()
     End Sub
 End Class

@@ -49,23 +49,16 @@ Public Class SelreBexTests
     <Fact>
     Public Sub ColourPickerReturnsThePickedSlotAndPalettesRoundTrip()
         Dim c As New cColorACAD, f As String = TempPath(".pbp")
-        Dim picked As Boolean
-        Dim onIdle As EventHandler =
-            Sub()
-                Dim frm = Application.OpenForms.OfType(Of Form).FirstOrDefault(Function(x) x.Name = "frmColorPicker" AndAlso x.Visible)
-                If frm Is Nothing OrElse picked Then Return
-                picked = True
+        Answering(Sub() c.LoadColorPicker(Color.White, "255 65280 16711680", "RED GREEN BLUE"), Nothing,
+            Sub(frm)
+                Assert.Equal("frmColorPicker", frm.Name)
                 Dim slot As Control = frm.Controls.Find("txtColor_3", True)(0)
-                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(slot, {EventArgs.Empty})
-                Dim save = frm.GetType().GetMethod("SaveColorPalette", BindingFlags.NonPublic Or BindingFlags.Instance)
-                save.Invoke(frm, {f})
+                Raise(slot, "OnClick", EventArgs.Empty)
+                frm.GetType().GetMethod("SaveColorPalette", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {f})
                 slot.Text = "CHANGED"
                 frm.GetType().GetMethod("LoadColorPalette", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {f})
                 CType(frm.Controls.Find("btnOk", True)(0), Button).PerformClick()
-            End Sub
-        AddHandler Application.Idle, onIdle
-        c.LoadColorPicker(Color.White, "255 65280 16711680", "RED GREEN BLUE")
-        RemoveHandler Application.Idle, onIdle
+            End Sub)
         Assert.True(c.OkToChangeColor())
         Assert.Equal(ColorTranslator.FromOle(16711680).ToArgb(), c.ColorToChangeTo.ToArgb())
         Assert.Equal("BLUE", c.ColorPal_Label(3))

@@ -89,6 +89,16 @@ Friend Module Ui
         Xunit.Assert.Empty(todo)
     End Sub
 
+    ''' <summary>Lets the windows run until the condition holds (at most 20 s).</summary>
+    Friend Sub WaitFor(condition As Func(Of Boolean))
+        Dim till = Date.Now.AddSeconds(20)
+        Do Until condition() OrElse Date.Now > till
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Xunit.Assert.True(condition())
+    End Sub
+
     ''' <summary>A project folder with its three subfolders, named in the product's INI as the current project.</summary>
     Friend Function NewProject(product As String, catalogCode As String) As String
         Dim prj As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), "Demo.PRJ")
