@@ -161,7 +161,7 @@ Public Class GaltevanTests
     <Fact>
     Public Sub AssignReplacesThePlaceholdersByTheTypesSymbols()
         File.WriteAllLines(dwg, {"BLOCK PH", "POINT 1,1,0", "END", "BLOCK AAT1", "POINT 0,0,0", "ATTDEF Mfg HHN", "ATTDEF Enterprise E-7", "ATTDEF PartNum P-100", "ATTDEF IText AA", "END",
-                                 "BLOCK AAT1-3", "POINT 0,0,0", "END", "INSERT PH 10,20,0 90", "ATTRIB IText aa desk", "INSERT PH 50,20,0"})
+                                 "BLOCK AAT1-3", "POINT 0,0,0", "END", "INSERT PH 10,20,0 90", "ATTRIB IText aa desk", "INSERT PH 50,20,0", "ATTRIB Room R102"})
         Start("GALVIREX")
         Run("OPEN " & dwg, "PICK lstTypesBuilt T1.msb")
         Host.Lines.Add("ALL")

@@ -18,15 +18,19 @@ Public Class PBProjectTests
             host.Controls.Add(pb) : host.Show()
             pb.LoadProject(ini, "GALVIREX", Nothing)
             pb.myDocument = root
-            Using drv As New UiDriver(UiDriver.Click("OK"),
-                                      Sub(f)
-                                          UiDriver.FindAll(f).OfType(Of TextBox).First().Text = "Job1"
-                                          UiDriver.Click("OK")(f)
-                                      End Sub,
-                                      UiDriver.Click("Yes"))
-                CType(pb.Controls.Find("cmdNewProject", True)(0), Button).PerformClick()
-                Assert.True(drv.Done)
-            End Using
+            ' The second time, the name is taken: the project's own message, and the name is cleared.
+            For Each answers In {3, 4}
+                Using drv As New UiDriver({UiDriver.Click("OK"),
+                                           Sub(f)
+                                               UiDriver.FindAll(f).OfType(Of TextBox).First().Text = "Job1"
+                                               UiDriver.Click("OK")(f)
+                                           End Sub,
+                                           UiDriver.Click("Yes"), UiDriver.Click("OK")}.Take(answers).ToArray())
+                    CType(pb.Controls.Find("cmdNewProject", True)(0), Button).PerformClick()
+                    Assert.True(drv.Done)
+                End Using
+            Next
+            Assert.Equal("", pb.ProjectName & pb.ProjectPath)
         End Using
         Dim prj As String = Path.Combine(root, "Job1.prj")
         For Each d In {"3DSYM", "DRAWINGS", "SIFFILES"}

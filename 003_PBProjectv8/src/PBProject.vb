@@ -244,7 +244,8 @@ Public Class PBProject
             MkDir(ProjectPath & "\3DSYM")
             MkDir(ProjectPath & "\DRAWINGS")
             MkDir(ProjectPath & "\SIFFILES")
-        Catch When Err.Number = 75
+        ' Mono's MkDir raises error 57 for a folder that exists, where .NET raises 75.
+        Catch When Err.Number = 75 Or Err.Number = 57
             MsgBox("The Project  """ & ProjectName & """  already exist." & vbCr & vbCr & _
                    "Please pick a location to place your new project that does not already contain a project, or select a different project name.", vbExclamation, _
                    "  Invalid Project Location")

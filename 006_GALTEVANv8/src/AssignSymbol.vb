@@ -833,6 +833,7 @@ Public Class AssignSymbol
                 Dim oSelectionSet As acEd.SelectionSet = oPromptSelectionResult.Value
 
                 For Each oSelectedObject As acEd.SelectedObject In oSelectionSet
+                    symbol = ""
 
                     If Not IsDBNull(oSelectedObject) Then
 
@@ -977,6 +978,7 @@ FoundPrefix:
                 Dim oSelectionSet As acEd.SelectionSet = oPromptSelectionResult.Value
 
                 For Each oSelectedObject As acEd.SelectedObject In oSelectionSet
+                    symbol = ""
 
                     If Not IsDBNull(oSelectedObject) Then
 
@@ -1099,6 +1101,7 @@ FoundPrefix:
                 Dim oSelectionSet As acEd.SelectionSet = oPromptSelectionResult.Value
 
                 For Each oSelectedObject As acEd.SelectedObject In oSelectionSet
+                    symbol = ""
 
                     'Check to make sure a valid SelectedObject object was returned
                     If Not IsDBNull(oSelectedObject) Then
