@@ -62,13 +62,23 @@ Public Class GalvirexTests
                    Next
                    mDeclare.typeChanged = False
                    b.mnuClose.PerformClick()
-               End Sub, AddressOf Options, UiDriver.Click("OK"), UiDriver.Click("OK"), UiDriver.Click("OK"),
+               End Sub,
+               Sub(o)
+                   ' Beltline power with no height is refused by a message, which leaves the choices as they were.
+                   Dim dlg = CType(o, frmOptions_Panel)
+                   dlg.opt3CircuitPowerBaseRacewayOptions.Checked = True
+                   dlg.optBaseRaceway_3CNYC.Checked = True
+                   dlg.optBeltlinePower_3CNYC.Checked = True
+                   Options(o)
+                   dlg.chkBeltlineHeight.Checked = True
+                   dlg.cmdOK.PerformClick()
+               End Sub, UiDriver.Click("OK"), UiDriver.Click("OK"), UiDriver.Click("OK"), UiDriver.Click("OK"),
                Sub(o)
                    Dim dlg = CType(o, frmOptions_Panel)
                    dlg.optRight.Checked = True : dlg.optClearGlass.Checked = True : dlg.optLocking.Checked = True
                    dlg.cmdOK.PerformClick()
                End Sub)
-        Assert.Equal({"VZFF-58xx-NYNHNA 144", "VZFF-34xx-NNOONA 73", "VZGF-58xx-NNHH1 144", "VZGF-74xx-NNNN1 192", "VUZF-74xx-GRLZ 192"}, seen)
+        Assert.Equal({"VZFF-58xx-NYNHYA 144", "VZFF-34xx-NNOONA 73", "VZGF-58xx-NNHH1 144", "VZGF-74xx-NNNN1 192", "VUZF-74xx-GRLZ 192"}, seen)
     End Sub
 
     <Fact>
@@ -87,11 +97,15 @@ Public Class GalvirexTests
                            Raise(pic, "OnMouseMove", LeftClick)
                            Raise(pic, "OnMouseDown", LeftClick)
                        End If
-                       seen.Add(b.lblTotalHeight.Text & " " & mDeclare.cPanel(mDeclare.cPanel(0).StackOnCount).PartNumber)
+                       seen.Add(b.lblTotalHeight.Text & " " & mDeclare.cPanel(mDeclare.cPanel(0).StackOnCount).PartNumber & " " & mDeclare.cPanel(0).TopCap)
                    Next
                    mDeclare.typeChanged = False
                    b.mnuClose.PerformClick()
-               End Sub, AddressOf Options,
+               End Sub,
+               Sub(o)
+                   CType(o, frmOptions_Panel).optTopTrimSteel.Checked = True
+                   Options(o)
+               End Sub,
                Sub(o)
                    Dim m = CType(o, frmMountingOptions)
                    m.optD.Checked = True
@@ -101,7 +115,8 @@ Public Class GalvirexTests
                    CType(o, frmMountingOptions).optD.Checked = True
                    UiDriver.Click("Close")(o)
                End Sub)
-        Assert.Equal({"74 VZFS-16xx-A", "90 VZGS-16xx-1", "90 VZGS-16xx-1", "74 VZFS-16xx-A", "82 VZSG-08xx-1D4", "74 VZFS-16xx-A", "86 VZGK-12xx-AS4", "58 VZFF-58xx-NYNHNA"}, seen)
+        Assert.Equal({"74 VZFS-16xx-A HS", "90 VZGS-16xx-1 HG", "90 VZGS-16xx-1 HG", "74 VZFS-16xx-A HS", "82 VZSG-08xx-1D4 N", "74 VZFS-16xx-A N", "86 VZGK-12xx-AS4 N",
+                      "58 VZFF-58xx-NYNHNA N"}, seen)
     End Sub
 
     <Fact>
@@ -137,11 +152,17 @@ Public Class GalvirexTests
                    Assert.Equal({"T1", "Desk", "VZFF-42xx-NYNHNA", "VZFS-16xx-A", "58"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text, b.lblFrame1PN.Text, b.lblTotalHeight.Text})
                    Assert.Equal({"Fabric/Outside/2"}, Placed())
                    Assert.Equal(mDeclare.Tile_Level2, mDeclare.cTile(0).Top)
+                   b.mnuOpen.PerformClick()
+                   Assert.EndsWith("[Demo - T1.pty]", b.Text)
                    b.lstTypesList.SelectedIndex = 0
                    Raise(b.lstTypesList, "OnKeyDown", New KeyEventArgs(Keys.Delete))
                    Assert.Empty(b.lstTypesList.Items)
                    b.mnuClose.PerformClick()
-               End Sub, AddressOf Options, UiDriver.Click("Yes"))
+               End Sub, AddressOf Options,
+               Sub(d)
+                   UiDriver.FindAll(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetDirectoryName(prj) & "\Demo.PRJ/T1.pty"
+                   UiDriver.Click("Open")(d)
+               End Sub, UiDriver.Click("Yes"))
         Assert.All(saved, Sub(n) Assert.False(File.Exists(n), n))
     End Sub
 
@@ -153,8 +174,8 @@ Public Class GalvirexTests
                    Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
                    For Each box In {b.Ex_Fabric_1, b.Ex_Fab_Green1, b.Ex_Laminate1, b.Ex_Special_1, b.Ex_Steel1, b.Ex_WoodSet_2, b.Ex_Wood_1, b.Ex_Glass1, b.EX_Open1, b.Ex_Technology_2, b.Ex_Fab_Green_Tech3}
                        Drop(box, mDeclare.insidepanelleft, mDeclare.Tile_Level3)
-                       kinds.AddRange(Placed())
-                       b.mnuClearAll.PerformClick()
+                       kinds.Add(String.Join(" ", Placed()))
+                       b.mnuDeleteTile.PerformClick()
                    Next
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level2)
                    Drop(b.Ex_Fabric_1, mDeclare.outsidepanelleft, mDeclare.Tile_Level3)
@@ -166,7 +187,9 @@ Public Class GalvirexTests
                    ' Ctrl and a click on the outside face at level 2 insert a copy of tile 1.
                    mTileInfo.IntcurrentTile = 1
                    b.mnuInsertTile.PerformClick()
-                   Raise(b, "OnKeyDown", New KeyEventArgs(Keys.ControlKey))
+                   ' Ctrl is typed on the face, which has the focus; the form sees it first.
+                   Dim ctrl = Message.Create(b.OutsidePanel_0.Handle, &H100, New IntPtr(Keys.ControlKey), IntPtr.Zero)
+                   GetType(Control).GetMethod("ProcessKeyMessage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.OutsidePanel_0, {ctrl})
                    Dim at As New MouseEventArgs(MouseButtons.Left, 1, 10, mDeclare.Tile_Level2 - b.OutsidePanel_0.Top - mDeclare.panelTop, 0)
                    Raise(b.OutsidePanel_0, "OnMouseMove", at)
                    Raise(b.OutsidePanel_0, "OnMouseDown", at)
@@ -187,7 +210,7 @@ Public Class GalvirexTests
                    UiDriver.Click("OK")(picker)
                End Sub)
         Assert.Equal({"Fabric/Inside/3", "Fabric_Green/Inside/3", "Laminate/Inside/3", "Special/Inside/3", "Steel/Inside/3", "MatchedWoodSet/Inside/3", "Wood/Inside/3",
-                     "Glass/Inside/3", "Open/Inside/3", "Technology_Fab_L/Inside/3", "Technology_FabGreen_R/Inside/3"}, kinds)
+                     "Glass/Inside/3 Glass/Outside/3", "Open/Inside/3 Open/Outside/3", "Technology_Fab_L/Inside/3", "Technology_FabGreen_R/Inside/3"}, kinds)
         Assert.Equal({"Fabric/Outside/2 Fabric/Inside/4", "Fabric/Outside/4 Fabric/Inside/4", "Fabric/Inside/4 Fabric/Outside/2", ""}, steps)
     End Sub
 

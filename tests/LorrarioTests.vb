@@ -71,8 +71,9 @@ Public Class LorrarioTests
                    Dim dlg = CType(o, frmOptions_Panel)
                    dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
                    dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
+                   MsgBox("A message leaves the choices as they are.")
                    dlg.cmdOK.PerformClick()
-               End Sub)
+               End Sub, UiDriver.Click("OK"))
     End Sub
 
     <Fact>

@@ -489,6 +489,10 @@ Partial Public Class frmBuilder
         pnlType.Height = pnlType.Height - h
         pnlType.Top = pnlType.Top + h
         panelTop = pnlDesign.Top + pnlGroup.Top + pnlType.Top
+        ' A steel top cap follows the new top frame, by the options' rule for full and open frames.
+        If (cPanel(0).TopCap = "HG" Or cPanel(0).TopCap = "HS") And (cPanel(0).Type = cHCPanel.PanelTypes.PT_Full Or cPanel(0).Type = cHCPanel.PanelTypes.PT_Open) Then
+            cPanel(0).TopCap = If(cPanel(cPanel(0).StackOnCount).Type = cHCPanel.PanelTypes.PT_GlassStack, "HG", "HS")
+        End If
         SetTopcap()
     End Sub
 #End Region
@@ -502,7 +506,7 @@ Partial Public Class frmBuilder
 
     ''' <summary>
     ''' Copies the inside tiles onto the outside face, replacing the outside tiles. Glass and open
-    ''' tiles pass through the panel, so they are on both faces already and are left alone.
+    ''' tiles pass through the panel, so they are on both faces already (TileMouseUp) and are left alone.
     ''' </summary>
     Private Sub MatchInside2Outside()
         For i As Integer = 0 To 19
@@ -510,31 +514,39 @@ Partial Public Class frmBuilder
         Next
         For i As Integer = 0 To 19
             If cTile(i).Placed And cTile(i).PanelLocation = PBDragButton.PanelLocations.Inside And Not PassThrough(i) Then
-                Dim n As Short = FindAvailableTileIndex()
-                If n = 100 Then
-                    MsgBox("Ran out of tiles to insert.", MsgBoxStyle.Critical, "  Could Not Find Available Tile")
-                    Exit For
-                End If
-                With cTile(n)
-                    .Index = n
-                    .Type = cTile(i).Type
-                    .TileHeight = cTile(i).TileHeight
-                    .ButtonColor = cTile(i).ButtonColor
-                    .ACADColor = cTile(i).ACADColor
-                    .Technology = cTile(i).Technology
-                    .Preconfigured = cTile(i).Preconfigured
-                    PreconfiguredTileSetColor(n, cTile(i).Set1Color, cTile(i).Set2Color, cTile(i).Set3Color, cTile(i).Set4Color)
-                    .TileON_Counter = cTile(i).TileON_Counter
-                    .TileOptions = cTile(i).TileOptions
-                    .Complete = cTile(i).Complete
-                    .Level = cTile(i).Level
-                    tileImage(n) = tileImage(i)
-                End With
-                SnapTileIntoPlace(n, PBDragButton.PanelLocations.Outside)
+                If Not CopyTile(i, PBDragButton.PanelLocations.Outside) Then Exit For
             End If
         Next
         typeChanged = True
     End Sub
+
+    ''' <summary>
+    ''' Puts a copy of tile i at its level on face loc; False when no tile is free.
+    ''' </summary>
+    Private Function CopyTile(ByVal i As Integer, ByVal loc As PBDragButton.PanelLocations) As Boolean
+        Dim n As Short = FindAvailableTileIndex()
+        If n = 100 Then
+            MsgBox("Ran out of tiles to insert.", MsgBoxStyle.Critical, "  Could Not Find Available Tile")
+            Return False
+        End If
+        With cTile(n)
+            .Index = n
+            .Type = cTile(i).Type
+            .TileHeight = cTile(i).TileHeight
+            .ButtonColor = cTile(i).ButtonColor
+            .ACADColor = cTile(i).ACADColor
+            .Technology = cTile(i).Technology
+            .Preconfigured = cTile(i).Preconfigured
+            PreconfiguredTileSetColor(n, cTile(i).Set1Color, cTile(i).Set2Color, cTile(i).Set3Color, cTile(i).Set4Color)
+            .TileON_Counter = cTile(i).TileON_Counter
+            .TileOptions = cTile(i).TileOptions
+            .Complete = cTile(i).Complete
+            .Level = cTile(i).Level
+            tileImage(n) = tileImage(i)
+        End With
+        SnapTileIntoPlace(n, loc)
+        Return True
+    End Function
     Private Function PassThrough(ByVal i As Integer) As Boolean
         Return cTile(i).Type = HCPAD.TileTypes.Glass Or cTile(i).Type = HCPAD.TileTypes.Open
     End Function
@@ -607,9 +619,13 @@ Partial Public Class frmBuilder
         Dragging = False
         Me.Cursor = Cursors.Default
         Dim loc As PBDragButton.PanelLocations, lvl As Short
+        ' A glass or open tile stands on both faces: its twin on the other face moves with it.
+        Dim twin As Integer = If(movedTile AndAlso PassThrough(i), FindTile_OppositeSide_Index(i), 100)
         If TileFits(i, loc, lvl) Then
+            If twin <> 100 Then mTileInfo.ClearTile(twin)
             cTile(i).Level = lvl
             SnapTileIntoPlace(i, loc)
+            If PassThrough(i) Then CopyTile(i, If(loc = PBDragButton.PanelLocations.Inside, PBDragButton.PanelLocations.Outside, PBDragButton.PanelLocations.Inside))
             typeChanged = True
         ElseIf movedTile Then
             cTile(i).Level = cTile(i).PlacedLevel
@@ -623,7 +639,8 @@ Partial Public Class frmBuilder
     ''' <summary>
     ''' Finds the face and level under tile i. It fits when its middle is over a face, it lies
     ''' between the bottom of the base frame and the top of the stack (as for Ctrl-insert, a tile
-    ''' may reach from one frame into the next), and it covers no other tile on that face.
+    ''' may reach from one frame into the next), and it covers no other tile on that face (on both
+    ''' faces for a glass or open tile, leaving out its own twin).
     ''' </summary>
     Private Function TileFits(ByVal i As Integer, ByRef loc As PBDragButton.PanelLocations, ByRef lvl As Short) As Boolean
         Dim mid As Integer = cTile(i).Left + cTile(i).Width \ 2
@@ -637,8 +654,9 @@ Partial Public Class frmBuilder
         lvl = CheckTileLevel(cTile(i).Top)
         Dim steps As Integer = cTile(i).TileHeight \ 24
         If lvl - steps < 0 OrElse FrameOfStep(lvl) < 0 Then Return False
+        Dim twin As Integer = If(cTile(i).Placed AndAlso PassThrough(i), FindTile_OppositeSide_Index(i), 100)
         For j As Integer = 0 To 19
-            If j <> i AndAlso cTile(j).Placed AndAlso cTile(j).PanelLocation = loc Then
+            If j <> i AndAlso j <> twin AndAlso cTile(j).Placed AndAlso (cTile(j).PanelLocation = loc Or PassThrough(i)) Then
                 If lvl - steps < cTile(j).Level And cTile(j).Level - cTile(j).TileHeight \ 24 < lvl Then Return False
             End If
         Next

@@ -420,8 +420,8 @@ Partial Public Class frmBuilder
                         If fStream IsNot Nothing Then
                             If Load_PTY(.FileName) = True Then
                                 ' InStrRev is 1-based, so Position, used as a 0-based index,
-                                ' points just past the last backslash.
-                                Dim Position As Integer = InStrRev(.FileName, "\") 'Find the last occurance of "\"
+                                ' points just past the last separator.
+                                Dim Position As Integer = InStrRev(.FileName.Replace("/", "\"), "\") 'Find the last occurance of "\" (Mono gives "/")
                                 If Position > 0 Then 'If "\" was found, parse the file name from the path
                                     ' Exactly four trailing characters are dropped, the length of
                                     ' ".pty". For "C:\p\A1.pty" (length 11), Position is 5 and the
@@ -597,7 +597,9 @@ Partial Public Class frmBuilder
         UpdateFrameProperty(selectedPanelIndex)
     End Sub
     Private Sub mnuDeleteTile_Click(sender As System.Object, e As System.EventArgs) Handles mnuDeleteTile.Click
-        ' Acts on the last tile the user worked with, not on the tile under the menu.
+        ' Acts on the last tile the user worked with, not on the tile under the menu. A glass or
+        ' open tile goes with its twin on the other face.
+        If PassThrough(IntcurrentTile) AndAlso FindTile_OppositeSide_Index(IntcurrentTile) <> 100 Then mTileInfo.ClearTile(FindTile_OppositeSide_Index(IntcurrentTile))
         mTileInfo.ClearTile(mTileInfo.IntcurrentTile)
     End Sub
     Private Sub mnuTileProperties_Click(sender As System.Object, e As System.EventArgs) Handles mnuTileProperties.Click

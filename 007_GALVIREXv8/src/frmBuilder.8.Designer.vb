@@ -391,6 +391,7 @@ Partial Class frmBuilder
         Controls.Add(MnuToolBar)
         FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        KeyPreview = True
         Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
         MaximizeBox = False
         MaximumSize = New System.Drawing.Size(1045, 645)

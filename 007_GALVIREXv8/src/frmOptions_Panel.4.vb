@@ -344,9 +344,10 @@ Partial Public Class frmOptions_Panel
 
     ''' <summary>
     ''' A disabled option is unchecked, so the form can end up with no power option checked at all.
+    ''' In these handlers, a message box disabling the whole form (as under Mono) disables no option.
     ''' </summary>
     Private Sub optNoBeltlinePower_EnabledChanged(sender As Object, e As EventArgs) Handles optNoBeltlinePower.EnabledChanged
-        If CType(sender, RadioButton).Enabled = False Then CType(sender, RadioButton).Checked = False
+        If CType(sender, RadioButton).Enabled = False AndAlso Me.Enabled Then CType(sender, RadioButton).Checked = False
     End Sub
 
     ''' <summary>
@@ -354,7 +355,7 @@ Partial Public Class frmOptions_Panel
     ''' enough to drop that height from what BeltlinePowerOK stores.
     ''' </summary>
     Private Sub chkBeltlineHeight_EnabledChanged(sender As Object, e As EventArgs) Handles chkStandingHeight.EnabledChanged, chkBelowWorksurface.EnabledChanged, chkBeltlineHeight.EnabledChanged
-        If CType(sender, CheckBox).Enabled = False Then CType(sender, CheckBox).Checked = False
+        If CType(sender, CheckBox).Enabled = False AndAlso Me.Enabled Then CType(sender, CheckBox).Checked = False
     End Sub
 
     ''' <summary>
@@ -362,7 +363,7 @@ Partial Public Class frmOptions_Panel
     ''' This keeps BeltlinePowerOK from storing a power type the base raceway no longer allows.
     ''' </summary>
     Private Sub optBeltlinePower_3C_EnabledChanged(sender As Object, e As EventArgs) Handles optBeltlinePower_3C.EnabledChanged, optBeltlinePower_3CNYC.EnabledChanged, optBeltlinePower_4C2plus2.EnabledChanged, optBeltlinePower_4C2plus2NYC.EnabledChanged, optBeltlinePower_4C3plus1.EnabledChanged, optBeltlinePower_4C3plus1NYC.EnabledChanged, optBeltlinePower_Hardwire.EnabledChanged
-        If CType(sender, RadioButton).Enabled = False Then
+        If CType(sender, RadioButton).Enabled = False AndAlso Me.Enabled Then
             If CType(sender, RadioButton).Checked = True Then
                 optNoBeltlinePower.Checked = True
             End If

@@ -166,20 +166,21 @@ Partial Class frmOptions_Panel
     ''' <summary>
     ''' Disabling a power group button unchecks it, so a disabled choice never stays selected. The
     ''' CheckedChanged handlers ignore this unchecking because they act only when Checked is True.
+    ''' In these handlers, a message box disabling the whole form (as under Mono) disables no option.
     ''' </summary>
     Private Sub optNonPoweredBaseRaceway_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles opt3CircuitPowerBaseRacewayOptions.EnabledChanged, optNonPoweredBaseRaceway.EnabledChanged, opt4Circuit2plus2PowerBaseRacewayOptions.EnabledChanged, opt4Circuit3plus1PowerBaseRacewayOptions.EnabledChanged
-        If Not CType(sender, RadioButton).Enabled Then CType(sender, RadioButton).Checked = False
+        If Not CType(sender, RadioButton).Enabled AndAlso Me.Enabled Then CType(sender, RadioButton).Checked = False
     End Sub
 
     ''' <summary>
     ''' The same rule applies to every raceway variant button.
     ''' </summary>
     Private Sub optBaseRaceway_3C_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optBaseRaceway_3C.EnabledChanged, optBaseRaceway_3CNYCA.EnabledChanged, optBaseRaceway_3CNYC.EnabledChanged, optBaseRaceway_3CArch.EnabledChanged, optBaseRaceway_4C3plus1NYC.EnabledChanged, optBaseRaceway_4C3plus1Arch.EnabledChanged, optBaseRaceway_4C2plus2.EnabledChanged, optBaseRaceway_4C2plus2NYC.EnabledChanged, optBaseRaceway_4C2plus2Arch.EnabledChanged, optBaseRaceway_4C2plus2NYCA.EnabledChanged, optBaseRaceway_4C3plus1NYCA.EnabledChanged, optBaseRaceway_4C3plus1.EnabledChanged
-        If Not CType(sender, RadioButton).Enabled Then CType(sender, RadioButton).Checked = False
+        If Not CType(sender, RadioButton).Enabled AndAlso Me.Enabled Then CType(sender, RadioButton).Checked = False
     End Sub
 
     Private Sub optSingleGangOutside_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optSingleGangInside.EnabledChanged, optSingleGangOutside.EnabledChanged
-        If Not CType(sender, RadioButton).Enabled Then CType(sender, RadioButton).Checked = False
+        If Not CType(sender, RadioButton).Enabled AndAlso Me.Enabled Then CType(sender, RadioButton).Checked = False
     End Sub
 
     ''' <summary>
@@ -187,7 +188,7 @@ Partial Class frmOptions_Panel
     ''' with holes on the inside is selected, so the inside still has a cover choice.
     ''' </summary>
     Private Sub optNoCover_Outside_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optNoCover_Inside.EnabledChanged
-        If Not CType(sender, RadioButton).Enabled Then
+        If Not CType(sender, RadioButton).Enabled AndAlso Me.Enabled Then
             CType(sender, RadioButton).Checked = False
             optCoverWithHoles_Inside.Checked = True
         End If
@@ -198,7 +199,7 @@ Partial Class frmOptions_Panel
     ''' on the outside.
     ''' </summary>
     Private Sub optNoCover_Inside_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optNoCover_Outside.EnabledChanged
-        If Not CType(sender, RadioButton).Enabled Then
+        If Not CType(sender, RadioButton).Enabled AndAlso Me.Enabled Then
             CType(sender, RadioButton).Checked = False
             optCoverWithHoles_Outside.Checked = True
         End If

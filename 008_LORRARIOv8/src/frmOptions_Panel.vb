@@ -143,14 +143,14 @@ Public Class frmOptions_Panel
     End Sub
 
     ''' <summary>
-    ''' Disabling clears the text, and enabling always resets it to the plain cover entry, so a
+    ''' Disabling clears the text, and enabling resets the cleared text to the plain cover entry, so a
     ''' cover picked before the combo was switched off is lost. This runs only on an actual change
-    ''' of Enabled.
+    ''' of Enabled. A message box disabling the whole form (as under Mono) leaves the text as it is.
     ''' </summary>
     Private Sub cboNoBaseRacewayCove_EnabledChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboNoBaseRacewayCove.EnabledChanged
         If cboNoBaseRacewayCove.Enabled = False Then
-            cboNoBaseRacewayCove.Text = ""
-        Else
+            If Me.Enabled Then cboNoBaseRacewayCove.Text = ""
+        ElseIf cboNoBaseRacewayCove.Text = "" Then
             cboNoBaseRacewayCove.Text = mPanelInfo.strCover
         End If
     End Sub
@@ -556,12 +556,13 @@ Public Class frmOptions_Panel
 
     ''' <summary>
     ''' Shared by Grooved and None. Disabling the checked one moves the choice to Standard, which in
-    ''' turn reloads the lists. Re-enabling never restores the old choice.
+    ''' turn reloads the lists. Re-enabling never restores the old choice. A message box disabling
+    ''' the whole form (as under Mono) disables neither.
     ''' </summary>
     Private Sub optTopCap_PaintedGrooved_EnabledChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optTopCap_PaintedGrooved.EnabledChanged, optTopCap_None.EnabledChanged
 
         With CType(eventSender, System.Windows.Forms.RadioButton)
-            If .Enabled = False Then
+            If .Enabled = False AndAlso Me.Enabled Then
                 If .Checked Then
                     .Checked = False
                     optTopCap_Standard.Checked = True
