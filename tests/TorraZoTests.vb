@@ -72,29 +72,44 @@ Public Class TorraZoTests
     Public Sub PrintAndPreviewDrawEachTypeOnItsPage()
         Dim f = Open()
         Dim doc = CType(GetType(frmPrintPreview).GetProperty("myPrintDocument", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDocument)
+        ' A second preview still shows both pages; Print sets the controller, so the pages are caught after its dialogs.
+        For k = 1 To 2
+            Answering(Sub() f.mnuPrintPreview.PerformClick(), UiDriver.Click("OK"), UiDriver.Click("No"),
+                      Sub(p)
+                          Dim c = UiDriver.FindAll(p).OfType(Of PrintPreviewControl).First()
+                          c.Refresh()
+                          Assert.Equal(2, CType(GetType(PrintPreviewControl).GetField("page_infos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), Array).Length)
+                          p.Close()
+                      End Sub)
+        Next
         Dim pages As New PreviewPrintController
-        doc.PrintController = pages
-        Answering(Sub() f.mnuPrint.PerformClick(), UiDriver.Click("OK"), UiDriver.Click("Yes"))
+        Answering(Sub() f.mnuPrint.PerformClick(), UiDriver.Click("OK"), Sub(m)
+                                                                           doc.PrintController = pages
+                                                                           UiDriver.Click("Yes")(m)
+                                                                       End Sub)
         Dim shots = pages.GetPreviewPageInfo()
         Assert.Equal(2, shots.Length)
         For i = 0 To 1
             Dim page = CType(shots(i).Image, Bitmap)
             Assert.Equal(Colours(i).ToArgb(), page.GetPixel(page.Width \ 2, page.Height \ 5).ToArgb())
         Next
-        Answering(Sub() f.mnuPrintPreview.PerformClick(), UiDriver.Click("OK"), UiDriver.Click("No"), Sub(p) p.Close())
         f.Close()
     End Sub
 
     <Fact>
     Public Sub SaveAsBitmapWritesOneImagePerType()
-        Dim f = Open(), dir = prj & "bmp"
+        ' A folder written with "\", as the project folders the builders hand over are.
+        Dim f = Open(), dir = prj & "\bmp"
         Directory.CreateDirectory(dir)
-        Answering(Sub() f.mnuBitmap.PerformClick(), Sub(d)
-                                                          CType(d, frmSaveAsBmp).txtPath.Text = dir
-                                                          UiDriver.Click("OK")(d)
-                                                      End Sub)
+        ' UiDriver cancels a message the save may show, so that a failed save fails here.
+        Using New UiDriver(Sub(d)
+                               CType(d, frmSaveAsBmp).txtPath.Text = dir
+                               UiDriver.Click("OK")(d)
+                           End Sub)
+            f.mnuBitmap.PerformClick()
+        End Using
         For Each t In {"T1", "T2"}
-            Using b As New Bitmap(dir & "/" & t & ".bmp")
+            Using b As New Bitmap(prj & "/bmp/" & t & ".bmp")
                 Assert.Equal(New Size(300, 200), b.Size)
             End Using
         Next
@@ -165,6 +180,22 @@ Public Class TorraZoTests
                       UiDriver.Click("OK")(m)
                   End Sub)
         Assert.Equal({"Sheet1/1_A1.png 75x50", "Sheet1/2_A2.png 75x50"}, Pictures(prj & "/" & bookName))
+        ' Reopened from the project folder ("Exist ..."), the document and the book take one more picture there.
+        For Each job In {(f.mnuWord, prj & "/" & docName, "word/media/image2.png 300x200"), (f.mnuExcel, prj & "/" & bookName, "Sheet1/3_A1.png 300x200")}
+            Answering(Sub() job.Item1.PerformClick(),
+                      Sub(d)
+                          CType(d.Controls.Find("bntExist", True)(0), Button).PerformClick()
+                          CType(d.Controls.Find("lstPanelTypes", True)(0), CheckedListBox).SetItemChecked(0, True)
+                          UiDriver.Click("Export")(d)
+                          UiDriver.Click("Save")(d)
+                          d.Close()
+                      End Sub,
+                      Sub(o)
+                          UiDriver.FindAll(o).OfType(Of ComboBox).First(Function(c) c.Text = "").Text = job.Item2
+                          UiDriver.Click("Open")(o)
+                      End Sub)
+            Assert.Equal(job.Item3, Pictures(job.Item2).Last())
+        Next
         f.Close()
     End Sub
 

@@ -67,10 +67,10 @@ Public Class frmExportToExcel
             .DefaultExt = ".xls"
 
             If .ShowDialog() = DialogResult.OK Then
-                index = InStrRev(.FileName, "\")
+                index = InStrRev(.FileName, Path.DirectorySeparatorChar)
                 BookName = .FileName.Substring(index)
                 ' InStrRev is 1-based, so for "C:\a\b.xls" it returns 5: BookName is "b.xls" and
-                ' FilePath keeps the trailing backslash, "C:\a\".
+                ' FilePath keeps the trailing separator ("/" under Mono), "C:\a\".
                 FilePath = New String(.FileName.ToCharArray(0, index))
                 ' Picking the book already shown returns False, so it is not opened again.
                 If BookName = txtBook.Text Then

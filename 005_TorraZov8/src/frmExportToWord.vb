@@ -46,10 +46,10 @@ Partial Public Class frmExportToWord
             .DefaultExt = ".doc"
 
             If .ShowDialog = DialogResult.OK Then
-                ' InStrRev gives the 1-based position of the last backslash. For "C:\a\b.doc" it
-                ' is 5, so FileName is "b.doc" and FilePath is "C:\a\", with the trailing
-                ' backslash that SaveDoc relies on when joining FilePath and DocName.
-                IX = InStrRev(.FileName, "\")
+                ' InStrRev gives the 1-based position of the last separator ("/" under Mono). For
+                ' "C:\a\b.doc" it is 5, so FileName is "b.doc" and FilePath is "C:\a\", with the
+                ' trailing separator that SaveDoc relies on when joining FilePath and DocName.
+                IX = InStrRev(.FileName, Path.DirectorySeparatorChar)
                 FileName = .FileName.Substring(IX)
                 FilePath = New String(.FileName.ToCharArray, 0, IX)
                 ' Picking the name already shown returns False, so that document is not opened

@@ -520,6 +520,8 @@ Public Class frmPrintPreview
         ' Set some other properties.
         With myPrintDocument
             .DocumentName = "Project Panel"
+            ' The preview (Mono) leaves its controller here; each print starts from a printing one.
+            .PrintController = New Printing.StandardPrintController
             .PrinterSettings = MyDialog.PrinterSettings
             .DefaultPageSettings = MyDialog.PrinterSettings.DefaultPageSettings
             ' PrintDocument margins are in hundredths of an inch, so 40 means 0.4 inch on each
@@ -780,7 +782,10 @@ Public Class frmPrintPreview
                 If System.IO.File.Exists(FileName) Then
                     System.IO.File.Delete(FileName)
                 End If
-                PanelTypeDocument(i).Save(FileName)
+                ' Saved through a FileStream, which takes the backslash path as the other files do.
+                Using fs As New FileStream(FileName, FileMode.Create)
+                    PanelTypeDocument(i).Save(fs, PanelTypeDocument(i).RawFormat)
+                End Using
             Next i
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Save panel type as bitmap")
