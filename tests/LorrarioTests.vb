@@ -168,16 +168,26 @@ Public Class LorrarioTests
         Assert.Contains("T3=ROOM-12", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
         Assert.Contains("PW=24", File.ReadAllLines(Path.Combine(prj, "3DSYM/T1.msb")))
 
-        ' The builder reopens the type it was closed on.
+        ' The builder reopens the type it was closed on, with the notes the preview wrote.
+        File.WriteAllText(Path.Combine(prj, "T1.pty"), File.ReadAllText(Path.Combine(prj, "T1.pty")).Replace("Notes_0=", "Notes_0=N1"))
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Assert.Equal({"T1", "Desk", "NJNN-32xx-WP"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text})
                    Assert.Equal({"W", "PW_3Circuit"}, {mDeclare.cPanel(0).TopCap, mDeclare.cPanel(0).Base_PowerType.ToString})
                    Assert.Equal({"Painted/Outside/1", "Fabric/Inside/1"}, Placed())
-                   ' Deleted from the type toolbar.
-                   b.mnuDeleteType.PerformClick()
+                   ' Saved as S2 from the type toolbar, then both selected and deleted from it.
+                   Raise(b.PanelTypeTooBar, "OnItemClicked", New ToolStripItemClickedEventArgs(b.btnSavePanelType))
+                   Assert.Contains("Notes_0=N1", File.ReadAllLines(Path.Combine(prj, "S2.pty")))
+                   For Each item In {b.ToolStripButton6, b.mnuDeleteType}
+                       Raise(b.PanelTypeTooBar, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+                   Next
                    Assert.Empty(b.lstTypesList.Items)
                    b.Close()
+               End Sub,
+               UiDriver.Click("No"),
+               Sub(d)
+                   UiDriver.FindAll(d).OfType(Of ComboBox).First(Function(c) c.Text = "T1.pty").Text = "S2"
+                   UiDriver.Click("Save")(d)
                End Sub,
                UiDriver.Click("Yes"))
         Assert.False(File.Exists(Path.Combine(prj, "T1.pty")))

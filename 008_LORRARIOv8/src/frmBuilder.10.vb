@@ -186,6 +186,11 @@ Partial Public Class frmBuilder
                 PrintLine(1, "Color_" & x & "_Color=" & ColorTranslator.ToOle(ColorColor(x)))
                 PrintLine(1, "Color_" & x & "_Text=" & ColorText(x))
             Next x
+            PrintLine(1, "")
+            PrintLine(1, "[Notes]")
+            For x = 0 To 2
+                PrintLine(1, "Notes_" & x & "=" & Text_Note(x))
+            Next x
 
             ' The changed flag is cleared only after every line has been written. An exception
             ' leaves it set.

@@ -60,6 +60,23 @@ Partial Public Class frmBuilder
         End Select
     End Sub
 
+    Private Sub PanelTypeTooBar_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles PanelTypeTooBar.ItemClicked
+        Select Case e.ClickedItem.Tag.ToString()
+            Case "Open"
+                mnuCOpen_Click(sender, e)
+            Case "Save"
+                mnuSave_Click(sender, e)
+            Case "Preview"
+                mnuCPreview_Click(sender, e)
+            Case "Select"
+                mnuSelectAll_Click(sender, e)
+            Case "Delete"
+                mnuDelete_Click(sender, e)
+            Case "Refresh"
+                mnuRefresh_Click(sender, e)
+        End Select
+    End Sub
+
     Private Sub mnuPanelOptions_Click(sender As Object, e As EventArgs) Handles mnuPanelOptions.Click
         ShowPanelOptions(False)
         ' The options dialog can set Cancel, so it is reset here so a cancelled dialog doesn't
@@ -159,7 +176,7 @@ Partial Public Class frmBuilder
         My.Settings.FabricColor = picStatusBarColor.BackColor
         My.Settings.Save()
     End Sub
-    Private Sub mnuSave_Click(sender As Object, e As EventArgs) Handles mnuSave.Click, btnSavePanelType.Click
+    Private Sub mnuSave_Click(sender As Object, e As EventArgs) Handles mnuSave.Click
         SaveFiles()
     End Sub
 
@@ -236,7 +253,7 @@ Partial Public Class frmBuilder
         Return Xf
     End Function
 
-    Private Sub mnuCOpen_Click(sender As Object, e As EventArgs) Handles btnOpenPanelType.Click
+    Private Sub mnuCOpen_Click(sender As Object, e As EventArgs)
 
         If SelectedListIndex < 0 Then
             MsgBox("Please select one type to open.", vbApplicationModal)
@@ -245,11 +262,11 @@ Partial Public Class frmBuilder
         OpenPanelTypeSelected()
     End Sub
 
-    Private Sub mnuRefresh_Click(sender As Object, e As EventArgs) Handles mnuRefreshType.Click
+    Private Sub mnuRefresh_Click(sender As Object, e As EventArgs)
         lstTypesList.Refresh()
     End Sub
 
-    Private Sub mnuSelectAll_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
+    Private Sub mnuSelectAll_Click(sender As Object, e As EventArgs)
         Dim j As Integer
 
         For j = 0 To lstTypesList.Items.Count - 1
@@ -257,7 +274,7 @@ Partial Public Class frmBuilder
         Next
     End Sub
 
-    Private Sub mnuDelete_Click(sender As Object, e As EventArgs) Handles mnuDeleteType.Click
+    Private Sub mnuDelete_Click(sender As Object, e As EventArgs)
         Dim j As Integer
         Dim Ty As String = Nothing
 
@@ -279,7 +296,7 @@ Partial Public Class frmBuilder
             End If
         End If
     End Sub
-    Private Sub mnuCPreview_Click(sender As Object, e As EventArgs) Handles btnPreviewPanelType.Click
+    Private Sub mnuCPreview_Click(sender As Object, e As EventArgs)
         SelectedListIndex = MultiselectedIndex()
 
         If SelectedListIndex > 0 Then
@@ -472,7 +489,6 @@ Partial Public Class frmBuilder
 
         Dim FD As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
         Dim Orgname As String = strPanelTypeName
-        Dim i As Integer
 
         With FD
             .Title = "Save As"
@@ -482,11 +498,7 @@ Partial Public Class frmBuilder
             .FileName = strPanelTypeName & ".pty"
 
             If .ShowDialog() = DialogResult.OK Then
-                ' InStrRev gives the 1-based position of the last backslash, which as a 0-based
-                ' start skips it. For "C:\p\Desk.pty", i = 5, giving "Desk.pty" and then "Desk".
-                i = InStrRev(.FileName, "\")
-                strPanelTypeName = .FileName.Substring(i)
-                strPanelTypeName = strPanelTypeName.Substring(0, strPanelTypeName.Length - 4)
+                strPanelTypeName = IO.Path.GetFileNameWithoutExtension(.FileName.Replace("\", "/"))
                 cboTypes.Text = strPanelTypeName
                 ' Saving under the same name marks the existing file as replaceable.
                 If strPanelTypeName = Orgname Then cmm.ReplaceExistingFile = True

@@ -81,6 +81,9 @@ Partial Public Class frmBuilder
                 ColorColor(x) = ColorTranslator.FromOle(mComm.ConvertStrToInt(R("Color", "Color_" & x & "_Color")))
                 ColorText(x) = R("Color", "Color_" & x & "_Text")
             Next
+            For x = 0 To 2
+                Text_Note(x) = R("Notes", "Notes_" & x)
+            Next
 
             strPanelTypeName = R("PanelBuilder Info", "Panel Type")
             cboTypes.Text = strPanelTypeName
