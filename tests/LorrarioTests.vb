@@ -175,7 +175,8 @@ Public Class LorrarioTests
                    Assert.Equal({"T1", "Desk", "NJNN-32xx-WP"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text})
                    Assert.Equal({"W", "PW_3Circuit"}, {mDeclare.cPanel(0).TopCap, mDeclare.cPanel(0).Base_PowerType.ToString})
                    Assert.Equal({"Painted/Outside/1", "Fabric/Inside/1"}, Placed())
-                   ' Saved as S2 from the type toolbar, then both selected and deleted from it.
+                   b.mnuOpen.PerformClick()
+                   ' Opened by name, saved as S2 from the type toolbar, then both selected and deleted from it.
                    Raise(b.PanelTypeTooBar, "OnItemClicked", New ToolStripItemClickedEventArgs(b.btnSavePanelType))
                    Assert.Contains("Notes_0=N1", File.ReadAllLines(Path.Combine(prj, "S2.pty")))
                    For Each item In {b.ToolStripButton6, b.mnuDeleteType}
@@ -183,6 +184,10 @@ Public Class LorrarioTests
                    Next
                    Assert.Empty(b.lstTypesList.Items)
                    b.Close()
+               End Sub,
+               Sub(d)
+                   UiDriver.FindAll(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetDirectoryName(prj) & "\Demo.PRJ/T1.pty"
+                   UiDriver.Click("Open")(d)
                End Sub,
                UiDriver.Click("No"),
                Sub(d)

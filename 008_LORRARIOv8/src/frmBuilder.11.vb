@@ -489,6 +489,7 @@ Partial Public Class frmBuilder
 
         Dim FD As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
         Dim Orgname As String = strPanelTypeName
+        Dim i As Integer
 
         With FD
             .Title = "Save As"
@@ -498,7 +499,11 @@ Partial Public Class frmBuilder
             .FileName = strPanelTypeName & ".pty"
 
             If .ShowDialog() = DialogResult.OK Then
-                strPanelTypeName = IO.Path.GetFileNameWithoutExtension(.FileName.Replace("\", "/"))
+                ' InStrRev gives the 1-based position of the last separator ("/" under Mono), which as a
+                ' 0-based start skips it. For "C:\p\Desk.pty", i = 5, giving "Desk.pty" and then "Desk".
+                i = InStrRev(.FileName.Replace("/", "\"), "\")
+                strPanelTypeName = .FileName.Substring(i)
+                strPanelTypeName = strPanelTypeName.Substring(0, strPanelTypeName.Length - 4)
                 cboTypes.Text = strPanelTypeName
                 ' Saving under the same name marks the existing file as replaceable.
                 If strPanelTypeName = Orgname Then cmm.ReplaceExistingFile = True

@@ -267,7 +267,7 @@ Partial Public Class frmBuilder
                     If Not strFile Is Nothing Then
                         If Load_PTY(Dialog.FileName) Then
                             'Read strating from the back for the end of directory (for file name only)
-                            intBackSlashAt = InStrRev(Dialog.FileName, "\")
+                            intBackSlashAt = InStrRev(Dialog.FileName.Replace("/", "\"), "\") 'Mono gives "/"
                             If intBackSlashAt > 0 Then
                                 'Truncate the file extension
                                 strPanelTypeName = Dialog.FileName.ToCharArray(intBackSlashAt, Dialog.FileName.Length - intBackSlashAt - 4)
