@@ -54,7 +54,7 @@ Public Class TorraZoTests
         Answering(Sub() f.Last.PerformClick(), UiDriver.Click("OK"))
         f.First.PerformClick()
         Assert.Equal("T1", f.lblPanelType.Text)
-        f.Close()
+        f.mnuExit.PerformClick()
         Assert.Equal("True", PrintSetting("PrintClosed"))
     End Sub
 

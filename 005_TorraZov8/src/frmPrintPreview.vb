@@ -1180,9 +1180,10 @@ Public Class frmPrintPreview
 #Disable Warning IDE1006 ' Naming Styles
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
 #Enable Warning IDE1006 ' Naming Styles
-        ' Only raises the flag, which ClosePrintPreview exposes. The form itself is not closed
-        ' here.
+        ' Raises the flag, which ClosePrintPreview exposes, and closes the window as the toolbar's
+        ' Exit does.
         ClosePreview = True
+        Me.Close()
     End Sub
 
 #Disable Warning IDE1006 ' Naming Styles
