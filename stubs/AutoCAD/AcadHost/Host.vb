@@ -115,11 +115,16 @@ Public Module Host
                 Case "WAIT"
                     resumeAt = Date.Now.AddMilliseconds(CInt(arg))
                 Case "CLICK"
-                    Dim item = MenuItems().FirstOrDefault(Function(x) Same(x.Name, arg) OrElse Same(x.Text, arg))
-                    If item IsNot Nothing Then item.PerformClick() : Return
-                    Dim button = DirectCast(Find(arg), Button)
-                    If Not button.Enabled Then Console.WriteLine(arg & " is disabled.")
-                    button.PerformClick()
+                    ' The newest window first, its menu items before its buttons.
+                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Reverse().ToArray()
+                        Dim item = MenuItems(f).FirstOrDefault(Function(x) Same(x.Name, arg) OrElse Same(x.Text, arg))
+                        If item IsNot Nothing Then item.PerformClick() : Return
+                        Dim button = Controls(f).OfType(Of Button)().FirstOrDefault(Function(x) Same(x.Name, arg) OrElse Same(x.Text, arg))
+                        If button Is Nothing Then Continue For
+                        If Not button.Enabled Then Console.WriteLine(arg & " is disabled.")
+                        button.PerformClick() : Return
+                    Next
+                    Throw New ArgumentException("no control " & arg & " in an open window")
                 Case "PICK"
                     Dim v = arg.Split({" "c}, 2)
                     Dim list = DirectCast(Find(v(0)), ListBox), i = list.FindStringExact(v(1))
@@ -151,12 +156,11 @@ Public Module Host
         Throw New ArgumentException("no control " & name & " in an open window")
     End Function
 
-    ''' <summary>The menu items of the open windows, newest window first.</summary>
-    Private Function MenuItems() As IEnumerable(Of ToolStripMenuItem)
+    ''' <summary>The menu items of a window.</summary>
+    Private Function MenuItems(f As Form) As IEnumerable(Of ToolStripMenuItem)
         Dim all As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripMenuItem)) = Nothing
         all = Function(items) items.OfType(Of ToolStripMenuItem)().SelectMany(Function(x) {x}.Concat(all(x.DropDownItems)))
-        Return Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).Reverse().
-            SelectMany(Function(f) Controls(f).OfType(Of MenuStrip)().SelectMany(Function(m) all(m.Items)))
+        Return Controls(f).OfType(Of MenuStrip)().SelectMany(Function(m) all(m.Items))
     End Function
 
     Private Function Same(a As String, b As String) As Boolean
