@@ -551,6 +551,13 @@ Partial Public Class frmBuilder
         Return cTile(i).Type = HCPAD.TileTypes.Glass Or cTile(i).Type = HCPAD.TileTypes.Open
     End Function
 
+    ''' <summary>
+    ''' The tile on the other face that placed glass or open tile i stands with, or 100.
+    ''' </summary>
+    Private Function TwinOf(ByVal i As Integer) As Integer
+        Return If(cTile(i).Placed AndAlso PassThrough(i), FindTile_OppositeSide_Index(i), 100)
+    End Function
+
     Private Sub AssignAllTileImage()
         For i As Integer = 0 To 19
             If cTile(i).Placed Then cTile(i).Picture = If(boolViewImgOnTile, tileImage(i), Nothing)
@@ -620,7 +627,7 @@ Partial Public Class frmBuilder
         Me.Cursor = Cursors.Default
         Dim loc As PBDragButton.PanelLocations, lvl As Short
         ' A glass or open tile stands on both faces: its twin on the other face moves with it.
-        Dim twin As Integer = If(movedTile AndAlso PassThrough(i), FindTile_OppositeSide_Index(i), 100)
+        Dim twin As Integer = TwinOf(i)
         If TileFits(i, loc, lvl) Then
             If twin <> 100 Then mTileInfo.ClearTile(twin)
             cTile(i).Level = lvl
@@ -654,7 +661,7 @@ Partial Public Class frmBuilder
         lvl = CheckTileLevel(cTile(i).Top)
         Dim steps As Integer = cTile(i).TileHeight \ 24
         If lvl - steps < 0 OrElse FrameOfStep(lvl) < 0 Then Return False
-        Dim twin As Integer = If(cTile(i).Placed AndAlso PassThrough(i), FindTile_OppositeSide_Index(i), 100)
+        Dim twin As Integer = TwinOf(i)
         For j As Integer = 0 To 19
             If j <> i AndAlso j <> twin AndAlso cTile(j).Placed AndAlso (cTile(j).PanelLocation = loc Or PassThrough(i)) Then
                 If lvl - steps < cTile(j).Level And cTile(j).Level - cTile(j).TileHeight \ 24 < lvl Then Return False

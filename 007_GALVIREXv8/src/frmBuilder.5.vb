@@ -599,7 +599,8 @@ Partial Public Class frmBuilder
     Private Sub mnuDeleteTile_Click(sender As System.Object, e As System.EventArgs) Handles mnuDeleteTile.Click
         ' Acts on the last tile the user worked with, not on the tile under the menu. A glass or
         ' open tile goes with its twin on the other face.
-        If PassThrough(IntcurrentTile) AndAlso FindTile_OppositeSide_Index(IntcurrentTile) <> 100 Then mTileInfo.ClearTile(FindTile_OppositeSide_Index(IntcurrentTile))
+        Dim twin As Integer = TwinOf(mTileInfo.IntcurrentTile)
+        If twin <> 100 Then mTileInfo.ClearTile(twin)
         mTileInfo.ClearTile(mTileInfo.IntcurrentTile)
     End Sub
     Private Sub mnuTileProperties_Click(sender As System.Object, e As System.EventArgs) Handles mnuTileProperties.Click
