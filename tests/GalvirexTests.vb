@@ -148,7 +148,10 @@ Public Class GalvirexTests
                    Assert.Contains("PN=VZFF-4224-NYNHNA", File.ReadAllLines(Path.Combine(prj, "SIFFILES/24T1.sif")))
                    b.mnuNew.PerformClick()
                    b.lstTypesList.SelectedIndex = 0
+                   ' A loaded type is unchanged, though the name box had the focus.
+                   b.cboTypes.Focus()
                    Raise(b.lstTypesList, "OnDoubleClick", EventArgs.Empty)
+                   Assert.False(mDeclare.typeChanged)
                    Assert.Equal({"T1", "Desk", "VZFF-42xx-NYNHNA", "VZFS-16xx-A", "58"}, {b.cboTypes.Text, b.txtPanelTypeDescription.Text, b.lblFrame0PN.Text, b.lblFrame1PN.Text, b.lblTotalHeight.Text})
                    Assert.Equal({"Fabric/Outside/2"}, Placed())
                    Assert.Equal(mDeclare.Tile_Level2, mDeclare.cTile(0).Top)
@@ -257,11 +260,19 @@ Public Class GalvirexTests
                 job?.Invoke()
             End Using
             Assert.False(b.Visible)
-            Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single().Close()
+            Dim p = Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single()
+            p.txtNote_1.Text = "seen " & shown.Count
+            p.mnuSave.PerformClick()
+            p.Close()
             WaitFor(Function() b.Visible)
             shown.Add(b.cboTypes.Text)
         Next
         Assert.Equal({"T2", "T1"}, shown)
+        ' The builder's Save keeps the note the preview saved for T1, the type it holds.
+        Using New UiDriver(UiDriver.Click("Yes"))
+            b.mnuSave.PerformClick()
+        End Using
+        Assert.Contains("Notes_0=seen 1", File.ReadAllLines(Path.Combine(prj, "T1.pty")))
         b.mnuClose.PerformClick()
         Assert.True(New cPBHC().PanelClosed)
     End Sub

@@ -211,8 +211,16 @@ Public Class LorrarioTests
                Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick(),
                UiDriver.Click("OK"))
         ' The hidden builder ends its dialog; the host's message loop runs on under the preview.
-        Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single().Close()
+        Dim p = Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single()
+        p.txtNote_1.Text = "seen"
+        p.mnuSave.PerformClick()
+        p.Close()
         WaitFor(Function() b.Visible)
+        ' The builder's Save keeps the note the preview saved.
+        Using New UiDriver(UiDriver.Click("Yes"))
+            b.mnuSave.PerformClick()
+        End Using
+        Assert.Contains("Notes_0=seen", File.ReadAllLines(Path.Combine(prj, "P1.pty")))
         b.Close()
     End Sub
 End Class

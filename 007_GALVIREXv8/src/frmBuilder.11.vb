@@ -260,6 +260,7 @@ Partial Public Class frmBuilder
                     Text_Note(i) = cmm.INI_Read("Notes", "Notes_" & CStr(i), FilePath, "")
                 Next
                 newType = False
+                typeChanged = False
             Else
                 ' The old-format file is read, then saved back over the same path in the current
                 ' format. The save result becomes the load result, and the type list is not

@@ -438,6 +438,10 @@ Partial Public Class frmBuilder
         If Visible Then
             If PrintPreview Then
                 PrintPreview = False
+                ' The preview may have saved new notes into the .pty of the type the builder holds.
+                For i As Integer = 0 To 2
+                    Text_Note(i) = cmm.INI_Read("Notes", "Notes_" & CStr(i), strTheProjectPath & "\" & strPanelTypeName & ".pty", "")
+                Next
             End If
         End If
     End Sub

@@ -109,7 +109,13 @@ Partial Public Class frmBuilder
     ''' flags then.
     ''' </summary>
     Private Sub frmBuilder_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
-        If Visible AndAlso printPreview Then printPreview = False
+        If Visible AndAlso printPreview Then
+            printPreview = False
+            ' The preview may have saved new notes into the .pty of the type the builder holds.
+            For x As Integer = 0 To 2
+                Text_Note(x) = cmm.INI_Read("Notes", "Notes_" & x, strTheProjectPath & "\" & strPanelTypeName & ".pty", "")
+            Next
+        End If
     End Sub
 #End Region
 
