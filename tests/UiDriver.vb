@@ -5,6 +5,8 @@ Friend Class UiDriver
     Implements IDisposable
     Private ReadOnly steps As Queue(Of Action(Of Form))
     Private current As Form
+    ' Windows already open (a builder that opens a dialog) are the caller's, not this driver's.
+    Private ReadOnly before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
 
     Sub New(ParamArray actions As Action(Of Form)())
         steps = New Queue(Of Action(Of Form))(actions)
@@ -13,7 +15,7 @@ Friend Class UiDriver
 
     Private Sub OnIdle(sender As Object, e As EventArgs)
         If current IsNot Nothing Then Return
-        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal)
+        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible AndAlso x.Modal AndAlso Not before.Contains(x))
         If f Is Nothing Then Return
         current = f
         AddHandler f.VisibleChanged, AddressOf Hidden
