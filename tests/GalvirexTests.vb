@@ -260,10 +260,7 @@ Public Class GalvirexTests
                 job?.Invoke()
             End Using
             Assert.False(b.Visible)
-            Dim p = Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single()
-            p.txtNote_1.Text = "seen " & shown.Count
-            p.mnuSave.PerformClick()
-            p.Close()
+            SaveNoteAndClosePreview("seen " & shown.Count)
             WaitFor(Function() b.Visible)
             shown.Add(b.cboTypes.Text)
         Next

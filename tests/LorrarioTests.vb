@@ -211,10 +211,7 @@ Public Class LorrarioTests
                Sub(o) CType(o, frmOptions_Panel).cmdOK.PerformClick(),
                UiDriver.Click("OK"))
         ' The hidden builder ends its dialog; the host's message loop runs on under the preview.
-        Dim p = Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single()
-        p.txtNote_1.Text = "seen"
-        p.mnuSave.PerformClick()
-        p.Close()
+        SaveNoteAndClosePreview("seen")
         WaitFor(Function() b.Visible)
         ' The builder's Save keeps the note the preview saved.
         Using New UiDriver(UiDriver.Click("Yes"))

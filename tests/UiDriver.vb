@@ -111,4 +111,12 @@ Friend Module Ui
             "3DSym Path=" & prj & "\3DSYM", "SIF Path=" & prj & "\SIFFILES", "Catalog Code=" & catalogCode})
         Return prj
     End Function
+
+    ''' <summary>Types the note into TorraZo's open preview, saves it there and closes the preview.</summary>
+    Friend Sub SaveNoteAndClosePreview(note As String)
+        Dim p = Application.OpenForms.OfType(Of TorraZo.v8.frmPrintPreview).Single()
+        p.txtNote_1.Text = note
+        p.mnuSave.PerformClick()
+        p.Close()
+    End Sub
 End Module
