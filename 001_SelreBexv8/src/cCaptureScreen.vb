@@ -25,14 +25,20 @@ Public Class cCaptureScreen
         Dim map As New Bitmap(width, height)
 
         'Create a graphics object to draw with
-        Dim target As Graphics = Graphics.FromImage(map)
+        Dim target As Graphics = Nothing
+        Try
+            target = Graphics.FromImage(map)
 
-        ' Get image from screen (on which it was painted)
-        target.CopyFromScreen(Ctrl.PointToScreen(New Point(Ctrl.ClientRectangle.X, Ctrl.ClientRectangle.Y)), New Point(0, 0), Ctrl.ClientSize)
-
-        ' Only the Graphics is released here. The caller owns the returned bitmap and must dispose
-        ' it.
-        target.Dispose()
+            ' Get image from screen (on which it was painted)
+            target.CopyFromScreen(Ctrl.PointToScreen(New Point(Ctrl.ClientRectangle.X, Ctrl.ClientRectangle.Y)), New Point(0, 0), Ctrl.ClientSize)
+        Catch
+            map.Dispose()
+            Throw
+        Finally
+            ' Only the Graphics is released here. The caller owns the returned bitmap and must dispose
+            ' it.
+            If target IsNot Nothing Then target.Dispose()
+        End Try
         'Return image of the control to the calling function
         Return map
     End Function
