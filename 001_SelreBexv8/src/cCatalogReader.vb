@@ -93,26 +93,30 @@ Public Class cCatalogReader
         Dim prefix As String
         Dim s As StreamReader = New StreamReader(sTempfilenameX)
         Dim tempString As String
+        Try
         Do While s.Peek() <> -1
             tempString = s.ReadLine()
-            ' A line shorter than 3 characters makes Substring throw.
-            prefix = Trim(UCase(tempString.Substring(0, 3)))
+            ' A line shorter than 3 characters gives a shorter prefix that matches no case.
+            prefix = Trim(UCase(Left(tempString, 3)))
             Select Case prefix
                 Case "PO="
                     OptionCount = OptionCount + 1
 
             End Select
         Loop
+        Finally
         s.Close()
+        End Try
     End Function
     Public Shared Function GTableCount(ByVal sTempfilenameX As String) As Integer
         'Count how many GTable lines (G0= to G9=) are in the temporary file.
         Dim prefix As String
         Dim s As StreamReader = New StreamReader(sTempfilenameX)
         Dim tempString As String
+        Try
         Do While s.Peek() <> -1
             tempString = s.ReadLine()
-            prefix = Trim(UCase(tempString.Substring(0, 3)))
+            prefix = Trim(UCase(Left(tempString, 3)))
             ' The prefix is 3 characters, so only G0 to G9 can match. Example: G0=, PO=, PO=, G1=,
             ' PO= gives GTableCount 2 and OptionCount 3.
             For i As Integer = 0 To 9
@@ -122,7 +126,9 @@ Public Class cCatalogReader
                 End Select
             Next
         Loop
+        Finally
         s.Close()
+        End Try
     End Function
     Public Shared Sub ReadCatalogTempFile(ByVal Index As Integer, ByVal sTempfilenameX As String, ByVal sTempFileNameY As String, ByVal ON_Cnt As Integer, ByVal G_Cnt As Integer)
         If ON_Cnt > 0 Then

@@ -71,8 +71,8 @@ Module mReadCatalog
     End Sub
 
     ''' <summary>
-    ''' Counts option entries, the lines starting "PO=" in any case. Every line must be at least
-    ''' three characters long, or Substring throws.
+    ''' Counts option entries, the lines starting "PO=" in any case. A shorter line matches
+    ''' nothing.
     ''' </summary>
     Public Function OptionCount(ByVal sTempfilenameX As String) As Integer
         Dim strVar As String
@@ -80,15 +80,18 @@ Module mReadCatalog
         Dim OnCounter As Integer
 
         Dim mydata As New StreamReader(sTempfilenameX)
+        Try
         While mydata.Peek <> -1
             strVar = mydata.ReadLine
-            strendcode = Trim(UCase(strVar.Substring(0, 3)))
+            strendcode = Trim(UCase(Left(strVar, 3)))
             Select Case strendcode
                 Case "PO="
                     OnCounter += 1
             End Select
         End While
+        Finally
         mydata.Close()
+        End Try
         Return OnCounter
     End Function
 
@@ -102,9 +105,10 @@ Module mReadCatalog
         Dim strendcode As String
         Dim GCounter As Integer
         Dim mydata As New StreamReader(sTempfilenameX)
+        Try
         While mydata.Peek <> -1
             strVar = mydata.ReadLine
-            strendcode = Trim(UCase(strVar.Substring(0, 3)))
+            strendcode = Trim(UCase(Left(strVar, 3)))
 
             Dim z As Integer
             For z = 0 To 9
@@ -115,7 +119,9 @@ Module mReadCatalog
                 End Select
             Next
         End While
+        Finally
         mydata.Close()
+        End Try
         Return GCounter
     End Function
     Public Sub ReadCatalogTempFile(ByVal Index As Integer, ByVal sTempfilenameX As String, ByVal sTempFileNameY As String, ByVal isFrame As Boolean, ByVal isNRC As Boolean, Optional ByVal editOption As Boolean = False)
