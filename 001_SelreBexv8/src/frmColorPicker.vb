@@ -3,6 +3,8 @@ Public Class frmColorPicker
     Private ColorIndex As Integer
     Private PreviousColor(10) As Color
     Private PreviousText(10) As String
+    Private PreviousCode(10) As String
+    Private PreviousPalColor(10) As Color
     Private StartingDefault As Boolean
     Private ColorText As String
     Private ColorColor As Color
@@ -39,6 +41,8 @@ Public Class frmColorPicker
         For cntr = 1 To 10
             PreviousText(cntr) = txtColor(cntr).Text
             PreviousColor(cntr) = txtColor(cntr).BackColor
+            PreviousCode(cntr) = cClr.ColorPal_Code(cntr)
+            PreviousPalColor(cntr) = cClr.ColorPal_Color(cntr)
         Next
         ' //  Make the form be only large enough to show color palette settings
         CustomColorForm(False)
@@ -56,6 +60,12 @@ Public Class frmColorPicker
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        For cntr As Integer = 1 To 10
+            txtColor(cntr).Text = PreviousText(cntr)
+            txtColor(cntr).BackColor = PreviousColor(cntr)
+            cClr.ColorPal_Code(cntr) = PreviousCode(cntr)
+            cClr.ColorPal_Color(cntr) = PreviousPalColor(cntr)
+        Next
         ColorOk = False
         Me.Close()
     End Sub
@@ -430,11 +440,14 @@ Public Class frmColorPicker
 
     Private Sub txtColor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColor_1.TextChanged, txtColor_10.TextChanged, txtColor_2.TextChanged, txtColor_3.TextChanged, txtColor_4.TextChanged, txtColor_5.TextChanged, txtColor_6.TextChanged, txtColor_7.TextChanged, txtColor_8.TextChanged, txtColor_9.TextChanged
         If ColorIndex > 0 Then
-            ' Only the slot at ColorIndex is uppercased. ColorIndex is 0 until Load runs, so text
+            ' Only the slot whose text changed is uppercased. ColorIndex is 0 until Load runs, so text
             ' set before then is left as it is. Assigning Text moves the caret to the start, and
-            ' END puts it back for further typing.
-            txtColor(ColorIndex).Text = UCase(txtColor(ColorIndex).Text)
-            SendKeys.Send("{END}")
+            ' END puts it back for further typing in the focused slot.
+            Dim ChangedBox As TextBox = DirectCast(sender, TextBox)
+            ChangedBox.Text = UCase(ChangedBox.Text)
+            If ChangedBox.Focused Then
+                SendKeys.Send("{END}")
+            End If
         End If
     End Sub
 
