@@ -147,9 +147,15 @@ Public Class PBProject
             e.INI_Write(IniFileName, "SIF Path", SIFFiles_Dir, INIPath)
 
         End Try
-        the3DSym_Dir = ProjectPath & "\3DSYM"
-        Drawings_Dir = ProjectPath & "\DRAWINGS"
-        SIFFiles_Dir = ProjectPath & "\SIFFILES"
+        If ProjectPath > "" Then
+            the3DSym_Dir = ProjectPath & "\3DSYM"
+            Drawings_Dir = ProjectPath & "\DRAWINGS"
+            SIFFiles_Dir = ProjectPath & "\SIFFILES"
+        Else
+            the3DSym_Dir = ""
+            Drawings_Dir = ""
+            SIFFiles_Dir = ""
+        End If
 
     End Sub
 
@@ -204,6 +210,8 @@ Public Class PBProject
         Dim cc As cComm
         cc = New cComm
 
+        ' Selecting a type or a width overwrites LastWidthSelected, so it is kept here.
+        Dim prevWidth As String = LastWidthSelected
         cc.HightlightPanelTypeList(lstTypesBuilt, ".msb", strPanelTypeName)
 
         ' In Visual Basic, Nothing compares equal to "", so this is true only for a non-empty
@@ -215,6 +223,7 @@ Public Class PBProject
             If lstTypeWidths.Items.Count > 0 Then lstTypeWidths.SetSelected(0, True)
             DisplayPanelTypeBitmap()
         End If
+        If prevWidth > "" AndAlso lstTypeWidths.Items.Contains(prevWidth) Then LastWidthSelected = prevWidth
 
         RefreshTypeWidthList()
         Me.lblProjectName.Text = ProjectName
@@ -400,7 +409,7 @@ Public Class PBProject
             If newPath = "" Then Exit Sub
 
             'Check if they have chosen a path name instead of file name
-            If InStr(UCase(newPath), ".PRJ") > 0 Then
+            If UCase(newPath).EndsWith(".PRJ") Then
                 If UCase(newPath.Substring(Math.Abs(Len(newPath) - 4), 4)) = ".PRJ" Then
                     MsgBox("Invalid folder was selected to locate the new project in." & vbCr & vbCr, vbExclamation, _
                        "  Invalid Folder Selected")
@@ -668,22 +677,21 @@ Public Class PBProject
 
         If Not System.IO.File.Exists(manyfiles) Then Exit Sub
 
-        ' File number 1 is fixed. Closing it first releases a handle left open by an earlier call
-        ' that threw before closing it.
+        ' File number 1 is fixed, so it is closed first in case another caller left it open.
         FileClose(1)
         Try
-            FileOpen(1, manyfiles, OpenMode.Input)
             Dim w As String
             Dim W2 As String
             With lstTypeWidths
                 .Items.Clear()
                 .BeginUpdate()
+                FileOpen(1, manyfiles, OpenMode.Input)
                 While Not EOF(1)
                     w = LineInput(1)
                     If w > "" Then
                         ' Only lines starting with "PW=" carry widths. For example, "PW= 36 " adds
                         ' "36".
-                        If w.Substring(0, 3) = "PW=" Then
+                        If w.StartsWith("PW=", StringComparison.Ordinal) Then
                             W2 = Trim(w.Substring(3))
                             If W2 <> "" Then
                                 ' Duplicate widths are skipped, so each width is listed once even
@@ -700,6 +708,8 @@ Public Class PBProject
             Application.DoEvents()
             FileClose(1)
         Catch xx As Exception
+            FileClose(1)
+            lstTypeWidths.EndUpdate()
             MsgBox(xx.Message & vbCr & xx.ToString, MsgBoxStyle.Critical, "ProjectPanel - Error")
         End Try
     End Sub
