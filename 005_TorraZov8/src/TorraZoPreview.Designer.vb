@@ -15,7 +15,7 @@ Partial Class TorraZoPreview
     End Sub
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
+    Private components As System.ComponentModel.IContainer = New System.ComponentModel.Container()
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -146,7 +146,7 @@ Partial Class TorraZoPreview
         Me.mnuPasteToACAD.Image = CType(resources.GetObject("mnuPasteToACAD.Image"), System.Drawing.Image)
         Me.mnuPasteToACAD.ImageTransparentColor = System.Drawing.Color.White
         Me.mnuPasteToACAD.Name = "mnuPasteToACAD"
-        Me.mnuPasteToACAD.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuPasteToACAD.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
         Me.mnuPasteToACAD.Size = New System.Drawing.Size(213, 22)
         Me.mnuPasteToACAD.Text = "Paste to AutoCAD"
         Me.mnuPasteToACAD.ToolTipText = "Paste current type to AutoCAD"
