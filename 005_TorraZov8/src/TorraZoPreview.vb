@@ -37,6 +37,7 @@ Partial Public Class TorraZoPreview
     ''' </summary>
     Private more As Boolean
     Private PageLandscape As Boolean = False
+    Private PageSetupChosen As Boolean
     Private Minimazed As Boolean = False
     Private cmm As New SelreBex.v8.cComm
     Public ReadOnly Property MinimazeForm() As Boolean
@@ -169,6 +170,7 @@ Partial Public Class TorraZoPreview
             .TopMost = True
             .Text = "Print Preview"
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub mnuPrintPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
@@ -216,9 +218,13 @@ Partial Public Class TorraZoPreview
         With myPrintDocument
             .DocumentName = "Project Panel"
             .PrinterSettings = MyPrintDialog.PrinterSettings
-            .DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
-            ' Margins are in hundredths of an inch, so 40 gives 0.4 inch on every side.
-            .DefaultPageSettings.Margins = New Margins(40, 40, 40, 40)
+            If Not PageSetupChosen Then
+                .DefaultPageSettings = MyPrintDialog.PrinterSettings.DefaultPageSettings
+                ' Margins are in hundredths of an inch, so 40 gives 0.4 inch on every side.
+                .DefaultPageSettings.Margins = New Margins(40, 40, 40, 40)
+            Else
+                .DefaultPageSettings.Landscape = PageLandscape
+            End If
         End With
 
         ' A new cPrintPreview is built on every run, so the centering question is asked each time.
@@ -275,6 +281,9 @@ Partial Public Class TorraZoPreview
             e.HasMorePages = False
             Next_Type = 0
         Catch ex As Exception
+            Next_Type = 0
+            more = False
+            e.HasMorePages = False
             MessageBox.Show(ex.Message & vbCr & ex.ToString, "Print error")
         End Try
     End Sub
@@ -303,6 +312,8 @@ Partial Public Class TorraZoPreview
                 myPrintDocument.DefaultPageSettings = .PageSettings
                 myPrintDocument.PrinterSettings = .PrinterSettings
                 .Document = myPrintDocument
+                PageSetupChosen = True
+                PageLandscape = .PageSettings.Landscape
             End If
         End With
     End Sub
@@ -466,6 +477,7 @@ Partial Public Class TorraZoPreview
             PrintLine(intFN, "Notes_2=" & mPublic.Notes(myIndex, 2))
             FileClose(intFN)
         Catch ex As Exception
+            FileClose(intReadfILE, intFNTMP, intFN)
             MsgBox(ex.ToString & vbCr & ex.Message, MsgBoxStyle.Critical, "ProjectPanel")
         End Try
 
@@ -522,6 +534,7 @@ Partial Public Class TorraZoPreview
                 For j = 0 To mPublic.ColorLabelIndex
                     If mPublic.OutsideColorTextLabel(i, k, j) <> "" Then
                         mPublic.ColorText_Out(j).Text = mPublic.OutsideColorTextLabel(i, k, j)
+                        mPublic.ColorText_Out(j).Visible = mPublic.ShowColorLabel
                         mPublic.ColorText_Out(j).Top = mPublic.OutsideColorTextTop(i, k, j)
                     Else
                         mPublic.ColorText_Out(j).Visible = False
@@ -531,6 +544,7 @@ Partial Public Class TorraZoPreview
                 For j = 0 To mPublic.ColorLabelIndex
                     If mPublic.InsideColorTextLabel(i, k, j) <> "" Then
                         mPublic.ColorText_In(j).Text = mPublic.InsideColorTextLabel(i, k, j)
+                        mPublic.ColorText_In(j).Visible = mPublic.ShowColorLabel
                         mPublic.ColorText_In(j).Top = mPublic.InsideColorTextTop(i, k, j)
                     Else
                         mPublic.ColorText_In(j).Visible = False
@@ -673,6 +687,8 @@ Partial Public Class TorraZoPreview
         Dim gr As Graphics
         gr = Me.CreateGraphics
         stxt = gr.MeasureString(txt, fnt)
+        gr.Dispose()
+        fnt.Dispose()
         Return stxt
     End Function
     Private Sub mnuWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWord.Click
