@@ -369,7 +369,7 @@ Public Class cPanelTypePreview
             ' slashIndex is 7: the file part is "T1.xyz", the type name is "T1", the path is
             ' "C:\A\B" and the project name is "B".
             slashIndex = InStrRev(s_prj_name(index), "\")
-            If slashIndex > -1 Then
+            If slashIndex > 0 Then
                 s_FileName = New String(s_prj_name(index).ToCharArray(slashIndex, Len(s_prj_name(index)) - slashIndex))
                 ' Dropping the last four characters assumes a dot plus a three-character
                 ' extension.
@@ -391,6 +391,7 @@ Public Class cPanelTypePreview
         If strs.Length > 0 Then
             Dim frm As New frmPrintSelection
             frm.ShowDialog()
+            frm.Dispose()
         Else
             Beep()
         End If
