@@ -181,7 +181,7 @@ Public Class cPrintPreview
                 For columnPoint = 0 To TheDataGridView.Columns.Count - 1
                     If TheDataGridView.Columns(columnPoint).Visible Then
                         tmpWidth += Me.ColumnsWidth(columnPoint)
-                        If tmpWidth > widthTotal Then
+                        If tmpWidth > widthTotal AndAlso columnPoint <> columnStartPoint Then
                             tmpWidth -= Me.ColumnsWidth(columnPoint)
                             mColumnPoints.Add({columnStartPoint, columnPointWidth})
                             mColumnPointsWidth.Add(tmpWidth)
@@ -205,11 +205,11 @@ Public Class cPrintPreview
     End Sub
     ''' <summary>
     ''' Centring uses the current column block's width, so the surface, legend, panel and notes
-    ''' sections move with mColumnPoint too. Example: (850 - 100 - 100 - 550) / 2 = 50.
+    ''' sections move with mColumnPoint too. Example: 100 + (850 - 100 - 100 - 550) / 2 = 150.
     ''' </summary>
     Private Function XPosition() As Single
         'function handle the column x-position
-        Return IIf(IsCenterOnPage, (CSng(PageWidth) - CSng(RightMargin) - LeftMargin - mColumnPointsWidth(mColumnPoint)) / 2.0, CSng(LeftMargin))
+        Return IIf(IsCenterOnPage, CSng(LeftMargin) + (CSng(PageWidth) - CSng(RightMargin) - LeftMargin - mColumnPointsWidth(mColumnPoint)) / 2.0, CSng(LeftMargin))
     End Function
     ''' <summary>
     ''' Must be called first on each page: it resets CurrentY to the top margin, and every other
@@ -223,7 +223,7 @@ Public Class cPrintPreview
             Dim pageNumberStr As String
             pageNumberStr = "Page " + PageNumber.ToString()
             ' Right-aligned against the right margin, with a further 20 unit inset.
-            g.DrawString(pageNumberStr, Me.Fnt, New SolidBrush(Color.Black), PageWidth - RightMargin - g.MeasureString(pageNumberStr, Me.Fnt).Width - 20, Me.CurrentY)
+            g.DrawString(pageNumberStr, Me.Fnt, Brushes.Black, PageWidth - RightMargin - g.MeasureString(pageNumberStr, Me.Fnt).Width - 20, Me.CurrentY)
             Me.CurrentY += g.MeasureString(pageNumberStr, Me.Fnt).Height
         End If
     End Sub
@@ -244,7 +244,7 @@ Public Class cPrintPreview
         If showLedgend Then
             Me.CurrentX = XPosition()
 
-            Dim Fnt2 As New Font("Vrinda", 11.25, FontStyle.Regular, GraphicsUnit.Point)
+            Using Fnt2 As New Font("Vrinda", 11.25, FontStyle.Regular, GraphicsUnit.Point)
 
             ' The fixed 40 unit frame is sized for the two legend lines drawn below;
             ' ColorLegend_Text needs at least entries 0 and 1.
@@ -258,6 +258,7 @@ Public Class cPrintPreview
                 g.DrawString(mPublic.ColorLegend_Text(i).Text, Fnt2, Brushes.Black, Me.CurrentX, Me.CurrentY)
                 Me.CurrentY = Me.CurrentY + (g.MeasureString(mPublic.ColorLegend_Text(i).Text, Fnt2).Height + 1)
             Next
+            End Using
         End If
     End Sub
     Public Sub DrawPanelType(ByVal g As Graphics, ByVal Index As Integer, showType As Boolean)
@@ -408,6 +409,10 @@ Public Class cPrintPreview
                 Me.CurrentX += columnWidth
             Next
 
+            theBrush.Dispose()
+            theHeaderBackColor.Dispose()
+            pen.Dispose()
+
             Me.CurrentY += RowHeaderHeight
 
         Catch ex As Exception
@@ -494,18 +499,24 @@ Public Class cPrintPreview
                 CurrentXTmp += columnWidth
             Next
 
+            theBrush.Dispose()
+            rowBrush.Dispose()
+            altRowBrush.Dispose()
+
             Me.CurrentY += mPublic.OptionGridRowHeight(index, CurrentRow)
 
             ' The break check runs after the row is drawn, so the row that crosses the limit is
             ' printed in full and the next page starts at the following row.
             If CInt(Me.CurrentY) > PageHeight - TopMargin - BottomMargin Then
                 CurrentRow += 1
+                pen.Dispose()
                 Return True
             End If
             CurrentRow += 1
         End While
 
         CurrentRow = 0
+        pen.Dispose()
         ' All rows of this column block are done: rewind the rows and move to the next block,
         ' which starts on a new page.
         mColumnPoint += 1
