@@ -90,6 +90,7 @@ Public Class frmPrintPreview
     End Sub
     Private boolShowCharge As Boolean
     Private bCopy As Boolean
+    Private PageSetupChosen As Boolean
 
 
 #Disable Warning IDE1006 ' Naming Styles
@@ -462,6 +463,7 @@ Public Class frmPrintPreview
             .TopMost = True
             .Text = "Print Preview"
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
@@ -523,10 +525,14 @@ Public Class frmPrintPreview
             ' The preview (Mono) leaves its controller here; each print starts from a printing one.
             .PrintController = New Printing.StandardPrintController
             .PrinterSettings = MyDialog.PrinterSettings
-            .DefaultPageSettings = MyDialog.PrinterSettings.DefaultPageSettings
-            ' PrintDocument margins are in hundredths of an inch, so 40 means 0.4 inch on each
-            ' side.
-            .DefaultPageSettings.Margins = New Printing.Margins(40, 40, 40, 40)
+            If Not PageSetupChosen Then
+                .DefaultPageSettings = MyDialog.PrinterSettings.DefaultPageSettings
+                ' PrintDocument margins are in hundredths of an inch, so 40 means 0.4 inch on each
+                ' side.
+                .DefaultPageSettings.Margins = New Printing.Margins(40, 40, 40, 40)
+            Else
+                .DefaultPageSettings.Landscape = PageLandscape
+            End If
         End With
 
         ' MyPrint is rebuilt on every print or preview, with the centring chosen here.
@@ -589,6 +595,8 @@ Public Class frmPrintPreview
             ' The message box shows the error, and HasMorePages is not set to True on this
             ' path, so printing stops at this page.
             MessageBox.Show(ex.Message & vbCr & ex.ToString, "Print error")
+            Next_Type = 0
+            more = False
         End Try
 
 
@@ -626,6 +634,8 @@ Public Class frmPrintPreview
                 myPrintDocument.DefaultPageSettings = .PageSettings
                 myPrintDocument.PrinterSettings = .PrinterSettings
                 .Document = myPrintDocument
+                PageSetupChosen = True
+                PageLandscape = .PageSettings.Landscape
 
             End If
         End With
@@ -724,7 +734,7 @@ Public Class frmPrintPreview
         pnlSurface.BackgroundImage = SurfaceLegendImage()
         pnlSurface.Visible = True
         ' Recaptured here as the base heights that ChangePagelayout adds hidden panels to.
-        OptionGridHeight = pnlOptions.Height
+        OptionGridHeight = CInt(IIf(boolShowNote, pnlOptions.Height, pnlOptions.Height - pnlNote.Height + 6))
         typeHeight = pnlType.Height
         If showColorLegend = True Then
             mnuSurface.Visible = True
@@ -863,6 +873,7 @@ Public Class frmPrintPreview
             FileClose(FileNumTMP)
 
         Catch ex As Exception
+            FileClose(FileNumber, FileTMPNumber, FileNumTMP)
             MsgBox(ex.ToString() & vbCr & ex.Message, MsgBoxStyle.Critical, "ProjectPanel")
         End Try
     End Sub
@@ -924,9 +935,10 @@ Public Class frmPrintPreview
                 If i = 0 Then
 
                     For j = 0 To ColorLabelIndex
-                        ' A label with empty text is hidden. This loop never makes a label
-                        ' visible again.
+                        ' A label with empty text is hidden. A label with text takes the
+                        ' visibility it was created with.
                         If OutsideColorTextLabel(n, i, j) <> "" Then
+                            ColorText_Out(j).Visible = ShowColorLabel
                             ColorText_Out(j).Text = OutsideColorTextLabel(n, i, j)
                             ColorText_Out(j).Top = CInt(OutsideColorTextTop(n, i, j))
                         Else
@@ -938,6 +950,7 @@ Public Class frmPrintPreview
 
                         If InsideColorTextLabel(n, i, j) <> "" Then
 
+                            ColorText_In(j).Visible = ShowColorLabel
                             ColorText_In(j).Text = InsideColorTextLabel(n, i, j)
                             ColorText_In(j).Top = CInt(InsideColorTextTop(n, i, j))
                         Else
@@ -1108,6 +1121,8 @@ Public Class frmPrintPreview
         Dim theFont As New Font(fnt_name, fnt_size)
         Dim theGraphics As Graphics = Me.CreateGraphics()
         TextSize = theGraphics.MeasureString(txt, theFont)
+        theGraphics.Dispose()
+        theFont.Dispose()
 
     End Function
 
@@ -1123,7 +1138,7 @@ Public Class frmPrintPreview
         Cursor = Cursors.WaitCursor
 
         ' Writes one PDF per type to the project folder and replaces any existing file. An
-        ' exception ends the loop with no message, and files already written remain.
+        ' exception ends the loop with a message, and files already written remain.
         Try
             Dim i As Integer
 
@@ -1142,7 +1157,7 @@ Public Class frmPrintPreview
             Next i
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to PDF")
         End Try
 
         Cursor = Cursors.Default
