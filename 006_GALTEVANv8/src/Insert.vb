@@ -152,7 +152,7 @@ Public Class Insert
 
     ''' <summary>
     ''' Reads dwgName into a separate database, copies it into the current drawing as a block
-    ''' definition named dwgName, then places one reference at the picked point in model space.
+    ''' definition named after the file name of dwgName, then places one reference at the picked point in model space.
     ''' </summary>
     Public Shared Sub InsertDwg(ByVal dwgName As String)
         Dim doc As Document = Core.Application.DocumentManager.MdiActiveDocument
@@ -174,19 +174,22 @@ Public Class Insert
                     ' open. The password is empty.
                     dwgDb.ReadDwgFile(dwgName, FileOpenMode.OpenForReadAndAllShare, True, String.Empty)
                     ' Passing True leaves dwgDb unmodified by the insert.
-                    bid2 = db.Insert(dwgName, dwgDb, True)
+                    bid2 = db.Insert(System.IO.Path.GetFileNameWithoutExtension(dwgName), dwgDb, True)
                 End Using
 
                 Dim promptPointOptions As New PromptPointOptions(vbLf + "Insertion Point")
                 Dim promptAngleOptions As New PromptAngleOptions(vbLf + "Insert Rotation")
                 Dim promptPointResult As PromptPointResult = ed.GetPoint(promptPointOptions)
-                ed.GetAngle(promptAngleOptions)
+                Dim promptAngleResult As PromptDoubleResult = ed.GetAngle(promptAngleOptions)
 
                 ' If the point prompt is cancelled, the transaction is disposed without Commit, so
                 ' the block definition copied above is rolled back as well.
                 If promptPointResult.Status = PromptStatus.OK Then
                     Dim randomPoint As Point3d = promptPointResult.Value
                     Dim randomRotatedRef As New BlockReference(randomPoint, bid2)
+                    If promptAngleResult.Status = PromptStatus.OK Then
+                        randomRotatedRef.Rotation = promptAngleResult.Value
+                    End If
 
                     modelSpace.AppendEntity(randomRotatedRef)
                     trans.AddNewlyCreatedDBObject(randomRotatedRef, True)
