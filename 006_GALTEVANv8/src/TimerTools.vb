@@ -16,7 +16,7 @@ Public Class TimerTools
         m_aTimer = New Timers.Timer()
         m_timeElapsed = New ElapsedEventHandler(AddressOf OnTimedEvent)
         m_aTimer.Interval = 100
-        m_aTimer.Enabled = True
+        m_aTimer.Enabled = False
         m_stopWatch = New Stopwatch()
     End Sub
 
@@ -32,7 +32,7 @@ Public Class TimerTools
         Dim ts As TimeSpan = m_stopWatch.Elapsed
         ' Shows hours, minutes, seconds and hundredths. For example, 1234 ms gives "00:00:01.23".
         ' ts.Hours leaves out whole days, so times of 24 hours or more wrap.
-        Return String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds / 10)
+        Return String.Format("{0:00}:{1:00}:{2:00}.{3:00}", ts.Hours, ts.Minutes, ts.Seconds, ts.Milliseconds \ 10)
     End Function
 
     Public Sub StartIt()
