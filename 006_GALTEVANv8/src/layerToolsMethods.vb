@@ -184,6 +184,7 @@ Public Class layerToolsMethods
             Catch
                 ' if there is an error then abort the transaction
                 tr.Abort()
+                newLayerRecord = Nothing
             End Try
 
         End Using
