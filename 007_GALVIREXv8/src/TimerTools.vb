@@ -8,10 +8,10 @@ Public Class TimerTools
     Private m_stopWatch As Diagnostics.Stopwatch
 
     Public Sub New()
-        ' ElaspedTime reads only the stopwatch, so this 100 ms timer, enabled at construction, has
+        ' ElaspedTime reads only the stopwatch, so this 100 ms timer, started by StartIt, has
         ' no effect on the reported time.
         m_aTimer.Interval = 100
-        m_aTimer.Enabled = True
+        m_aTimer.Enabled = False
 
         'create a stopwatch to measure the time elapsed
         m_stopWatch = New Stopwatch
@@ -40,7 +40,7 @@ Public Class TimerTools
         ' the Hours component is shown, so a span of 25 hours prints 01.
         Dim elapsedTime As String = String.Format("{0:00}:{1:00}:{2:00}.{3:00}",
                     tSpan.Hours, tSpan.Minutes, tSpan.Seconds,
-                    tSpan.Milliseconds / 10)
+                    tSpan.Milliseconds \ 10)
 
         Return elapsedTime
     End Function
