@@ -486,7 +486,7 @@ Public Class cHCPanel
 
 
         ' A glass stack switches a steel top cap HS to HG, and a plain stack switches HG back
-        ' to HS. Colour is set on this instance, not on cPanel(i).
+        ' to HS. Colour is set on cPanel(i), not on this instance.
         If PanelType = PanelTypes.PT_GlassStack Then
             If cPanel(0).TopCap <> "N" Then
                 If cPanel(0).TopCap = "HS" Then
@@ -494,8 +494,8 @@ Public Class cHCPanel
                 End If
             End If
 
-            MyBase.PanelColor = mDeclare.cColor.tileColorGlazed
-            Panel_ColorACAD = "131"
+            cPanel(i).PanelColor = mDeclare.cColor.tileColorGlazed
+            cPanel(i).Panel_ColorACAD = "131"
 
         ElseIf PanelType = PanelTypes.PT_Stack Then
             If cPanel(0).TopCap <> "N" Then
@@ -504,21 +504,21 @@ Public Class cHCPanel
                 End If
             End If
 
-            MyBase.PanelColor = mDeclare.cColor.panelColordefault
-            Panel_ColorACAD = "008"
+            cPanel(i).PanelColor = mDeclare.cColor.panelColordefault
+            cPanel(i).Panel_ColorACAD = "008"
 
         ElseIf PanelType = PanelTypes.PT_FramelessGlass Or PanelType = PanelTypes.PT_GlassTopper Then
             ' Frameless glass and glass toppers take no top cap.
             cPanel(0).TopCap = "N"
-            MyBase.PanelColor = mDeclare.cColor.tileColorGlazed
-            Panel_ColorACAD = "131"
+            cPanel(i).PanelColor = mDeclare.cColor.tileColorGlazed
+            cPanel(i).Panel_ColorACAD = "131"
         End If
         ' The part number is refreshed after every branch, so it always matches the final
         ' TopCap.
         cPanel(0).pTopcapPN = mPanelInfo.PanelTopCapPartnumber(cPanel(0).TopCap)
     End Sub
     ''' <summary>
-    ''' Sums only cPanel(1) and cPanel(2), whatever StackOnCount is. For example, heights
+    ''' Sums cPanel(1) to cPanel(count), using the count kept on cPanel(0). For example, heights
     ''' reading "8" and "16" give "24", which is then converted back to PanelHeights. CShort
     ''' throws if either text is not numeric.
     ''' </summary>
@@ -528,9 +528,10 @@ Public Class cHCPanel
         Dim StackOn2 As Short
         Dim TotalStackOnHeight As Short
 
-        StackOn1 = CShort(cPanel(1).pHeightSTR)
-        StackOn2 = CShort(cPanel(2).pHeightSTR)
-        TotalStackOnHeight = StackOn1 + StackOn2
+        Dim i As Integer
+        For i = 1 To cPanel(0).StackOnCount
+            TotalStackOnHeight = TotalStackOnHeight + CShort(cPanel(i).pHeightSTR)
+        Next
 
         Dim newStackOnHeightSTR As String
         newStackOnHeightSTR = CStr(TotalStackOnHeight)
