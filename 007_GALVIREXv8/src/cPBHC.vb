@@ -24,8 +24,9 @@ Public Class cPBHC
 		strVersion = FileVersionNumber()
 		'----------------------------------------
 		Dim a As New frmBuilder
-		' ShowDialog blocks until the builder window closes.
+		' ShowDialog returns when the builder closes, or hides for the print preview.
 		a.ShowDialog()
+		If PanelBuilderClosed Then a.Dispose()
 
 	End Sub
 
@@ -57,6 +58,7 @@ Public Class cPBHC
 		'----------------------------------------
 		Dim a As New frmBuilder
 		a.ShowDialog()
+		If PanelBuilderClosed Then a.Dispose()
 
 	End Sub
 	''' <summary>

@@ -26,8 +26,9 @@ Public Class cPBHW
         mPanelBuilder.strVersion = FileVersionNumber()
 
         Dim HW As New frmBuilder
-        ' Blocks until the builder form closes.
+        ' Blocks until the builder form closes, or hides for the print preview.
         HW.ShowDialog()
+        If PanelBuilderClosed Then HW.Dispose()
 
     End Sub
 
@@ -52,6 +53,7 @@ Public Class cPBHW
 
             Dim HW As New frmBuilder
             HW.ShowDialog()
+            If PanelBuilderClosed Then HW.Dispose()
         Catch ex As Exception
             Dim y = ex.GetBaseException
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Launch Panel Builder")
