@@ -285,7 +285,7 @@ Partial Public Class frmBuilder
                                 ElseIf cPanel(0).pBelowWorksurface = False And cPanel(0).pBeltlineHeight = True And cPanel(0).pStandingHeight = True Then
                                     If cPanel(0).pHeight >= 144 Then
                                         NonBeltlineRetrofitKit(CStr(I), strConnector, strTag4, "1")
-                                        BelowWorksurfaceVerticalPowerHarness(strConnector, strTag4)
+                                        BeltlineVerticalPowerHarness(strConnector, strTag4)
                                         StandingHeightVerticalPowerHarness(strConnector, strTag4)
                                     End If
                                 ElseIf cPanel(0).pBelowWorksurface = False And cPanel(0).pBeltlineHeight = False And cPanel(0).pStandingHeight = True Then
