@@ -23,21 +23,23 @@ Partial Public Class frmBuilder
             ' Runs before the path and name checks, so a refused load still leaves the frame
             ' cleared.
             Call ClearFrame() ' clear all tile info and system.
-            ' The option window stays suppressed during the load. It is restored only when frame 0
-            ' is read, so it stays off if frame 0 is not visible or the file takes the old-format
-            ' branch.
+            ' The option window stays suppressed during the load. It is restored when frame 0 is
+            ' read or the load is refused or fails, so it stays off if frame 0 is not visible or
+            ' the file takes the old-format branch.
             If ShowOptionWindow = True Then
                 ShowOPT = ShowOptionWindow
                 ShowOptionWindow = False
             End If
             If FilePath = "" Then
                 MsgBox("No file path specified to load from.", MsgBoxStyle.Exclamation, "  No Load Path Specified")
+                ShowOptionWindow = ShowOPT
                 Me.Cursor = Cursors.Default
                 Return False
             End If
             ' Dir$ returns an empty string when nothing matches the path.
             If Dir$(FilePath) = "" Then
                 MsgBox(FilePath & vbCr & "This file could not be located to load.", MsgBoxStyle.Exclamation, "  File Not Found")
+                ShowOptionWindow = ShowOPT
                 Me.Cursor = Cursors.Default
                 Return False
             End If
@@ -45,6 +47,7 @@ Partial Public Class frmBuilder
             ' is read.
             If cmm.INI_Read("PanelBuilder Info", "Name", FilePath, "") <> pName Then
                 MsgBox(FilePath & vbCr & "The selected file is not a valid " & pName & " save file.", MsgBoxStyle.Exclamation, "  Invalid Save File")
+                ShowOptionWindow = ShowOPT
                 Me.Cursor = Cursors.Default
                 Return False
             End If
@@ -267,8 +270,10 @@ Partial Public Class frmBuilder
                 ' highlighted on this branch.
                 newType = False
                 If OpenOldType(FilePath) Then
+                    Me.Cursor = Cursors.Default
                     Return Save_PTY(FilePath, True)
                 End If
+                Me.Cursor = Cursors.Default
                 Return False
             End If
 
@@ -280,6 +285,7 @@ Partial Public Class frmBuilder
             Return True
 
         Catch ex As Exception
+            ShowOptionWindow = ShowOPT
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Information, "Open File - Error")
             Return False
