@@ -281,10 +281,9 @@ Partial Public Class frmBuilder
     ''' is placed.
     ''' </summary>
     Private Function ColorTextLabelTop() As String
-        ' Bounds 0 to 16 allow at most 17 labels per side. A further label throws
-        ' IndexOutOfRangeException.
-        Dim insideTops(16) As Integer
-        Dim outsideTops(16) As Integer
+        ' Each of the 20 tiles gives at most four labels, so each side holds up to 80 labels.
+        Dim insideTops(20 * 4 - 1) As Integer
+        Dim outsideTops(20 * 4 - 1) As Integer
         Dim insideList As String = ""
         Dim outsideList As String = ""
         Dim t As Integer
@@ -313,9 +312,9 @@ Partial Public Class frmBuilder
                         If mDeclare.cTile(t).Type = HCPAD.TileTypes.MatchedWoodSet Then
                             If mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_24 Or mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_40 Or mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_56 Then
                                 ' Without a Set1 label for this tile, outsideCount - 1 points at
-                                ' the previous tile's entry, or at -1 when the list is empty.
+                                ' the previous tile's entry. An empty list starts from Top - 60.
                                 If mDeclare.cTile(t).Set2Color <> Nothing Then
-                                    outsideTops(outsideCount) = outsideTops(outsideCount - 1) + 24
+                                    outsideTops(outsideCount) = If(outsideCount = 0, mDeclare.cTile(t).Top - 60, outsideTops(outsideCount - 1)) + 24
                                     If outsideList = "" Then
                                         outsideList = CStr(outsideTops(outsideCount))
                                     Else
@@ -325,7 +324,7 @@ Partial Public Class frmBuilder
                                 End If
                             Else
                                 If mDeclare.cTile(t).Set2Color <> Nothing Then
-                                    outsideTops(outsideCount) = outsideTops(outsideCount - 1) + 48
+                                    outsideTops(outsideCount) = If(outsideCount = 0, mDeclare.cTile(t).Top - 60, outsideTops(outsideCount - 1)) + 48
                                     If outsideList = "" Then
                                         outsideList = CStr(outsideTops(outsideCount))
                                     Else
@@ -367,7 +366,7 @@ Partial Public Class frmBuilder
                         If mDeclare.cTile(t).Type = HCPAD.TileTypes.MatchedWoodSet Then
                             If mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_24 Or mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_40 Or mDeclare.cTile(t).TileHeight = HCPAD.TileHeights.TH_56 Then
                                 If mDeclare.cTile(t).Set2Color <> Nothing Then
-                                    insideTops(insideCount) = insideTops(insideCount - 1) + 24
+                                    insideTops(insideCount) = If(insideCount = 0, mDeclare.cTile(t).Top - 60, insideTops(insideCount - 1)) + 24
                                     If insideList = "" Then
                                         insideList = CStr(insideTops(insideCount))
                                     Else
@@ -377,7 +376,7 @@ Partial Public Class frmBuilder
                                 End If
                             Else
                                 If mDeclare.cTile(t).Set2Color <> Nothing Then
-                                    insideTops(insideCount) = insideTops(insideCount - 1) + 48
+                                    insideTops(insideCount) = If(insideCount = 0, mDeclare.cTile(t).Top - 60, insideTops(insideCount - 1)) + 48
                                     If insideList = "" Then
                                         insideList = CStr(insideTops(insideCount))
                                     Else
