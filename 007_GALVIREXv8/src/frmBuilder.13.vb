@@ -17,9 +17,9 @@ Partial Public Class frmBuilder
     Private Function ColorTextLabel() As String
         ' j counts outside labels and H counts inside labels. They advance
         ' independently, so each location's list is numbered from its own zero.
-        Dim strColorTxtLabelBelt(16) As String
+        Dim strColorTxtLabelBelt(79) As String
         Dim strNoFrBelt As String = ""
-        Dim strColorTxtLabelSingleBelt(16) As String
+        Dim strColorTxtLabelSingleBelt(79) As String
         Dim strNoFrSingleBelt As String = ""
         Dim i, j, H As Integer
         For i = 0 To 19
@@ -356,7 +356,9 @@ Partial Public Class frmBuilder
                 ' The dashed line is at y = 93, and its label is drawn at y = 80 so the text sits
                 ' just above the line.
                 e.Graphics.DrawLine(p, 0, CInt(93), 362, CInt(93))
-                e.Graphics.DrawString("Max Height 90""", New Font("Arial", 7), Brushes.Fuchsia, 1, 80)
+                Using f As New Font("Arial", 7)
+                    e.Graphics.DrawString("Max Height 90""", f, Brushes.Fuchsia, 1, 80)
+                End Using
                 p.Dispose()
             End If
         End If
@@ -396,6 +398,7 @@ Partial Public Class frmBuilder
                 e.Graphics.DrawLine(p, 5, CInt(Outsidepanel(0).Height - 48), 114, CInt(Outsidepanel(0).Height - 48))
             End If
             p.Dispose()
+            BlackPen.Dispose()
         End If
     End Sub
 
