@@ -315,6 +315,7 @@ Partial Public Class frmBuilder
             If cPanel(stackCount).Type = cHCPanel.PanelTypes.PT_FramelessGlass Or cPanel(stackCount).Type = cHCPanel.PanelTypes.PT_GlassTopper Then
                 Dim frmMounting = New frmMountingOptions(cPanel(0).StackOnCount)
                 frmMounting.ShowDialog()
+                frmMounting.Dispose()
             End If
             cPanel(stackCount).PartNumber = FindPartNumber_Panel(cPanel(stackCount).Type, cPanel(stackCount).pHeightSTR, "xx")
             SetPanelFrameHeights(stackCount, cPanel(stackCount).pHeight)
@@ -426,10 +427,10 @@ Partial Public Class frmBuilder
                                     Stack_Ok = True
                                 End If
                             End If
-                        ' These 12 inch pieces are held to the same 74 limit as the 16 inch
-                        ' pieces.
+                        ' These 12 inch pieces allow a total of up to 78 (78 + 12 =
+                        ' 90).
                         Case 4, 7 'Frameless glass or glass topper
-                            If Not ConvertStrToInt(lblTotalHeight.Text) <= 74 Then
+                            If Not ConvertStrToInt(lblTotalHeight.Text) <= 78 Then
                                 Stack_Ok = False
                                 p = "Overall height including panel frame and stack frame(s) cannot exceed 90"" (2286mm)."
                             Else
