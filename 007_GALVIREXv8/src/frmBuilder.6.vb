@@ -228,9 +228,17 @@ Partial Public Class frmBuilder
     Private Sub PicturePanelType()
         ' DoEvents lets pending paints finish so the captured image shows the current panel.
         Application.DoEvents()
+        Dim oldImage As IDisposable = bmpPanelType
         bmpPanelType = cCopy.GetFormImage(pnlType)
+        Dim capturedImage As IDisposable = bmpPanelType
         ' The bitmap is scaled by the factor 0.85, which is passed as a string.
         bmpPanelType = cmm.ResizedBitmap("0.85", bmpPanelType)
+        If capturedImage IsNot Nothing AndAlso capturedImage IsNot bmpPanelType Then
+            capturedImage.Dispose()
+        End If
+        If oldImage IsNot Nothing AndAlso oldImage IsNot bmpPanelType Then
+            oldImage.Dispose()
+        End If
     End Sub
 
     Private Sub SavePanelBMP(filePath As String)
@@ -485,6 +493,8 @@ Partial Public Class frmBuilder
                         End If
                     Case 24, 30, 36, 42, 48, 54, 60
                         bOK = True
+                    Case Else
+                        bOK = False
                 End Select
             Else
                 ' From height 96 up, every width but 18 passes this step, and 18 keeps the same
