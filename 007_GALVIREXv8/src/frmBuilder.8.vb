@@ -19,7 +19,7 @@ Partial Public Class frmBuilder
         ' instead of UPFLOOR.
         Select Case TileLevel
             Case 1
-                If sH = "8" Then
+                If sH = "08" Then
                     dH = PLYDECK
                 Else
                     dH = UPFLOOR
