@@ -206,7 +206,7 @@ Partial Class frmMountingOptions
         Me.optInsert2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optInsert2.Size = New System.Drawing.Size(94, 18)
         Me.optInsert2.TabIndex = 27
-        Me.optInsert2.Text = "(2) 1/2"" (6mm)"
+        Me.optInsert2.Text = "(2) 1/2"" (13mm)"
         Me.optInsert2.UseVisualStyleBackColor = False
         '
         'optInsert4
