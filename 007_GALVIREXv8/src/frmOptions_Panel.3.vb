@@ -288,6 +288,8 @@ Partial Public Class frmOptions_Panel
                     opt4Circuit2plus2PowerBaseRacewayOptions.Checked = True
                 Case cHCPanel.BaseRacewayPowerType.Circuit_4_3_1
                     opt4Circuit3plus1PowerBaseRacewayOptions.Checked = True
+                Case cHCPanel.BaseRacewayPowerType.Hardwire
+                    optHardwire.Checked = True
                 Case Else
                     optNonPoweredBaseRaceway.Checked = True
             End Select
@@ -386,6 +388,8 @@ Partial Public Class frmOptions_Panel
                 .pStandingHeight = False
                 .pBeltlineHeight = False
                 .pBelowWorksurface = False
+                .pRacewayPower = "N"
+                .pRacewayPowerType = cHCPanel.BaseRacewayPowerType.none
                 .pBeltlinePowerType = cHCPanel.BeltlinePowerType.none
                 .pBeltlinePower = "N"
                 ' The insert is G for clear glass, X for frosted, and N when neither option is
