@@ -16,9 +16,9 @@ Module mPanelBuilder
             Dim TitleColorLabel As String = ""
             Dim TitleColorLabelTop As String = ""
             For ctr = 1 To pnlIndex
-                ' The separator is decided by whether the joined text is still empty, so no
+                ' The separator is decided by whether this is the first entry, so no
                 ' leading ";" is produced.
-                If TitleColorLabel = "" Then
+                If ctr = 1 Then
                     TitleColorLabel = TileColorTextLabel(ctr)
                     TitleColorLabelTop = TileColorTextLabelTop(ctr)
                 Else : TitleColorLabel = TitleColorLabel & ";" & TileColorTextLabel(ctr)
