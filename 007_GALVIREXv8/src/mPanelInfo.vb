@@ -414,9 +414,9 @@ Module mPanelInfo
 
     Public Function ConvertPanelTypeToStirng(ByVal Index As Integer) As String
         With cPanel(Index)
-            ' Tests run in order and the first match wins, so PT_Open reports "Full Base
-            ' Panel". An unlisted type returns Nothing.
-            If cPanel(Index).Type = cHCPanel.PanelTypes.PT_Full Or cPanel(Index).Type = cHCPanel.PanelTypes.PT_Open Then Return "Full Base Panel"
+            ' Tests run in order and the first match wins. An unlisted type returns
+            ' Nothing.
+            If cPanel(Index).Type = cHCPanel.PanelTypes.PT_Full Then Return "Full Base Panel"
             If cPanel(Index).Type = cHCPanel.PanelTypes.PT_Glass Then Return "Glass Base Panel"
             If cPanel(Index).Type = cHCPanel.PanelTypes.PT_Glass_NoRaceway Then Return "Glass Base Panel w/o Raceway"
             If cPanel(Index).Type = cHCPanel.PanelTypes.PT_GlassStack Then Return "Glass Stack"
