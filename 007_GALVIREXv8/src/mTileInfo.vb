@@ -134,9 +134,9 @@ Module mTileInfo 'Includes ALL functions dealing with the properties of the tray
             Case HCPAD.TileTypes.Technology_Wood_L
                 Return "Wood Tech. Sng"
             Case HCPAD.TileTypes.Technology_Wood_R
-                Return "Wood Tech. Dbl"
+                Return "Wood Tech. Sng"
             Case HCPAD.TileTypes.Technology_Slat_Dbl
-                Return "Slat Tech. Sng"
+                Return "Slat Tech. Dbl"
             Case HCPAD.TileTypes.Technology_Slat_L
                 Return "Slat Tech. Sng"
             Case HCPAD.TileTypes.Technology_Slat_R
