@@ -155,6 +155,13 @@ Partial Public Class frmBuilder
                                 NewPartNumber = "NTA-" & Height & PlugKey & "-NN"
                                 cTile(Index).PanelInKit = False
                                 Exit Select
+                            Else
+                                If Height = "32" Then
+                                    NewPartNumber = "NJA-" & Height & PlugKey
+                                Else
+                                    NewPartNumber = "NTA-" & Height & PlugKey & "-NN"
+                                End If
+                                cTile(Index).PanelInKit = False
                             End If
                         Else
 
@@ -267,6 +274,15 @@ Partial Public Class frmBuilder
                                 NewPartNumber = "NTF-" & Height & PlugKey & "-NN"
                                 cTile(Index).PanelInKit = False
                                 Exit Select
+                            Else
+                                If Height = "24" Then
+                                    NewPartNumber = "NNF-" & Height & PlugKey
+                                ElseIf Height = "32" Then
+                                    NewPartNumber = "NJF-" & Height & PlugKey
+                                Else
+                                    NewPartNumber = "NTF-" & Height & PlugKey & "-NN"
+                                End If
+                                cTile(Index).PanelInKit = False
                             End If
 
                         Else
@@ -396,6 +412,9 @@ Partial Public Class frmBuilder
                                         NewPartNumber = "NTM-" & Height & PlugKey & "-NN"
                                         cTile(Index).PanelInKit = False
                                         Exit Select
+                                    Else
+                                        NewPartNumber = "NTM-" & Height & PlugKey & "-NN"
+                                        cTile(Index).PanelInKit = False
                                     End If
                                 Else
 
@@ -552,6 +571,13 @@ Partial Public Class frmBuilder
                                         cTile(Index).PanelInKit = False
 
                                         Exit Select
+                                    Else
+                                        If Height = "32" Then
+                                            NewPartNumber = "NJP-" & Height & PlugKey
+                                        Else
+                                            NewPartNumber = "NTP-" & Height & PlugKey & "-NN"
+                                        End If
+                                        cTile(Index).PanelInKit = False
                                     End If
                                 Else
 
@@ -860,6 +886,15 @@ Partial Public Class frmBuilder
                                         NewPartNumber = "NTW-" & Height & PlugKey & "-NN"
                                         cTile(Index).PanelInKit = False
                                         Exit Select
+                                    Else
+                                        If Height = "24" Then
+                                            NewPartNumber = "NNW-" & Height & PlugKey
+                                        ElseIf Height = "32" Then
+                                            NewPartNumber = "NJW-" & Height & PlugKey
+                                        Else
+                                            NewPartNumber = "NTW-" & Height & PlugKey & "-NN"
+                                        End If
+                                        cTile(Index).PanelInKit = False
                                     End If
                                 Else
 
@@ -1064,6 +1099,7 @@ Partial Public Class frmBuilder
                 cTile(Index).PanelInKit = False
             Case HWPAD.TileTypes.MonoCore
                 NewPartNumber = "NSAA-" & Height & PlugKey & "-NNN"
+                cTile(Index).PanelInKit = True
 
             ' A type matched by no case leaves NewPartNumber as Nothing and leaves PanelInKit as
             ' it was.
