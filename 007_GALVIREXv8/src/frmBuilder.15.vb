@@ -179,7 +179,8 @@ Partial Public Class frmBuilder
             Case MsgBoxResult.No
                 typeChanged = False
             Case Else
-                If strPanelTypeName = "" Then SaveAs() Else SaveFiles()
+                ' Closing goes on only if the save succeeded.
+                If strPanelTypeName = "" Then Return Not SaveAs() Else Return Not SaveFiles()
         End Select
         Return False
     End Function

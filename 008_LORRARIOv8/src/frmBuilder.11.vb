@@ -423,7 +423,7 @@ Partial Public Class frmBuilder
     End Sub
 
     Private Sub frmBuilder_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Me.TopMost = True
+        Me.TopMost = boolAlwaysOnTop
     End Sub
 
     Private Sub frmBuilder_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -471,9 +471,8 @@ Partial Public Class frmBuilder
                 typeChanged = False
                 Return False
             Else
-                ' Yes ends here, and closing goes on after the save.
-                If strPanelTypeName = "" Then SaveAs() Else SaveFiles()
-                Return False
+                ' Yes saves, and closing goes on only if the save succeeded.
+                If strPanelTypeName = "" Then Return Not SaveAs() Else Return Not SaveFiles()
             End If
         Else
             PromptForSaving = False
