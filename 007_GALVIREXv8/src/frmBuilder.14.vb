@@ -459,7 +459,7 @@ Partial Public Class frmBuilder
             UpdateFrameProperty(0)
         End If
 
-        TopMost = True
+        TopMost = boolAlwaysOnTop
 
     End Sub
 

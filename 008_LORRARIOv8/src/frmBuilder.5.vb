@@ -199,9 +199,12 @@ Partial Public Class frmBuilder
 
         OptionCheckMarkerOff(False)
         Application.DoEvents()
-        bmpPanelType = cCopy.GetFormImage(pnlType)
+        Dim oldImage As Bitmap = bmpPanelType
+        Dim capturedImage As Bitmap = cCopy.GetFormImage(pnlType)
         ' The capture is scaled by 0.85, given as a string.
-        bmpPanelType = cmm.ResizedBitmap("0.85", bmpPanelType)
+        bmpPanelType = cmm.ResizedBitmap("0.85", capturedImage)
+        capturedImage.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         OptionCheckMarkerOff(True)
 
     End Sub
@@ -232,7 +235,9 @@ Partial Public Class frmBuilder
 
         For index As Integer = 0 To 14
             If cTile(index).Placed Then
-                If cTile(index).PanelInKit And cTile(index).PanelLocation = PBDragButton.PanelLocations.Inside Then
+                ' Open and glazed back tiles keep their option picture hidden while part numbers
+                ' are visible, as AssignAllPartNumbers leaves them.
+                If (cTile(index).PanelInKit Or bool_PartNumberVisible And (cTile(index).Type = HWPAD.TileTypes.Open_PT_Back Or cTile(index).Type = HWPAD.TileTypes.Glazed_Back_DblClr Or cTile(index).Type = HWPAD.TileTypes.Glazed_Back_SnglClr)) And cTile(index).PanelLocation = PBDragButton.PanelLocations.Inside Then
                     cTile(index).picOption.Visible = False
                 Else
                     cTile(index).picOption.Visible = taking
@@ -346,7 +351,7 @@ Partial Public Class frmBuilder
             strsifTag3 = answer
             UpdateFrameProperty(0)
         End If
-        Me.TopMost = True
+        Me.TopMost = boolAlwaysOnTop
     End Sub
 
 
