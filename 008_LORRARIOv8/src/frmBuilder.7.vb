@@ -417,9 +417,11 @@ Partial Public Class frmBuilder
         Dim hold As String
 
         'Returns just the file name without the dir
-        BackSlash = InStrRev(FileName, "\")
+        BackSlash = InStrRev(FileName.Replace("/", "\"), "\")
         If BackSlash > 0 Then
             hold = Mid(FileName, BackSlash + 1)
+        Else
+            hold = FileName
         End If
         Return hold
     End Function
