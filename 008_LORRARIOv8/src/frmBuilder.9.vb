@@ -100,10 +100,12 @@ Partial Public Class frmBuilder
             temp = cmm.INI_Read("Panels", "Stack Panel Height", LoadPath, "")
             If temp <> "0" Then
                 ' The stack height is split into 16-unit slots using floating division, and CInt
-                ' rounds half to even. For example, 48 gives 3, 40 gives 2 and 56 gives 4. Only
+                ' rounds half to even. A remainder of 8 is the top 24-unit panel and rounds down,
+                ' so 48 gives 3, 40 gives 2 and 56 gives 3. Only
                 ' the exact text "0" skips this, and an empty value throws.
                 strNumStackNPNS = CInt(CInt(temp) / 16)
                 If (CInt(temp) Mod 16) = 8 Then
+                    strNumStackNPNS = CInt(temp) \ 16
                 End If
             End If
 
