@@ -362,7 +362,7 @@ Public Class frmOptions_Panel
                         cboNoBaseRacewayCove.Enabled = True
                         If optTopCap_Wood.Checked Then
                             cboBaseRacewayPower.Text = mPanelInfo.ConverBaseRacewayPower_Str(cPanel(0).Base_PowerType)
-                            cboNoBaseRacewayCove.Text = mPanelInfo.ConvertNoRacewayCover_NRC_Str(cHWPanel.NoRaceWayCover.None)
+                            cboNoBaseRacewayCove.Text = mPanelInfo.ConvertNoRacewayCover_NRC_Str(cPanel(0).Base_RacewayCover)
                         Else
                             ' The non-Wood glass list has no NRC entries and no cover entries, so
                             ' a stored NRC power falls back to the no-power entry with the cover
