@@ -49,9 +49,9 @@ Module mPanelBuilder
             ' Joins labels for panels 1 to pnlIndex with ";". Index 0 is skipped. pnlIndex 3 gives
             ' "a;b;c".
             For i = 1 To pnlIndex ' be careful here the tile bitmap x and y bitmaps are not always the same
-                ' The test is on the accumulated text, so an empty first label lets the next one
-                ' start the list with no separator, and later positions shift.
-                If Cc = "" Then
+                ' The test is on the loop position, so an empty label still keeps its place in
+                ' the list and later positions stay aligned with their panels.
+                If i = 1 Then
                     Cc = TileColorTextLabel(i)
                     strTemp1 = TileColorTextLabelTop(i)
                 Else
