@@ -379,7 +379,7 @@ Public Module ToolpakAcadPathRepair
         Dim normalizedRoot = NormalizePathForCompare(rootToRemove)
         ' A blank entry is never treated as stale.
         If String.IsNullOrWhiteSpace(normalizedCandidate) Then Return False
-        If Not String.IsNullOrWhiteSpace(normalizedRoot) AndAlso normalizedCandidate.StartsWith(normalizedRoot, StringComparison.OrdinalIgnoreCase) Then Return True
+        If Not String.IsNullOrWhiteSpace(normalizedRoot) AndAlso (normalizedCandidate.Equals(normalizedRoot, StringComparison.OrdinalIgnoreCase) OrElse normalizedCandidate.StartsWith(normalizedRoot & "\", StringComparison.OrdinalIgnoreCase) OrElse normalizedCandidate.StartsWith(normalizedRoot & "/", StringComparison.OrdinalIgnoreCase)) Then Return True
 
         If context.RegistryStaleMarkers IsNot Nothing Then
             For Each marker As String In context.RegistryStaleMarkers
