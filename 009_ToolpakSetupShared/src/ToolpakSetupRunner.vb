@@ -22,6 +22,12 @@ Public Module ToolpakSetupRunner
                 OnBeforeUninstallFastCallback(Sub(v) OnUninstall(context, v)).
                 Run()
 
+            ' Kill any running Acad.exe to prevent write permission issues
+            If Not isSilent Then
+                Dim acadProcess As Process = Nothing
+                If ToolpakAcadProcess.IsAcadRunning(acadProcess) Then ToolpakAcadProcess.KillAcad()
+            End If
+
             ' Fix AutoCAD search paths so the shared startup script and DLLs load correctly.
             ToolpakAcadPathRepair.RepairAutoCADPaths(context, Application.StartupPath, isSilent)
 
@@ -31,9 +37,6 @@ Public Module ToolpakSetupRunner
             If Not isSilent Then
                 Dim displayVersion As String = GetDisplayVersion()
                 ToolpakSetupUi.ShowComplete(context, displayVersion)
-
-                Dim acadProcess As Process = Nothing
-                If ToolpakAcadProcess.IsAcadRunning(acadProcess) Then ToolpakAcadProcess.KillAcad()
 
                 Environment.Exit(0)
             End If
