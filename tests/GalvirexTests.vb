@@ -275,15 +275,38 @@ Public Class GalvirexTests
     End Sub
 
     <Fact>
+    Public Sub HardwirePowerIsShownAndKeptWhenTheOptionsOpenAgain()
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   b.mnuPanelOptions.PerformClick()
+                   Assert.Equal("C", mDeclare.cPanel(0).pRacewayPower)
+                   mDeclare.typeChanged = False
+                   b.mnuClose.PerformClick()
+               End Sub,
+               Sub(o)
+                   CType(o, frmOptions_Panel).optHardwire.Checked = True
+                   CType(o, frmOptions_Panel).cmdOK.PerformClick()
+               End Sub,
+               Sub(o)
+                   Assert.True(CType(o, frmOptions_Panel).optHardwire.Checked)
+                   CType(o, frmOptions_Panel).cmdOK.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CloseAsksToSaveAChangedType()
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
                    Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   ' Yes to saving the untitled type, then Save As cancelled: the builder stays open.
+                   b.mnuClose.PerformClick()
+                   Assert.True(b.Visible)
                    b.cboTypes.Text = "C1"
                    b.mnuClose.PerformClick()
                    Assert.True(b.Visible)
                    b.mnuClose.PerformClick()
-               End Sub, AddressOf Options, UiDriver.Click("Cancel"), UiDriver.Click("Yes"))
+               End Sub, AddressOf Options, UiDriver.Click("Yes"), UiDriver.Click("Cancel"), UiDriver.Click("Cancel"), UiDriver.Click("Yes"))
         Assert.True(File.Exists(Path.Combine(prj, "C1.pty")))
         Assert.True(New cPBHC().PanelClosed)
     End Sub

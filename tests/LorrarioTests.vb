@@ -46,6 +46,7 @@ Public Class LorrarioTests
                    Raise(b.picDoorPanel, "OnMouseDown", LeftClick)
                    Assert.Equal({"NDLS-80xx-KL", "L"}, {b.lblFrame0PN.Text, b.lblDoorSwingIndicator.Text})
                    Assert.True(b.lblDoorSwingIndicator.Visible)
+                   Assert.True(b.lblFrame0OPT.Visible)
                    b.Close()
                End Sub,
                Sub(o)
@@ -74,6 +75,28 @@ Public Class LorrarioTests
                    MsgBox("A message leaves the choices as they are.")
                    dlg.cmdOK.PerformClick()
                End Sub, UiDriver.Click("OK"))
+    End Sub
+
+    <Fact>
+    Public Sub GlassPanelWithWoodTopCapKeepsItsNrcCoverWhenTheOptionsOpenAgain()
+        Launch(Sub(f)
+                   Dim b = CType(f, frmBuilder)
+                   Raise(b.picGlazedPanel64, "OnMouseDown", LeftClick)
+                   b.mnuPanelOptions.PerformClick()
+                   Assert.Equal(cHWPanel.NoRaceWayCover.NRC_PowerTwo, mDeclare.cPanel(0).Base_RacewayCover)
+                   b.Close()
+               End Sub,
+               Sub(o)
+                   Dim dlg = CType(o, frmOptions_Panel)
+                   dlg.optTopCap_Wood.Checked = True
+                   dlg.cboBaseRacewayPower.Text = mPanelInfo.strCircuit3NRC
+                   dlg.cboNoBaseRacewayCove.Text = mPanelInfo.strPowerTwo
+                   dlg.cmdOK.PerformClick()
+               End Sub,
+               Sub(o)
+                   Assert.Equal(mPanelInfo.strPowerTwo, CType(o, frmOptions_Panel).cboNoBaseRacewayCove.Text)
+                   CType(o, frmOptions_Panel).cmdOK.PerformClick()
+               End Sub)
     End Sub
 
     <Fact>

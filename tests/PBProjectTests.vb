@@ -13,7 +13,8 @@ Public Class PBProjectTests
 
     <Fact>
     Public Sub NewProjectCreatesFoldersAndIniKeys()
-        Dim root As String = NewFolder(), ini As String = Path.Combine(root, "p.ini")
+        ' A project folder in a parent's name does not stop a new project.
+        Dim root As String = Directory.CreateDirectory(Path.Combine(NewFolder(), "Old.prj", "sub")).FullName, ini As String = Path.Combine(root, "p.ini")
         Using host As New Form, pb As New PBProject.v8.PBProject
             host.Controls.Add(pb) : host.Show()
             pb.LoadProject(ini, "GALVIREX", Nothing)

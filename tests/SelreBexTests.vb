@@ -44,6 +44,7 @@ Public Class SelreBexTests
         Assert.Equal("010", c.FindACAD_Color(ColorTranslator.FromOle(RGB(255, 0, 0))))
         Assert.Equal("250", c.FindACAD_Color(c.tileColorNone))
         Assert.Equal("999", c.FindACAD_Color(c.tileColorTackable))
+        Assert.Equal({"158", "245"}, {c.FindACAD_Color(ColorTranslator.FromOle(RGB(0, 40, 80))), c.FindACAD_Color(ColorTranslator.FromOle(RGB(152, 76, 96)))})
     End Sub
 
     <Fact>

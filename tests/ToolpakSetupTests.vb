@@ -32,8 +32,11 @@ Public Class ToolpakSetupTests
     <Fact>
     Public Sub RemoveStripsTheEntriesUnderTheInstallRoot()
         ToolpakAcadPathRepair.RepairAutoCADPaths(ctx, base, True)
+        ' A sibling folder whose name begins with the root's name stays.
+        Dim general = Registry.CurrentUser.OpenSubKey(Profile & "\General", True)
+        general.SetValue("ACAD", general.GetValue("ACAD") & base & "Old\R25;")
         ToolpakAcadPathRepair.RemoveSearchPaths(ctx, base)
-        Assert.Equal({"c:\acad\support;", "c:\other\"}, Values())
+        Assert.Equal({"c:\acad\support;" & base.ToLowerInvariant() & "old\r25;", "c:\other\"}, Values())
     End Sub
 
     <Fact>

@@ -49,6 +49,8 @@ Public Class TorraZoTests
         Dim f = Open(inProjectSpec:=True)
         Assert.False(f.ACAD.Enabled)
         Assert.Equal({"T1", "note0", "1", "2"}, {f.lblPanelType.Text, f.txtNote_1.Text, f.lblM.Text, f.lblN.Text})
+        ' With the notes shown, the option grid ends inside the page.
+        Assert.InRange(f.pnlOptions.Bottom, f.pnlNote.Bottom, f.pnlBackGround.ClientSize.Height)
         f.NextPage.PerformClick()
         Assert.Equal({"T2", "Second", "note1"}, {f.lblPanelType.Text, f.lblTypeDesc.Text, f.txtNote_1.Text})
         Answering(Sub() f.Last.PerformClick(), UiDriver.Click("OK"))
