@@ -69,15 +69,15 @@ Public Class PanelBuilder
     ''' The parameter hides the field of the same name. Errors show only the message and are
     ''' swallowed.
     ''' </summary>
-    Public Sub Design(bRegistered As Boolean, PanelBuilderName As String, isForSPec As Boolean, Optional GALTEVANVersionNumber As string = "")
+    Public Sub Design(bRegistered As Boolean, PanelBuilderName As String, isForSpec As Boolean, Optional GALTEVANVersionNumber As string = "")
 
 
         Try
             Select Case PanelBuilderName
                 Case "GALVIREX"
-                    Call (New HcPanelLauncher).LaunchPanelBuilder(bRegistered, isForSPec, GALTEVANVersionNumber)
+                    Call (New HcPanelLauncher).LaunchPanelBuilder(bRegistered, isForSpec, GALTEVANVersionNumber)
                 Case "LORRARIO"
-                    Call (New HwPanelLauncher).LaunchPanelBuilder(bRegistered, isForSPec, GALTEVANVersionNumber)
+                    Call (New HwPanelLauncher).LaunchPanelBuilder(bRegistered, isForSpec, GALTEVANVersionNumber)
             End Select
 
         Catch ex As Exception

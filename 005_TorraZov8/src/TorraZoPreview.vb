@@ -427,10 +427,10 @@ Partial Public Class TorraZoPreview
     Private Sub SaveNotes(ByVal myIndex As Short)
         Dim intFN As Integer
         Dim intFNTMP As Integer
-        Dim intReadfILE As Integer
+        Dim intReadFile As Integer
         Dim strKey As String
         Dim blnExitNote As Boolean
-        intReadfILE = FreeFile()
+        intReadFile = FreeFile()
         intFNTMP = FreeFile() + 99 'TEMP filenum
         intFN = FreeFile() + 1
         pnlPreview.Focus()
@@ -439,20 +439,20 @@ Partial Public Class TorraZoPreview
             blnExitNote = False
             ' If the .pty file is missing, this throws. The catch shows the error, and neither the
             ' file nor mPublic.Notes is updated.
-            FileOpen(intReadfILE, mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty", OpenMode.Input)
-            Do While Not EOF(intReadfILE)
-                strKey = LineInput(intReadfILE)
+            FileOpen(intReadFile, mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty", OpenMode.Input)
+            Do While Not EOF(intReadFile)
+                strKey = LineInput(intReadFile)
                 If strKey = "[Notes]" Then
                     blnExitNote = True
                     Exit Do
                 End If
             Loop
-            FileClose(intReadfILE)
+            FileClose(intReadFile)
             If blnExitNote Then
-                FileOpen(intReadfILE, mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty", OpenMode.Input)
+                FileOpen(intReadFile, mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty", OpenMode.Input)
                 FileOpen(intFNTMP, mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & "TMP.pty", OpenMode.Output)
-                Do While Not EOF(intReadfILE)
-                    strKey = LineInput(intReadfILE)
+                Do While Not EOF(intReadFile)
+                    strKey = LineInput(intReadFile)
                     If strKey <> "[Notes]" Then
                         PrintLine(intFNTMP, strKey)
                     Else
@@ -460,7 +460,7 @@ Partial Public Class TorraZoPreview
                     End If
                 Loop
                 FileClose(intFNTMP)
-                FileClose(intReadfILE)
+                FileClose(intReadFile)
                 Kill(mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty")
                 Rename(mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & "TMP.pty", mPublic.strTheProjectPath & "\" & mPublic.PanelTypeName(myIndex) & ".pty")
             End If
@@ -477,7 +477,7 @@ Partial Public Class TorraZoPreview
             PrintLine(intFN, "Notes_2=" & mPublic.Notes(myIndex, 2))
             FileClose(intFN)
         Catch ex As Exception
-            FileClose(intReadfILE, intFNTMP, intFN)
+            FileClose(intReadFile, intFNTMP, intFN)
             MsgBox(ex.ToString & vbCr & ex.Message, MsgBoxStyle.Critical, "ProjectPanel")
         End Try
 

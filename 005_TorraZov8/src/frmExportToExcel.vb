@@ -136,9 +136,9 @@ Public Class frmExportToExcel
         size = size / 100
 
         Try
-            XlBOok = xlAPP.ActiveWorkbook
-            XlSheet = XlBOok.ActiveSheet
-            BookName = XlBOok.Name
+            XlBook = xlAPP.ActiveWorkbook
+            XlSheet = XlBook.ActiveSheet
+            BookName = XlBook.Name
             SheetName = XlSheet.Name()
             ' ActiveCell.Address returns the absolute form, e.g. "$B$3"; this yields "B3".
             SelectedRange = GetSelectedRange(xlAPP.ActiveCell.Address)

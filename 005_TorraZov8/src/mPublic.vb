@@ -52,7 +52,7 @@ Module mPublic
     '===============================================================================================
     'EXCEL PUBLIC VARIABLE
     '===============================================================================================
-    Public xlAPP, XlBOok, XlSheet As Object
+    Public xlAPP, XlBook, XlSheet As Object
     ''' <summary>
     ''' All four names share the As String clause, so each one is a String.
     ''' </summary>

@@ -716,7 +716,7 @@ Partial Public Class frmBuilder
             Case cHWPanel.PowerTypes.PW_3Circuit
                 BaseRacewayPowerTips = BaseRacewayPowerTips & mPanelInfo.strCircuit3
             Case cHWPanel.PowerTypes.PW_OpenBase
-                BaseRacewayPowerTips = BaseRacewayPowerTips & mPanelInfo.strOPenBase
+                BaseRacewayPowerTips = BaseRacewayPowerTips & mPanelInfo.strOpenBase
             Case cHWPanel.PowerTypes.PW_3CirCuitNRC
                 BaseRacewayPowerTips = BaseRacewayPowerTips & mPanelInfo.strCircuit3NRC
             Case cHWPanel.PowerTypes.PW_3CircuitNYC

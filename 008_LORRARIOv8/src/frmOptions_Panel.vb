@@ -49,7 +49,7 @@ Public Class frmOptions_Panel
                 Return cHWPanel.PowerTypes.PW_NonePoweredNYPA
             Case mPanelInfo.strHardwire
                 Return cHWPanel.PowerTypes.PW_Hardwire
-            Case mPanelInfo.strOPenBase
+            Case mPanelInfo.strOpenBase
                 Return cHWPanel.PowerTypes.PW_OpenBase
 
             Case Else
@@ -209,7 +209,7 @@ Public Class frmOptions_Panel
                     .Add(mPanelInfo.strNoPower)
                     .Add(mPanelInfo.strNoPowerNYPA)
                     .Add(mPanelInfo.strHardwire)
-                    .Add(mPanelInfo.strOPenBase)
+                    .Add(mPanelInfo.strOpenBase)
                 End With
 
                 With cboNoBaseRacewayCove.Items
@@ -247,7 +247,7 @@ Public Class frmOptions_Panel
                         .Add(mPanelInfo.strNoPower)
                         .Add(mPanelInfo.strNoPowerNYPA)
                         .Add(mPanelInfo.strHardwire)
-                        .Add(mPanelInfo.strOPenBase)
+                        .Add(mPanelInfo.strOpenBase)
                     Else
                         .Add(mPanelInfo.strCircuit3)
                         .Add(mPanelInfo.strCircuit3NYC)
@@ -267,7 +267,7 @@ Public Class frmOptions_Panel
                         .Add(mPanelInfo.strNoPower)
                         .Add(mPanelInfo.strNoPowerNYPA)
                         .Add(mPanelInfo.strHardwire)
-                        .Add(mPanelInfo.strOPenBase)
+                        .Add(mPanelInfo.strOpenBase)
                     End If
                 End With
                 With cboNoBaseRacewayCove.Items
@@ -308,7 +308,7 @@ Public Class frmOptions_Panel
                         .Add(mPanelInfo.strNoPower)
                         .Add(mPanelInfo.strNoPowerNYPA)
                         .Add(mPanelInfo.strHardwire)
-                        .Add(mPanelInfo.strOPenBase)
+                        .Add(mPanelInfo.strOpenBase)
                     End With
 
                     With cboNoBaseRacewayCove.Items
@@ -337,7 +337,7 @@ Public Class frmOptions_Panel
                         .Add(mPanelInfo.strNoPower)
                         .Add(mPanelInfo.strNoPowerNYPA)
                         .Add(mPanelInfo.strHardwire)
-                        .Add(mPanelInfo.strOPenBase)
+                        .Add(mPanelInfo.strOpenBase)
                     End With
 
                 End If

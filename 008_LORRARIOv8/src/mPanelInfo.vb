@@ -20,7 +20,7 @@ Module mPanelInfo
     'power
     Public strCircuit3 As String = "3-Circuit"
     ''' <summary>
-    ''' The texts from strCircuit3 down to strOPenBase are what ConverBaseRacewayPower_Str returns,
+    ''' The texts from strCircuit3 down to strOpenBase are what ConverBaseRacewayPower_Str returns,
     ''' one per power type, spacing included.
     ''' </summary>
     Public strCircuit3NYC As String = "3-Circuit NYC"
@@ -37,7 +37,7 @@ Module mPanelInfo
     Public strNoPower As String = "Non-Powered Base Raceway"
     Public strNoPowerNYPA As String = "Non-Powered Base Raceway NYPA"
     Public strHardwire As String = "Hardwire"
-    Public strOPenBase As String = "Open Base"
+    Public strOpenBase As String = "Open Base"
 
     'NoRaceWayCover
     Public strCover As String = "Cover to be ordered separately"
@@ -355,7 +355,7 @@ Module mPanelInfo
             Case cHWPanel.PowerTypes.PW_Hardwire
                 Return strHardwire
             Case cHWPanel.PowerTypes.PW_OpenBase
-                Return strOPenBase
+                Return strOpenBase
 
         End Select
 
