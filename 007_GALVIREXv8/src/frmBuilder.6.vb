@@ -228,17 +228,12 @@ Partial Public Class frmBuilder
     Private Sub PicturePanelType()
         ' DoEvents lets pending paints finish so the captured image shows the current panel.
         Application.DoEvents()
-        Dim oldImage As IDisposable = bmpPanelType
-        bmpPanelType = cCopy.GetFormImage(pnlType)
-        Dim capturedImage As IDisposable = bmpPanelType
+        Dim oldImage As Bitmap = bmpPanelType
+        Dim capturedImage As Bitmap = cCopy.GetFormImage(pnlType)
         ' The bitmap is scaled by the factor 0.85, which is passed as a string.
-        bmpPanelType = cmm.ResizedBitmap("0.85", bmpPanelType)
-        If capturedImage IsNot Nothing AndAlso capturedImage IsNot bmpPanelType Then
-            capturedImage.Dispose()
-        End If
-        If oldImage IsNot Nothing AndAlso oldImage IsNot bmpPanelType Then
-            oldImage.Dispose()
-        End If
+        bmpPanelType = cmm.ResizedBitmap("0.85", capturedImage)
+        capturedImage.Dispose()
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub SavePanelBMP(filePath As String)
