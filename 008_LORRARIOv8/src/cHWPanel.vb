@@ -51,7 +51,7 @@ Public Class cHWPanel
     End Enum
 
     ''' <summary>
-    ''' Numbered as the raceway list in SymbolName3D_Raceway (frmBuilder.7.vb).
+    ''' Numbered as the raceway list in SymbolName3D_Raceway (frmBuilder.SavingAndSymbolCodes.vb).
     ''' </summary>
     Public Enum PowerTypes
         PW_None = 0
