@@ -524,19 +524,7 @@ Public Class cHCPanel
     ''' </summary>
     Function Find_TotalHeight_StackOns() As PanelHeights
 
-        Dim StackOn1 As Short
-        Dim StackOn2 As Short
-        Dim TotalStackOnHeight As Short
-
-        Dim i As Integer
-        For i = 1 To cPanel(0).StackOnCount
-            TotalStackOnHeight = TotalStackOnHeight + CShort(cPanel(i).pHeightSTR)
-        Next
-
-        Dim newStackOnHeightSTR As String
-        newStackOnHeightSTR = CStr(TotalStackOnHeight)
-
-        Return (mPanelInfo.ConvertPanelHeight_STR_PH(newStackOnHeightSTR))
+        Return (mPanelInfo.ConvertPanelHeight_STR_PH(cPanel(0).Find_TotalHeight_StackOnsSTR()))
 
     End Function
     ''' <summary>
