@@ -161,23 +161,32 @@ Public Class GaltevanTests
     <Fact>
     Public Sub AssignReplacesThePlaceholdersByTheTypesSymbols()
         File.WriteAllLines(dwg, {"BLOCK PH", "POINT 1,1,0", "END", "BLOCK AAT1", "POINT 0,0,0", "ATTDEF Mfg HHN", "ATTDEF Enterprise E-7", "ATTDEF PartNum P-100", "ATTDEF IText AA", "END",
-                                 "BLOCK AAT1-3", "POINT 0,0,0", "END", "INSERT PH 10,20,0 90", "ATTRIB IText aa desk", "INSERT PH 50,20,0", "ATTRIB Room R102"})
+                                 "BLOCK AAT1-3", "POINT 0,0,0", "END", "INSERT PH 10,20,0 90", "ATTRIB IText aa desk", "POINT 5,5,0", "INSERT PH 30,20,0", "ATTRIB IText a",
+                                 "INSERT PH 50,20,0", "ATTRIB Room R102"})
         Start("GALVIREX")
         Run("OPEN " & dwg, "PICK lstTypesBuilt T1.msb")
         Host.Lines.Add("ALL")
-        Run("CLICK cmdAssign")
-        Assert.Contains("INSERT AAT1 10,20,0 90 0 #", Run("DUMP"))
-        Host.Lines.Add("ALL")
-        Dim drawing = Run("SETVAR PROGRAM prjwrksp", "CLICK cmdAssign", "DUMP")
-        Assert.Contains("acedCmd: ._BLOCKICON ppb_AAT1", drawing)
-        Assert.Contains("LAYER ps3D 3 FROZEN", drawing)
-        Assert.Contains("  INSERT AAT1 0,0,0 0 ps2D #", drawing)
-        Assert.Contains("  INSERT AAT1-3 0,0,0 0 ps3D #", drawing)
-        Assert.Matches("INSERT ppb_AAT1 10,20,0 90 0 #\d+\n  ATTRIB Mfg HHN\n  ATTRIB Enterprise E-7\n  ATTRIB PartNum P-100\n  ATTRIB IText AA\n", drawing)
-        Assert.Contains("INSERT PH 50,20,0 0 0 #", drawing)
-        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\LanleVel, Inc.").SetValue("psPlacementOptions", "3D")
-        Host.Lines.Add("ALL")
-        Assert.Contains("INSERT AAT1-3 10,20,0 90 0 #", Run("CLICK cmdAssign", "DUMP"))
+        ' A point is passed over, and a one-letter IText names no symbol; later messages are cancelled.
+        Dim msg As Object = Nothing
+        Using New UiDriver(Sub(f)
+                               msg = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                               UiDriver.Click("OK")(f)
+                           End Sub)
+            Run("CLICK cmdAssign")
+            Assert.Equal("Block - AT1 not found." & vbCr & "Please build panel type first.", msg)
+            Assert.Matches("POINT 5,5,0 0\nINSERT PH 30,20,0 0 0 #\d+\n  ATTRIB IText a\n(.|\n)*INSERT AAT1 10,20,0 90 0 #", Run("DUMP"))
+            Host.Lines.Add("ALL")
+            Dim drawing = Run("SETVAR PROGRAM prjwrksp", "CLICK cmdAssign", "DUMP")
+            Assert.Contains("acedCmd: ._BLOCKICON ppb_AAT1", drawing)
+            Assert.Contains("LAYER ps3D 3 FROZEN", drawing)
+            Assert.Contains("  INSERT AAT1 0,0,0 0 ps2D #", drawing)
+            Assert.Contains("  INSERT AAT1-3 0,0,0 0 ps3D #", drawing)
+            Assert.Matches("INSERT ppb_AAT1 10,20,0 90 0 #\d+\n  ATTRIB Mfg HHN\n  ATTRIB Enterprise E-7\n  ATTRIB PartNum P-100\n  ATTRIB IText AA\n", drawing)
+            Assert.Contains("INSERT PH 50,20,0 0 0 #", drawing)
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\\LanleVel, Inc.").SetValue("psPlacementOptions", "3D")
+            Host.Lines.Add("ALL")
+            Assert.Contains("INSERT AAT1-3 10,20,0 90 0 #", Run("CLICK cmdAssign", "DUMP"))
+        End Using
     End Sub
 End Class
 

@@ -203,6 +203,10 @@ Public Class GalvirexTests
                    mTileInfo.IntcurrentTile = 1
                    b.mnuEditColor.PerformClick()
                    Assert.Equal(mDeclare.ColorColor(3), mDeclare.cTile(1).ButtonColor)
+                   ' The option icon's tooltip lists the options of a tile that has them under its header.
+                   mDeclare.cTile(1).TileON_Counter = 1 : mDeclare.cTile(1).TileOptions = "AB"
+                   Raise(mDeclare.cTile(1).picOption, "OnMouseHover", EventArgs.Empty)
+                   Assert.Contains(vbCr & "AB ", mDeclare.cTile(1).ToolTip.GetToolTip(mDeclare.cTile(1).picOption))
                    b.mnuClearAll.PerformClick()
                    steps.Add(String.Join(" ", Placed()))
                    mDeclare.typeChanged = False
@@ -276,22 +280,31 @@ Public Class GalvirexTests
 
     <Fact>
     Public Sub HardwirePowerIsShownAndKeptWhenTheOptionsOpenAgain()
+        Dim standing As New List(Of Boolean)
         Launch(Sub(f)
                    Dim b = CType(f, frmBuilder)
-                   Raise(b.Ex_BaseFrame_1, "OnMouseDown", LeftClick)
+                   Raise(b.Ex_BaseFrame_3, "OnMouseDown", LeftClick)
                    b.mnuPanelOptions.PerformClick()
                    Assert.Equal("C", mDeclare.cPanel(0).pRacewayPower)
                    mDeclare.typeChanged = False
                    b.mnuClose.PerformClick()
                End Sub,
                Sub(o)
-                   CType(o, frmOptions_Panel).optHardwire.Checked = True
-                   CType(o, frmOptions_Panel).cmdOK.PerformClick()
+                   ' On a 58" panel with a non-powered base, standing height waits for beltline or below worksurface.
+                   Dim dlg = CType(o, frmOptions_Panel)
+                   dlg.optNonPoweredBaseRaceway.Checked = True
+                   dlg.optBeltlinePower_3C.Checked = True
+                   standing.Add(dlg.chkStandingHeight.Enabled)
+                   dlg.chkBeltlineHeight.Checked = True
+                   standing.Add(dlg.chkStandingHeight.Enabled)
+                   dlg.optHardwire.Checked = True
+                   dlg.cmdOK.PerformClick()
                End Sub,
                Sub(o)
                    Assert.True(CType(o, frmOptions_Panel).optHardwire.Checked)
                    CType(o, frmOptions_Panel).cmdOK.PerformClick()
                End Sub)
+        Assert.Equal({False, True}, standing)
     End Sub
 
     <Fact>

@@ -66,6 +66,12 @@ Public Class LorrarioTests
                    Raise(b.picNRCOption, "OnMouseDown", RightClick)
                    Raise(b.mnuCatalogView_Panel, "OnMouseDown", LeftClick)
                    Assert.Equal({"Cover", "?"}, {mDeclare.cPanel(0).NRCOption.PD, mDeclare.cPanel(0).NRCOption.ONs(1, 1)})
+                   ' With its colour still open, the cover stays incomplete although its edge is set.
+                   mDeclare.cPanel(0).NRCOptions = "E1"
+                   Raise(b.picNRCOption, "OnMouseDown", RightClick)
+                   Raise(b.mnuCatalogView_Panel, "OnMouseDown", LeftClick)
+                   Assert.Equal({"?", "E1"}, {mDeclare.cPanel(0).NRCOption.ONs(1, 1), mDeclare.cPanel(0).NRCOption.ONs(1, 2)})
+                   Assert.False(mDeclare.cPanel(0).NRCOptionComplete)
                    b.Close()
                End Sub,
                Sub(o)
@@ -141,6 +147,10 @@ Public Class LorrarioTests
                    b.mnuTileToDefault.PerformClick()
                    b.mnuTileProperties.PerformClick()
                    Assert.Equal(Color.Orange, CType(b.ElementPropertyGrid.SelectedObject, cPadProperty).Color)
+                   ' The option icon's tooltip lists the options set there under its header.
+                   CType(b.ElementPropertyGrid.SelectedObject, cPadProperty).Options = "AB"
+                   Raise(mDeclare.cTile(1).picOption, "OnMouseHover", EventArgs.Empty)
+                   Assert.Contains(vbTab & "AB ", mDeclare.cTile(1).ToolTip.GetToolTip(mDeclare.cTile(1).picOption))
                    Raise(b.InsidePanel_0, "OnMouseDown", RightClick)
                    b.mnuPanelColorEdit.PerformClick()
                    b.mnuCProperties.PerformClick()

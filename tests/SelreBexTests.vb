@@ -101,6 +101,11 @@ Public Class SelreBexTests
                 Assert.Equal(pnl.ClientSize, bmp.Size)
                 Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(bmp.Width \ 2, bmp.Height \ 2).ToArgb())
             End Using
+            ' A control with no client area, as in a minimized form, gives a 1-pixel picture.
+            pnl.Dock = DockStyle.None : pnl.Size = Size.Empty
+            Using bmp As Bitmap = New cCaptureScreen().GetFormImage(pnl)
+                Assert.Equal(New Size(1, 1), bmp.Size)
+            End Using
         End Using
     End Sub
     <Fact>

@@ -151,6 +151,9 @@ Public Class TorraZoTests
                       Dim w = CType(d, frmExportToWord)
                       w.bntNew.PerformClick()
                       w.lstPanelTypes.SetItemChecked(1, True)
+                      ' A size box left empty ("%" once it loses the focus) is refused by a message.
+                      w.cmbSize.Text = "%"
+                      w.bntOk.PerformClick()
                       w.cmbSize.Text = "50%"
                       w.bntOk.PerformClick()
                       w.lstPanelTypes.SetItemChecked(1, False)
@@ -158,6 +161,10 @@ Public Class TorraZoTests
                       w.bntSave.PerformClick()
                       docName = w.txtDoc.Text
                       w.Close()
+                  End Sub,
+                  Sub(m)
+                      Assert.Equal("Export to Word", m.Text)
+                      UiDriver.Click("OK")(m)
                   End Sub,
                   Sub(m)
                       Assert.Equal("Export to Word", m.Text)
@@ -171,11 +178,17 @@ Public Class TorraZoTests
                       x.bntOk.PerformClick()
                       x.lstPanelTypes.SetItemChecked(0, True)
                       x.lstPanelTypes.SetItemChecked(1, True)
+                      x.cmbSize.Text = "%"
+                      x.bntOk.PerformClick()
                       x.cmbSize.Text = "25%"
                       x.bntOk.PerformClick()
                       x.bntSave.PerformClick()
                       bookName = x.txtBook.Text
                       x.Close()
+                  End Sub,
+                  Sub(m)
+                      Assert.Equal("Export to Excel", m.Text)
+                      UiDriver.Click("OK")(m)
                   End Sub,
                   Sub(m)
                       Assert.Equal("Export to Excel", m.Text)

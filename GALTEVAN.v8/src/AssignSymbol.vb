@@ -838,6 +838,7 @@ Public Class AssignSymbol
                     If Not IsDBNull(oSelectedObject) Then
 
                         Dim acBlkRef As acDB.BlockReference = TryCast(acTrans.GetObject(oSelectedObject.ObjectId, acDB.OpenMode.ForRead), acDB.BlockReference)
+                        If acBlkRef Is Nothing Then Continue For
 
                         ' Position and rotation are read before the placeholder is erased, and the
                         ' new reference takes both over.
@@ -854,8 +855,8 @@ Public Class AssignSymbol
                                 If acAttRefNew.Tag.ToUpper = attDefsIText.ToUpper Then
 
                                     ' The prefix is the first two characters of the IText value,
-                                    ' upper-cased. The text must have at least two characters.
-                                    symbol = UCase(CStr(acAttRefNew.TextString)).Substring(0, 2)
+                                    ' upper-cased; an empty value gives no prefix.
+                                    symbol = Left(UCase(CStr(acAttRefNew.TextString)), 2)
                                     GoTo FoundPrefix
 
                                 End If
@@ -985,6 +986,7 @@ FoundPrefix:
                         Dim dwgUnit As String = String.Empty
                         Dim blkObjId As ObjectId = oSelectedObject.ObjectId
                         Dim acBlkRef As acDB.BlockReference = TryCast(acTrans.GetObject(oSelectedObject.ObjectId, acDB.OpenMode.ForRead), acDB.BlockReference)
+                        If acBlkRef Is Nothing Then Continue For
                         Dim blkRefExtents As acDB.Extents3d = acBlkRef.GeometricExtents
 
                         Dim blkLength As Double = Math.Abs(blkRefExtents.MinPoint.Y - blkRefExtents.MaxPoint.Y)
@@ -1002,7 +1004,7 @@ FoundPrefix:
 
                                 If acAttRefNew.Tag.ToUpper = attDefsIText.ToUpper Then
 
-                                    symbol = UCase(CStr(acAttRefNew.TextString)).Substring(0, 2)
+                                    symbol = Left(UCase(CStr(acAttRefNew.TextString)), 2)
                                     GoTo FoundPrefix
 
                                 End If
@@ -1111,6 +1113,7 @@ FoundPrefix:
 
                         ' Open the selected object for read
                         Dim acBlkRef As acDB.BlockReference = TryCast(acTrans.GetObject(oSelectedObject.ObjectId, acDB.OpenMode.ForRead), acDB.BlockReference)
+                        If acBlkRef Is Nothing Then Continue For
 
                         Dim blkRefExtents As acDB.Extents3d = acBlkRef.GeometricExtents
                         Dim blkLength As Double = Math.Abs(blkRefExtents.MinPoint.Y - blkRefExtents.MaxPoint.Y)
@@ -1131,7 +1134,7 @@ FoundPrefix:
                                 ' other two commands.
                                 If acAttRefNew.Tag.ToUpper = "ITEXT" Then
 
-                                    symbol = UCase(CStr(acAttRefNew.TextString)).Substring(0, 2)
+                                    symbol = Left(UCase(CStr(acAttRefNew.TextString)), 2)
                                     GoTo FoundPrefix
 
                                 End If

@@ -328,6 +328,7 @@ Partial Public Class HCPAD
             Dim sO As String = P.OptionsOnToolTip(1, "Option", "Description")
             sO &= "-----------------------------------------------------"
             ToolTip_Option &= sO & vbCr
+            ToolTip_Option &= P.OptionsOnToolTip(TileON_Counter, TileOptions, TileOptionDescriptions)
             ToolTip.SetToolTip(sender, ToolTip_Option)
         Else
             ToolTip.SetToolTip(sender, "")

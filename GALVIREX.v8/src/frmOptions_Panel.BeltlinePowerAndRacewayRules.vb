@@ -550,8 +550,9 @@ Partial Public Class frmOptions_Panel
 
     ''' <summary>
     ''' Sets which height boxes follow E, by panel height. On 34 only below worksurface does; on 42
-    ''' and 50 beltline does as well; at other heights all three can. Panels other than Full or Open
-    ''' are left as they are.
+    ''' and 50 beltline does as well; at other heights all three can, though with a non-powered or
+    ''' hardwired base raceway standing height is enabled only once one of the other two is checked.
+    ''' Panels other than Full or Open are left as they are.
     ''' </summary>
     Private Sub WorkHeightEnabled(E As Boolean)
 
@@ -567,7 +568,7 @@ Partial Public Class frmOptions_Panel
                 chkBeltlineHeight.Enabled = E
                 chkStandingHeight.Enabled = False
             Else
-                If optNonPoweredBaseRaceway.Checked = False Or optHardwire.Checked = False Then
+                If optNonPoweredBaseRaceway.Checked = False And optHardwire.Checked = False Then
                     chkStandingHeight.Enabled = E
                 Else
                     If chkBelowWorksurface.Checked = False And chkBeltlineHeight.Checked = False Then

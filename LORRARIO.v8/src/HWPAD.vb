@@ -268,11 +268,12 @@ Public Class HWPAD
         If TileON_Counter > 0 Then
             ToolTip.ToolTipTitle = Me.PartNumber
             sTipText = Nothing
-            ' A counter of 1 forces the header row. Only the header and a rule are shown, never
-            ' option rows.
+            ' A counter of 1 forces the header row; the tile's option codes and descriptions
+            ' follow the rule.
             Dim str1 As String = mComm.OptionsOnToolTip(1, "Prompt                     ", "Code", "Description")
             str1 = str1 & "---------------------------------------------------------------------"
             sTipText = sTipText & str1 & Chr(13)
+            sTipText &= mComm.OptionsOnToolTip(TileON_Counter, "", TileOptions, TileOptionDescriptions)
             Me.ToolTip.SetToolTip(CType(sender, Control), sTipText)
         Else
             ' An empty text clears any earlier tooltip when the tile has no options.

@@ -267,16 +267,14 @@ Module mReadCatalog
                     ReDim .NRCOption.ODs(GCounter, OnCounter)
                     ReDim .NRCOption.OGs(GCounter, OnCounter)
                     ReDim .NRCOption.OLs(GCounter, OnCounter)
+                    .NRCOptionComplete = True
                     For Gc = 1 To .NRCGtable_Counter
                         .NRCON_Level(Gc) = OnLevel(Gc)
                         For ONc = 1 To .NRCON_Level(Gc)
                             .NRCOption.ONs(Gc, ONc) = [ON](Gc, ONc)
-                            ' Each option overwrites NRCOptionComplete, so after the loops it
-                            ' reflects the last option copied.
+                            ' Any option still unresolved leaves NRCOptionComplete False.
                             If .NRCOption.ONs(Gc, ONc) = "??" Or .NRCOption.ONs(Gc, ONc) = "?" Then
                                 .NRCOptionComplete = False
-                            Else
-                                .NRCOptionComplete = True
                             End If
                             .NRCOption.ODs(Gc, ONc) = OD(Gc, ONc)
                             .NRCOption.OGs(Gc, ONc) = OG(Gc, ONc)

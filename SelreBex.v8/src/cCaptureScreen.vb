@@ -17,12 +17,12 @@ Public Class cCaptureScreen
         'Get image of control, specified as a parameter, and return it as a bitmap
         'Determine the size of the "Capture" to make
         Dim width As Integer = Ctrl.ClientSize.Width
-        ' A zero width or height, for example when the form is minimized, makes New Bitmap throw
-        ' ArgumentException.
+        ' A zero width or height, for example when the form is minimized, gives a 1-pixel bitmap,
+        ' as New Bitmap takes no zero size.
         Dim height As Integer = Ctrl.ClientSize.Height
 
         'Create a new 32-bit bitmap image
-        Dim map As New Bitmap(width, height)
+        Dim map As New Bitmap(Math.Max(1, width), Math.Max(1, height))
 
         'Create a graphics object to draw with
         Dim target As Graphics = Nothing
@@ -30,7 +30,7 @@ Public Class cCaptureScreen
             target = Graphics.FromImage(map)
 
             ' Get image from screen (on which it was painted)
-            target.CopyFromScreen(Ctrl.PointToScreen(New Point(Ctrl.ClientRectangle.X, Ctrl.ClientRectangle.Y)), New Point(0, 0), Ctrl.ClientSize)
+            target.CopyFromScreen(Ctrl.PointToScreen(New Point(Ctrl.ClientRectangle.X, Ctrl.ClientRectangle.Y)), New Point(0, 0), map.Size)
         Catch
             map.Dispose()
             Throw

@@ -131,8 +131,12 @@ Public Class frmExportToExcel
         Dim AmountSelected As Integer
 
         ' Drops the last character, which is taken to be "%"; cmbSize_LostFocus appends one when
-        ' it is missing. Example: "75%" becomes "75", then 0.75 on the next line.
+        ' it is missing. Example: "75%" becomes "75", then 0.75 after the check.
         size = New String(cmbSize.Text.ToCharArray(0, Len(cmbSize.Text) - 1))
+        If Not IsNumeric(size) Then
+            MsgBox("Please enter the picture size as a percentage.", 64, "Export to Excel")
+            Exit Sub
+        End If
         size = size / 100
 
         Try

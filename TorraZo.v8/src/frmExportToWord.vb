@@ -111,8 +111,12 @@ Partial Public Class frmExportToWord
 
         numOfPanelTypes = lstPanelTypes.Items.Count - 1
         ' Drops the last character, which cmbSize_LostFocus makes a "%"; then "75%" gives "75",
-        ' and the next line turns it into 0.75, the factor passed to ResizedBitmap.
+        ' and the division after the check turns it into 0.75, the factor passed to ResizedBitmap.
         sPercent = New String(cmbSize.Text.ToCharArray, 0, Len(cmbSize.Text) - 1)
+        If Not IsNumeric(sPercent) Then
+            MsgBox("Please enter the picture size as a percentage.", vbOKOnly + vbInformation, "Export to Word")
+            Exit Sub
+        End If
         sPercent = sPercent / 100
         dPercent = sPercent / 100
 
